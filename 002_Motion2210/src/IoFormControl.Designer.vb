@@ -1,0 +1,90 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Friend Class IoFormControl
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Private components As System.ComponentModel.IContainer
+    Public ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents CommandWop As System.Windows.Forms.Button
+    Friend WithEvents _TextOption_2 As System.Windows.Forms.TextBox
+    Friend WithEvents _TextRenv2_1 As System.Windows.Forms.TextBox
+    Friend WithEvents _TextRenv2_0 As System.Windows.Forms.TextBox
+    Friend WithEvents _TextOption_1 As System.Windows.Forms.TextBox
+    Friend WithEvents _TextOption_0 As System.Windows.Forms.TextBox
+    Friend WithEvents TextSetOut As System.Windows.Forms.TextBox
+    Friend WithEvents CmdOFF As System.Windows.Forms.Button
+    Friend WithEvents CommandOn As System.Windows.Forms.Button
+    Friend WithEvents CommandInOutport As System.Windows.Forms.Button
+    Friend WithEvents Frame5 As System.Windows.Forms.GroupBox
+    Friend WithEvents _Command_CMP_1 As System.Windows.Forms.Button
+    Friend WithEvents _Command_CMP_0 As System.Windows.Forms.Button
+    Friend WithEvents _Command_SEVON_1 As System.Windows.Forms.Button
+    Friend WithEvents _Command_SEVON_0 As System.Windows.Forms.Button
+    Friend WithEvents CommandERC As System.Windows.Forms.Button
+    Friend WithEvents _S_ALM_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_ALM_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_ALM_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_INP_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_INP_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_INP_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_EXPM_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_EXPM_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_EXPM_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_EXPP_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_EXPP_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_EXPP_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_ORG_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_ORG_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_ORG_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_INDEX_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_INDEX_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_INDEX_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_NEL_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_NEL_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_NEL_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_RDY_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_RDY_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_RDY_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_PEL_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_PEL_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_PEL_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_LTC_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_LTC_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_LTC_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_SD_1 As System.Windows.Forms.Label
+    Friend WithEvents _S_SD_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_SD_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_SEVON_0 As System.Windows.Forms.Label
+    Friend WithEvents _S_ERC_0 As System.Windows.Forms.Label
+    Friend WithEvents _S_SD_0 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_17 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents _S_ERC_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_ERC_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_ERC_1 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_11 As System.Windows.Forms.Label
+    Friend WithEvents _S_SEVON_3 As System.Windows.Forms.Label
+    Friend WithEvents _S_SEVON_2 As System.Windows.Forms.Label
+    Friend WithEvents _S_SEVON_1 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_10 As System.Windows.Forms.Label
+    Friend WithEvents _S_PEL_0 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_13 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_1 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_2 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_3 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_4 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_5 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_6 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_7 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_8 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_9 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_12 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_14 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_15 As System.Windows.Forms.Label
+    Friend WithEvents _Label1_16 As System.Windows.Forms.Label
+    Friend WithEvents _S_cmp_0 As System.Windows.Forms.Label
+    Friend WithEvents _S_cmp_1 As System.Windows.Forms.Label
+#End Region
+End Class

@@ -1,0 +1,3 @@
+Partial Class ParaForm
+    Inherits System.Windows.Forms.Form
+End Class
