@@ -1,0 +1,52 @@
+using System.Reflection;
+using System.Windows.Forms;
+using MyDataGridView;
+using Xunit;
+
+public class CollapseDataGridViewTests
+{
+    static void ClickRowHeader(CollapseDataGridView grid, int rowIndex)
+    {
+        var args = new DataGridViewCellMouseEventArgs(-1, rowIndex, 5, 5, new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0));
+        typeof(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.Instance | BindingFlags.NonPublic)
+            .Invoke(grid, new object[] { args });
+    }
+
+    static DataGridViewRow TextRow(string text)
+    {
+        var row = new DataGridViewRow();
+        row.Cells.Add(new DataGridViewTextBoxCell { Value = text });
+        return row;
+    }
+
+    [Fact]
+    public void ParentHeaderClickShowsChildrenBelowItThenHidesThem()
+    {
+        using (var form = new Form())
+        {
+            var grid = new CollapseDataGridView { AllowUserToAddRows = false };
+            grid.Columns.Add("name", "name");
+            form.Controls.Add(grid);
+            form.Show();
+            var parent = new CollapseDataGridViewRow { IsCollapse = true };
+            parent.Cells.Add(new DataGridViewTextBoxCell { Value = "parent" });
+            parent.Rows.Add(TextRow("child 1"));
+            parent.Rows.Add(TextRow("child 2"));
+            grid.Rows.Add(parent);
+            grid.Rows.Add(TextRow("next"));
+
+            ClickRowHeader(grid, 0);
+            Assert.Equal(new[] { "parent", "child 1", "child 2", "next" }, Names(grid));
+
+            ClickRowHeader(grid, 0);
+            Assert.Equal(new[] { "parent", "next" }, Names(grid));
+        }
+    }
+
+    static string[] Names(DataGridView grid)
+    {
+        var names = new string[grid.Rows.Count];
+        for (int i = 0; i < names.Length; i++) names[i] = (string)grid.Rows[i].Cells[0].Value;
+        return names;
+    }
+}
