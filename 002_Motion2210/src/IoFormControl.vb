@@ -25,7 +25,7 @@ Partial Friend Class IoFormControl
 
     End Sub
 
-    Private Sub CmdOFF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmdOFF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOFF.Click
         d2210_write_outport((UseCard), &H0)
     End Sub
 
@@ -59,7 +59,7 @@ Partial Friend Class IoFormControl
         Next i
     End Sub
 
-    Private Sub CommandERC_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CommandERC_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandERC.Click
         Dim i As Short
         ' 2 ^ 9 = 512 = &H200, the same bit the S_ERC indicator shows. The state is read from axis
         ' 0 only. When it is set, all four pins are written 0, otherwise 1, so each click flips
@@ -75,18 +75,18 @@ Partial Friend Class IoFormControl
         End If
     End Sub
 
-    Private Sub CommandOn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CommandOn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandOn.Click
         ' &HFFFFFFFF is the Integer -1 with every bit set, so one call writes 1 to all outputs.
         ' CmdOFF writes 0 to all of them.
         d2210_write_outport((UseCard), &HFFFFFFFF)
     End Sub
 
-    Private Sub CommandWop_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CommandWop_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandWop.Click
         ' The box text is parsed as hex by prefixing "&H". Text that is not a hex number throws.
         write_word_pcl_otpw(0, 8, CShort(("&H" & TextOption.Item(2).Text)))
     End Sub
 
-    Private Sub IoFormControl_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub IoFormControl_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
         Dim i As Short
 
         For i = 0 To 2 - 1

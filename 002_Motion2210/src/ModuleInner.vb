@@ -195,8 +195,8 @@ Module ModuleInner
     ''' The A variants convert strings through the system ANSI code page. Section names such as
     ''' "第0轴" only match when the file is written and read under the same code page.
     ''' </summary>
-    Private Declare Function GetPrivateProfileString Lib "Kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpRetunedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Private Declare Function WritePrivateProfileString Lib "Kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lplFileName As String) As Integer
+    Private Declare Function GetPrivateProfileString Lib "Kernel32" Alias "GetPrivateProfileStringA" (<Runtime.InteropServices.MarshalAs(20S)> ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpRetunedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+    Private Declare Function WritePrivateProfileString Lib "Kernel32" Alias "WritePrivateProfileStringA" (<Runtime.InteropServices.MarshalAs(20S)> ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lplFileName As String) As Integer
 
     ''' <summary>
     ''' Arrays declared with (3) hold four elements, indices 0 to 3, one per local axis. SetHardPara
@@ -799,6 +799,11 @@ Module ModuleInner
             'HPL/SPL不同通道-RB
             KeyName = "SNLENABLE"
             Buffer = Motion2210.GetFromCfg(SectionName, KeyName, HardCfgPath)
+            If (Buffer = "0") Then
+                .OB_SNLDisable(0).Checked = True
+            Else
+                .OB_SNLEnable(0).Checked = True
+            End If
             KeyName = "SNLCOUNTER"
             Buffer = Motion2210.GetFromCfg(SectionName, KeyName, HardCfgPath)
 
@@ -837,7 +842,7 @@ Module ModuleInner
             ' Only "0" clears OptionLatchALL(0); a missing key reads as "" and checks it.
             Buffer = Motion2210.GetFromCfg(SectionName, KeyName, HardCfgPath)
             If (Buffer = "0") Then
-                .OptionLatchALL(0).Checked = False
+                .OptionLatchALL(1).Checked = True
             Else
                 .OptionLatchALL(0).Checked = True
             End If

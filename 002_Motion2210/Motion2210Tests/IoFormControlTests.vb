@@ -1,0 +1,113 @@
+Imports System.Drawing
+Imports System.Linq
+Imports System.Windows.Forms
+Imports Motion2210
+Imports Xunit
+
+''' <summary>
+''' I/O检测（IoFormControl）：经窗体自己的按钮与 Timer1 在模拟卡上走一遍。
+''' 红灯 = 信号为 1，绿灯 = 信号为 0。
+''' </summary>
+Public Class IoFormControlTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Lit As Integer = ColorTranslator.FromOle(&HFF).ToArgb()
+    Private Shared ReadOnly Dark As Integer = ColorTranslator.FromOle(&HFF00).ToArgb()
+
+    Private ReadOnly form As IoFormControl
+    '代表测试进程的窗体，拒绝关闭：主窗体关闭时 Fenratix_Shutdown 关到它就停，不执行 End
+    Private ReadOnly host As New Form With {.ShowInTaskbar = False}
+    Private hostMayClose As Boolean
+
+    Public Sub New()
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        AddHandler host.FormClosing, Sub(sender, e) e.Cancel = Not hostMayClose
+        host.Show()
+        '如用户一样：主窗体启动（初始化卡、发送硬件参数），再点 I/O检测
+        Dim main As New MainForm()
+        main.Show()
+        main.CB_IoCheck.PerformClick()
+        form = Application.OpenForms.OfType(Of IoFormControl)().Single()
+        d2210_write_outport(0, 0)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        d2210_write_outport(0, 0)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+            f.Close()
+        Next
+        hostMayClose = True
+        host.Close()
+    End Sub
+
+    '等 Timer1 把灯和文本刷新到条件成立
+    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim watch = Stopwatch.StartNew()
+        While Not condition() AndAlso watch.ElapsedMilliseconds < 3000
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Return condition()
+    End Function
+
+    <Fact>
+    Public Sub OrgLamp_LitWhileAxisStandsAtZero()
+        d2210_set_position(0, 0)
+        d2210_set_position(1, 500)
+        Try
+            Assert.True(WaitFor(Function() form.S_ORG.Item(0).BackColor.ToArgb() = Lit))
+            Assert.Equal(Dark, form.S_ORG.Item(1).BackColor.ToArgb())
+        Finally
+            d2210_set_position(1, 0)
+        End Try
+        Assert.True(WaitFor(Function() form.S_ORG.Item(1).BackColor.ToArgb() = Lit))
+    End Sub
+
+    <Fact>
+    Public Sub OutputToggle3_SwitchesOutput3AndItsLamp()
+        form._CB_OutNo_2.PerformClick()
+        Assert.Equal(1, d2210_read_outbit(0, 3))
+        Assert.True(WaitFor(Function() form.S_OutputNo.Item(2).BackColor.ToArgb() = Lit))
+
+        form._CB_OutNo_2.PerformClick()
+        Assert.Equal(0, d2210_read_outbit(0, 3))
+        Assert.True(WaitFor(Function() form.S_OutputNo.Item(2).BackColor.ToArgb() = Dark))
+    End Sub
+
+    <Fact>
+    Public Sub AllOnAllOff_SetTheOutputPort()
+        form.CommandOn.PerformClick()
+        Assert.Equal(1, d2210_read_outbit(0, 1))
+        Assert.Equal(1, d2210_read_outbit(0, 20))
+        Assert.True(WaitFor(Function() form.S_OutputNo.Item(19).BackColor.ToArgb() = Lit))
+
+        form.CmdOFF.PerformClick()
+        Assert.Equal(0, d2210_read_outport(0))
+        Assert.True(WaitFor(Function() form.S_OutputNo.Item(19).BackColor.ToArgb() = Dark))
+    End Sub
+
+    <Fact>
+    Public Sub ServoOnAndCmpButtons_ChangePinsAndLamps()
+        form._Command_SEVON_1.PerformClick()
+        form._Command_CMP_1.PerformClick()
+        Assert.Equal(1, d2210_read_SEVON_PIN(1))
+        Assert.Equal(1, d2210_read_CMP_PIN(1))
+        Assert.True(WaitFor(Function() form.S_SEVON.Item(1).BackColor.ToArgb() = Lit AndAlso form.S_cmp.Item(1).BackColor.ToArgb() = Lit))
+
+        form._Command_SEVON_0.PerformClick()
+        form._Command_CMP_0.PerformClick()
+        Assert.Equal(0, d2210_read_SEVON_PIN(1))
+        Assert.Equal(0, d2210_read_CMP_PIN(1))
+        Assert.True(WaitFor(Function() form.S_SEVON.Item(1).BackColor.ToArgb() = Dark AndAlso form.S_cmp.Item(1).BackColor.ToArgb() = Dark))
+    End Sub
+
+    <Fact>
+    Public Sub HexTexts_ShowTheCardStatusWords()
+        d2210_write_outport(0, &H15)
+        Assert.True(WaitFor(Function() form.TextOutState.Text = "15"))
+        Assert.Equal("0", form.TextState.Text)
+        Assert.Equal(Hex(d2210_axis_status(0)), form.TextOption.Item(0).Text)
+        Assert.Equal(Hex(d2210_read_pcl_register(0, 1, &HDD)), form.TextRenv2.Item(1).Text)
+    End Sub
+
+End Class
