@@ -11,7 +11,7 @@ namespace FenroFen
     /// Holds the on-screen text for one language, split into six lists by category; each entry maps
     /// a name to the text shown for it.
     /// </summary>
-    public class CLanguageManager
+    public partial class CLanguageManager
     {
         [DllImport("kernel32")]
         private static extern long WritePrivateProfileString(string section, string key, string val, string filePath); 

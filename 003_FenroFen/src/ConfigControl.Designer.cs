@@ -89,11 +89,13 @@ namespace FenroFen
             this.axisConfigLeft.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect;
             this.axisConfigLeft.Size = new System.Drawing.Size(1015, 519);
             this.axisConfigLeft.TabIndex = 0;
+            this.axisConfigLeft.CellEndEdit += new System.Windows.Forms.DataGridViewCellEventHandler(this.axisConfigLeft_CellEndEdit);
             this.axisConfigLeft.CellEnter += new System.Windows.Forms.DataGridViewCellEventHandler(this.axisConfigLeft_CellEnter);
             this.axisConfigLeft.CellFormatting += new System.Windows.Forms.DataGridViewCellFormattingEventHandler(this.axisConfigLeft_CellFormatting);
             this.axisConfigLeft.CellPainting += new System.Windows.Forms.DataGridViewCellPaintingEventHandler(this.axisConfigLeft_CellPainting);
             this.axisConfigLeft.CellValueChanged += new System.Windows.Forms.DataGridViewCellEventHandler(this.axisConfigLeft_CellValueChanged);
             this.axisConfigLeft.CurrentCellDirtyStateChanged += new System.EventHandler(this.axisConfigLeft_CurrentCellDirtyStateChanged);
+            this.axisConfigLeft.Leave += new System.EventHandler(this.axisConfigLeft_Leave);
             // 
             // commonConfig
             // 

@@ -2256,13 +2256,12 @@ namespace FenroFen
                         }
                         row["配置值"] = configValue;
                     }
-                    // For the subset tested below, this single row ends up holding the backlash
-                    // time read by dmc_get_backlash_unit. That value replaces the backlash count
-                    // assigned just above. Other card types show the count.
-                    if (configType == "1" && configName == "反向间隙设置" && configItem == "反向间隙设置" && axisCount == i)
+                    // 反向间隙设置 shows the backlash count. For the subset tested below, 反向间隙时间
+                    // shows the backlash time read by dmc_get_backlash_unit.
+                    if (configType == "1" && configName == "反向间隙设置" && axisCount == i)
                     {
                         configValue = backlash[i - 1].ToString();
-                        if (m_cardType == "DMC5400" || m_cardType == "DMC5600" || m_cardType == "DMC5800" || m_cardType == "DMC5C00"|| m_cardType== "DMC5801"|| m_cardType== "DMC5401")
+                        if (configItem == "反向间隙时间" && (m_cardType == "DMC5400" || m_cardType == "DMC5600" || m_cardType == "DMC5800" || m_cardType == "DMC5C00"|| m_cardType== "DMC5801"|| m_cardType== "DMC5401"))
                         {
                             configValue = backlashTime[i - 1].ToString();
                         }
@@ -3569,16 +3568,16 @@ namespace FenroFen
         {
             // The Init methods insert columns without removing any. Clearing first keeps a reload
             // from doubling the columns.
+            axisConfigLeft.CurrentCell = null;//先释放当前单元格，Mono 下清除列时当前单元格会越界
             axisConfigLeft.Columns.Clear();
             axisConfigLeft.DataSource = null;
        
             commonConfigLeft.Columns.Clear();
             commonConfigLeft.DataSource = null;
-            // Index 0 is dropped and loadTable called before m_table is taken from the list again.
-            // The grids are then built from whatever entry m_curindex points at after loading.
-            // configLoad is not called, so the values come from what loadTable loaded, not from
-            // the card.
-            mainForm.m_tableList.RemoveAt(0);
+            // The current tab's entry is dropped and loadTable called before m_table is taken from
+            // the list again. configLoad is not called, so the values come from what loadTable
+            // loaded, not from the card.
+            mainForm.m_tableList.RemoveAt(mainForm.m_curindex);
             mainForm.loadTable(m_cardType);
             m_table = mainForm.m_tableList[mainForm.m_curindex];
 
@@ -3595,6 +3594,7 @@ namespace FenroFen
         /// <param name="e"></param>
         private void readCardToolStripMenuItem_Click(object sender, EventArgs e)
         {
+            axisConfigLeft.CurrentCell = null;//先释放当前单元格，Mono 下清除列时当前单元格会越界
             axisConfigLeft.Columns.Clear();
             axisConfigLeft.DataSource = null;
             // configLoad writes card values into m_table before configCreat rebuilds both grids

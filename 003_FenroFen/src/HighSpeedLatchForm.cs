@@ -123,7 +123,7 @@ namespace FenroFen
                 // Only direct children of this control are translated; grid headers and cells go
                 // through GetGridContext separately.
                 result = cont.Text;
-                GlobalVariables.g_LangManager.GetControlContext(result, out result);
+                GlobalVariables.g_LangManager.GetControlContext(result, ref result);
                 cont.Text = result;
             }
         }
@@ -145,7 +145,7 @@ namespace FenroFen
             column.HeaderText = "轴号";
             //多语言的改变  
             strResult = column.HeaderText;
-            GlobalVariables.g_LangManager.GetGridContext(strResult, out strResult);
+            GlobalVariables.g_LangManager.GetGridContext(strResult, ref strResult);
             column.HeaderText = strResult;
 
             column.ReadOnly = true;
@@ -163,7 +163,7 @@ namespace FenroFen
             column.HeaderText = "锁存源选择";
             //多语言的改变  
             strResult = column.HeaderText;
-            GlobalVariables.g_LangManager.GetGridContext(strResult, out strResult);
+            GlobalVariables.g_LangManager.GetGridContext(strResult, ref strResult);
             column.HeaderText = strResult;
 
             column.ReadOnly = false;
@@ -177,7 +177,7 @@ namespace FenroFen
             column.HeaderText = "当前位置";
             //多语言的改变  
             strResult = column.HeaderText;
-            GlobalVariables.g_LangManager.GetGridContext(strResult, out strResult);
+            GlobalVariables.g_LangManager.GetGridContext(strResult, ref strResult);
             column.HeaderText = strResult;
 
             column.ReadOnly = true;
@@ -192,7 +192,7 @@ namespace FenroFen
             column.HeaderText = "查找到位置";
             //多语言的改变  
             strResult = column.HeaderText;
-            GlobalVariables.g_LangManager.GetGridContext(strResult, out strResult);
+            GlobalVariables.g_LangManager.GetGridContext(strResult, ref strResult);
             column.HeaderText = strResult;
 
             column.ReadOnly = true;
@@ -207,7 +207,7 @@ namespace FenroFen
             column.HeaderText = "已锁存位置";
             //多语言的改变  
             strResult = column.HeaderText;
-            GlobalVariables.g_LangManager.GetGridContext(strResult, out strResult);
+            GlobalVariables.g_LangManager.GetGridContext(strResult, ref strResult);
             column.HeaderText = strResult;
 
             column.ReadOnly = true;
@@ -237,16 +237,16 @@ namespace FenroFen
                 DataGridViewComboBoxCell cell1 = new DataGridViewComboBoxCell();
                 cell1.Value = "指令位置";
                 strResult = cell1.Value.ToString();
-                GlobalVariables.g_LangManager.GetGridContext(strResult, out strResult);
+                GlobalVariables.g_LangManager.GetGridContext(strResult, ref strResult);
                 cell1.Value = strResult;
                 // The cell value is one of its own items, which a combo box cell needs in order to
                 // display without a data error. Both go through the same language lookup, so they
                 // still match after translation.
                 strResult = "指令位置";
-                GlobalVariables.g_LangManager.GetGridContext(strResult, out strResult);
+                GlobalVariables.g_LangManager.GetGridContext(strResult, ref strResult);
                 cell1.Items.Add(strResult);
                 strResult = "反馈位置";
-                GlobalVariables.g_LangManager.GetGridContext(strResult, out strResult);
+                GlobalVariables.g_LangManager.GetGridContext(strResult, ref strResult);
                 cell1.Items.Add(strResult);
 
                 row.Cells.Add(cell1);
@@ -343,7 +343,7 @@ namespace FenroFen
 
                         column.HeaderText = "参数项";
                         result = column.HeaderText;
-                        GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                        GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                         column.HeaderText = result;
 
                         column.SortMode = DataGridViewColumnSortMode.NotSortable;
@@ -384,12 +384,12 @@ namespace FenroFen
                     //配置名称
                     string configName = item["配置名称"].ToString();
                     result = configName;
-                    GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                    GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                     configName = result;
                     //配置项
                     string confitParam = item["配置项"].ToString();
                     result = confitParam;
-                    GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                    GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                     confitParam = result;
                     //级别
                     string level = item["级别"].ToString();
@@ -425,12 +425,12 @@ namespace FenroFen
                             //配置名称
                             string configName1 = item1["配置名称"].ToString();
                             result = configName1;
-                            GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                            GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                             configName1 = result;
                             //配置项
                             string confitParam1 = item1["配置项"].ToString();
                             result = confitParam1;
-                            GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                            GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                             confitParam1 = result;
                             //级别
                             string level1 = item1["级别"].ToString();
@@ -468,12 +468,12 @@ namespace FenroFen
                                         //配置名称
                                         string configName2 = item2["配置名称"].ToString();
                                         result = configName2;
-                                        GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                                        GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                                         configName2 = result;
                                         //配置项
                                         string confitParam2 = item2["配置项"].ToString();
                                         result = confitParam2;
-                                        GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                                        GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                                         confitParam2 = result;
                                         //级别
                                         string level2 = item2["级别"].ToString();
@@ -482,7 +482,7 @@ namespace FenroFen
                                         // Values are shown translated; writeTable maps the edited
                                         // text back through GetGridStrName before storing it.
                                         result = confitParamValue2;
-                                        GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                                        GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                                         confitParamValue2 = result;
                                         //可编辑性
                                         string controlType2 = item2["控件类型"].ToString();
@@ -519,7 +519,7 @@ namespace FenroFen
                                                     for (int j = 0; j < len; j++)
                                                     {
                                                         result = options[j];
-                                                        GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                                                        GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                                                         options[j] = result;
                                                         cell3.Items.Add(options[j]);
                                                     }
@@ -583,19 +583,19 @@ namespace FenroFen
                                 //配置名称
                                 string configName1 = item1["配置名称"].ToString();
                                 result = configName1;
-                                GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                                GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                                 configName1 = result;
                                 //配置项
                                 string confitParam1 = item1["配置项"].ToString();
                                 result = confitParam1;
-                                GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                                GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                                 confitParam1 = result;
                                 //级别
                                 string level1 = item1["级别"].ToString();
                                 //配置值
                                 string confitParamValue1 = item1["配置值"].ToString();
                                 result = confitParamValue1;
-                                GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                                GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                                 confitParamValue1 = result;
                                 //可编辑性
                                 string controlType1 = item1["控件类型"].ToString();
@@ -629,7 +629,7 @@ namespace FenroFen
                                             for (int j = 0; j < len; j++)
                                             {
                                                 result = options[j];
-                                                GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                                                GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                                                 options[j] = result;
                                                 cell3.Items.Add(options[j]);
                                             }
@@ -697,8 +697,8 @@ namespace FenroFen
             {
                 string msg = "参数输入错误";
                 string caption = "提示";
-                GlobalVariables.g_LangManager.GetPromptContext(msg, out msg);
-                GlobalVariables.g_LangManager.GetPromptContext(caption, out caption);
+                GlobalVariables.g_LangManager.GetPromptContext(msg, ref msg);
+                GlobalVariables.g_LangManager.GetPromptContext(caption, ref caption);
 
                 MessageBox.Show(msg, caption);
             }
@@ -725,17 +725,17 @@ namespace FenroFen
                     //配置名称
                     string configName = item["配置名称"].ToString();
                     result = configName;
-                    GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                    GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                     configName = result;
                     //配置项
                     string confitParamName = item["配置项"].ToString();
                     result = confitParamName;
-                    GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                    GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                     confitParamName = result;
                     //配置值
                     string confitParamValue = item["配置值"].ToString();
                     result = confitParamValue;
-                    GlobalVariables.g_LangManager.GetGridContext(result, out result);
+                    GlobalVariables.g_LangManager.GetGridContext(result, ref result);
                     confitParamValue = result;
                     //内容
                     string content = item["内容"].ToString();
@@ -760,7 +760,7 @@ namespace FenroFen
                         // The displayed, translated text is mapped back before it is stored,
                         // because config_Click compares stored values with the untranslated option
                         // names.
-                        GlobalVariables.g_LangManager.GetGridStrName(result, out result);
+                        GlobalVariables.g_LangManager.GetGridStrName(result, ref result);
                         value = result;
                         item["配置值"] = value;
                     }
@@ -886,8 +886,8 @@ namespace FenroFen
                             {
                                 string msg = "参数输入错误";
                                 string caption = "提示";
-                                GlobalVariables.g_LangManager.GetPromptContext(msg, out msg);
-                                GlobalVariables.g_LangManager.GetPromptContext(caption, out caption);
+                                GlobalVariables.g_LangManager.GetPromptContext(msg, ref msg);
+                                GlobalVariables.g_LangManager.GetPromptContext(caption, ref caption);
                                 MessageBox.Show(confitParamName + msg, caption);
                                 return;
                             }
@@ -905,8 +905,8 @@ namespace FenroFen
                             {
                                 string msg = "参数输入错误";
                                 string caption = "提示";
-                                GlobalVariables.g_LangManager.GetPromptContext(msg, out msg);
-                                GlobalVariables.g_LangManager.GetPromptContext(caption, out caption);
+                                GlobalVariables.g_LangManager.GetPromptContext(msg, ref msg);
+                                GlobalVariables.g_LangManager.GetPromptContext(caption, ref caption);
                                 MessageBox.Show(confitParamName + msg, caption);
                                 return;
                             }
@@ -1276,8 +1276,8 @@ namespace FenroFen
                             {
                                 string msg = "参数输入错误";
                                 string caption = "提示";
-                                GlobalVariables.g_LangManager.GetPromptContext(msg, out msg);
-                                GlobalVariables.g_LangManager.GetPromptContext(caption, out caption);
+                                GlobalVariables.g_LangManager.GetPromptContext(msg, ref msg);
+                                GlobalVariables.g_LangManager.GetPromptContext(caption, ref caption);
                                 MessageBox.Show(confitParamName + msg, caption);
                                 return;
                             }
@@ -1293,8 +1293,8 @@ namespace FenroFen
                             {
                                 string msg = "参数输入错误";
                                 string caption = "提示";
-                                GlobalVariables.g_LangManager.GetPromptContext(msg, out msg);
-                                GlobalVariables.g_LangManager.GetPromptContext(caption, out caption);
+                                GlobalVariables.g_LangManager.GetPromptContext(msg, ref msg);
+                                GlobalVariables.g_LangManager.GetPromptContext(caption, ref caption);
                                 MessageBox.Show(confitParamName + msg, caption);
                                 return;
                             }
@@ -1400,8 +1400,8 @@ namespace FenroFen
                 {
                     string result = "参数输入错误";
                     string caption = "提示";
-                    GlobalVariables.g_LangManager.GetPromptContext(result, out result);
-                    GlobalVariables.g_LangManager.GetPromptContext(caption, out caption);
+                    GlobalVariables.g_LangManager.GetPromptContext(result, ref result);
+                    GlobalVariables.g_LangManager.GetPromptContext(caption, ref caption);
 
                     MessageBox.Show(result, caption);
                     return;
@@ -1477,12 +1477,12 @@ namespace FenroFen
                         m_searchIndex[i].Text = "0";
                         searchIndex[i] = 0;
                     }
-                    // Indices at or beyond the stored count are pulled back to the count and
-                    // written back to the box; for example, a count of 3 and an index of 5 give 3.
+                    // Indices at or beyond the stored count are pulled back to the last one and
+                    // written back to the box; for example, a count of 3 and an index of 5 give 2.
                     // With a count of zero or less, no upper limit is applied.
                     if (searchVal >= latched && latched > 0)
                     {
-                        searchVal = latched;
+                        searchVal = latched - 1;
                         m_searchIndex[i].Text = searchVal.ToString();
                         searchIndex[i] = searchVal;
                     }

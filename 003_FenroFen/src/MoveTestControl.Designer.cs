@@ -110,6 +110,7 @@ namespace FenroFen
             this.singleTab.Size = new System.Drawing.Size(982, 600);
             this.singleTab.TabIndex = 0;
             this.singleTab.Text = "单轴运动";
+            this.singleTab.Click += new System.EventHandler(this.singleTab_Click);
             // 
             // helpBtn
             // 

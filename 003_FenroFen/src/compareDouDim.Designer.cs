@@ -193,6 +193,7 @@ namespace FenroFen
             this.axisXcombo.Name = "axisXcombo";
             this.axisXcombo.Size = new System.Drawing.Size(71, 20);
             this.axisXcombo.TabIndex = 0;
+            this.axisXcombo.SelectedIndexChanged += new System.EventHandler(this.axisXcombo_SelectedIndexChanged);
             // 
             // groupBox2
             // 

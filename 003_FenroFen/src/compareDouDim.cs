@@ -1055,7 +1055,7 @@ namespace FenroFen
                                 || m_cardType == "DMC5600" || m_cardType == "DMC5400" || m_cardType == "DMC5800" || m_cardType == "DMC5C00"
                                 || m_cardType == "DMC3410" || m_cardType == "DMC5410" || m_cardType == "DMC5801" || m_cardType == "DMC5401" || m_cardType == "DMC5401")
                             {
-                                iMain = CardFunction.m_LTDMC.set_vector_profile_multicoor(cardNo, mode, 0, 0, speed, moveAccTime, 1000, 0);
+                                iMain = CardFunction.m_LTDMC.set_vector_profile_multicoor(cardNo, mode, 0, 0, speed, moveAccTime, moveAccTime, 0);
                                 iMain = CardFunction.m_LTDMC.arc_move_multicoor(cardNo, mode, axisList, pos, mid_pos, 1, crd);
 
                                 while (CardFunction.m_LTDMC.check_done_multicoor(cardNo, mode) == 0)

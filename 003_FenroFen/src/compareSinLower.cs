@@ -1589,7 +1589,7 @@ namespace FenroFen
                 {
                     if (isCommand == true)
                     {
-                        CardFunction.m_5480.set_encoder(cardNo, (ushort)index, 0);
+                        CardFunction.m_LTDMC.set_encoder(cardNo, (ushort)index, 0);
                     }
                     else
                     {
@@ -1901,8 +1901,8 @@ namespace FenroFen
             // described at set_s_profile.
             double speed = 1e3, acc = 1e3, dec = 1e3, sPara = 0;
             ushort dir = 1;
-            if (posRadio1.Checked != true)
-                dir = 1;
+            if (posRadio1.Checked == true)
+                dir = 0;
             if (m_table.Rows.Count > 0)
             {
                 foreach (DataRow dr in m_table.Rows)

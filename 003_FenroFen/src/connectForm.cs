@@ -1,6 +1,6 @@
 namespace FenroFen
 {
-    using CollapseDataGridView;
+    using MyDataGridView;
     using System;
     using System.ComponentModel;
     using System.Drawing;

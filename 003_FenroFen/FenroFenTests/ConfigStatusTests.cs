@@ -1,0 +1,304 @@
+using System;
+using System.Data;
+using System.Diagnostics;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using FenroFen;
+using Xunit;
+
+// 参数配置 (configurationForm/configControl) and 运动状态 (statusForm: statusControl, CANIOModule)
+// jobs, reached from the main window as a user does.
+public class ConfigStatusTests
+{
+    static TabControl Tabs(mainForm form) => (TabControl)form.Controls["mainTabControl"];
+
+    static void Press(mainForm form, int tab, string button)
+    {
+        Tabs(form).SelectedIndex = tab;
+        var toolbar = (connectControl)Tabs(form).TabPages[tab].Controls[0];
+        ((Button)toolbar.Controls[button]).PerformClick();
+    }
+
+    // While the action runs, the first visible modal dialog of type T gets handle(dialog).
+    static void WithDialog<T>(Action<T> handle, Action action) where T : Form
+    {
+        var timer = new Timer { Interval = 50 };
+        timer.Tick += (s, e) =>
+        {
+            var dlg = Application.OpenForms.OfType<T>().FirstOrDefault(f => f.Visible);
+            if (dlg == null) return;
+            timer.Stop();
+            handle(dlg);
+        };
+        timer.Start();
+        action();
+        timer.Dispose();
+    }
+
+    // 连接设备 on the tab, picking the card in connectForm.
+    static void Connect(mainForm form, int tab, string card)
+    {
+        WithDialog<connectForm>(dlg =>
+        {
+            var list = (ListView)dlg.Controls["deviceListView"];
+            foreach (ListViewItem item in list.Items) item.Selected = item.SubItems[1].Text == card;
+            typeof(Control).GetMethod("OnMouseClick", BindingFlags.Instance | BindingFlags.NonPublic)
+                .Invoke(list, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0) });
+            ((Button)dlg.Controls["confirmButton"]).PerformClick();
+            if (dlg.Visible) dlg.Close();
+        }, () => Press(form, tab, "connectButton"));
+        Assert.Equal(card + "   ", Tabs(form).TabPages[tab].Text);
+    }
+
+    static mainForm Start()
+    {
+        GlobalVariables.g_LangManager.LoadIniFile("中文");
+        var main = new mainForm();
+        main.Show();
+        return main;
+    }
+
+    static void Close(mainForm main)
+    {
+        configurationForm.m_bWritePARAM = false;
+        foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f != main).ToList()) f.Close();
+        main.Dispose();
+        Pump(50);
+    }
+
+    static T Find<T>(Control parent, string name = null) where T : Control
+    {
+        foreach (Control c in parent.Controls)
+        {
+            if (c is T && (name == null || c.Name == name)) return (T)c;
+            T found = Find<T>(c, name);
+            if (found != null) return found;
+        }
+        return null;
+    }
+
+    static void Pump(int ms)
+    {
+        var watch = Stopwatch.StartNew();
+        while (watch.ElapsedMilliseconds < ms) { Application.DoEvents(); System.Threading.Thread.Sleep(5); }
+    }
+
+    static void WaitFor(Func<bool> done, int ms = 5000)
+    {
+        var watch = Stopwatch.StartNew();
+        while (!done())
+        {
+            Assert.True(watch.ElapsedMilliseconds < ms, "timed out");
+            Application.DoEvents();
+            System.Threading.Thread.Sleep(5);
+        }
+    }
+
+    // A tab connected to the card with 参数配置 open on it.
+    sealed class Config : IDisposable
+    {
+        public mainForm Main;
+        public configurationForm Form;
+        public configControl Page;
+
+        public Config(string card, int tab = 0, mainForm main = null)
+        {
+            Main = main ?? Start();
+            if (main == null) Connect(Main, tab, card);
+            Assert.False(GlobalVariables.m_bConfig);
+            Press(Main, tab, "configurationButton");
+            Form = Application.OpenForms.OfType<configurationForm>().Single();
+            Pump(100);
+            Page = Find<configControl>(Form);
+        }
+
+        DataGridView Grid => Find<DataGridView>(Page, "axisConfigLeft");
+
+        public void Menu(string item) =>
+            ((ToolStripMenuItem)((MenuStrip)Page.Controls["fileMenuStrip"]).Items[0]).DropDownItems[item].PerformClick();
+
+        // The item row (a group header may carry the same text above it).
+        DataGridViewRow Row(string title) =>
+            Grid.Rows.Cast<DataGridViewRow>().Last(r => (r.Cells[0].Value ?? "").ToString() == title);
+
+        // Column 1 is axis 0.
+        public string Cell(string title, int column) => Row(title).Cells[column].Value.ToString();
+
+        public void SetCell(string title, int column, string value) => Row(title).Cells[column].Value = value;
+
+        // A click into the grid makes the cell the current one.
+        public void Select(string title, int column) => Grid.CurrentCell = Row(title).Cells[column];
+
+        public void Dispose() => Close(Main);
+    }
+
+    static int PositiveSoftLimit(ushort axis)
+    {
+        ushort enable = 0, source = 0, action = 0;
+        int negative = 0, positive = 0;
+        CardFunction.m_LTDMC.get_softlimit(0, axis, ref enable, ref source, ref action, ref negative, ref positive);
+        return positive;
+    }
+
+    [Fact]
+    public void ConfigurationIsWrittenToTheCardAndReadBack()
+    {
+        using (var s = new Config("DMC5800-0"))
+        {
+            s.Menu("readCardToolStripMenuItem");
+            int limit = PositiveSoftLimit(0) + 1234;
+            s.SetCell("脉冲类型", 1, "类型3(脉冲+方向)");
+            s.SetCell("正向限位脉冲", 1, limit.ToString());
+            s.SetCell("反向间隙设置", 1, "7");
+            Assert.True(configurationForm.m_bWritePARAM);
+
+            s.Menu("writeCardToolStripMenuItem");
+            Assert.False(configurationForm.m_bWritePARAM);
+            ushort mode = 0;
+            CardFunction.m_LTDMC.get_pulse_outmode(0, 0, ref mode);
+            Assert.Equal(3, mode);
+            Assert.Equal(limit, PositiveSoftLimit(0));
+
+            s.SetCell("正向限位脉冲", 1, "0");       // only in the table, not on the card
+            s.Select("正向限位脉冲", 2);
+            s.Menu("readCardToolStripMenuItem");
+            Assert.Equal("类型3(脉冲+方向)", s.Cell("脉冲类型", 1));
+            Assert.Equal(limit.ToString(), s.Cell("正向限位脉冲", 1));
+            Assert.Equal("7", s.Cell("反向间隙设置", 1));
+        }
+    }
+
+    [Fact]
+    public void ConfigurationSavedToFileIsReloadedAndSurvivesARestart()
+    {
+        string old, saved;
+        using (var s = new Config("DMC5800-0", 1))
+        {
+            DataTable firstTab = mainForm.m_tableList[0];
+            old = s.Cell("反向限位脉冲", 2);
+            saved = (int.Parse(old) + 111).ToString();
+            s.SetCell("反向限位脉冲", 2, saved);
+            s.Menu("writeFileToolStripMenuItem");
+            Assert.False(configurationForm.m_bWritePARAM);
+
+            s.SetCell("反向限位脉冲", 2, old);      // not saved
+            s.Select("反向限位脉冲", 1);
+            s.Menu("readFileToolStripMenuItem");
+            Assert.Equal(saved, s.Cell("反向限位脉冲", 2));
+            // the reload replaces this tab's table only
+            Assert.Equal(3, mainForm.m_tableList.Count);
+            Assert.Same(firstTab, mainForm.m_tableList[0]);
+        }
+        using (var s = new Config("DMC5800-0", 1))      // restart: the window opens with the card's values
+        {
+            s.Menu("readFileToolStripMenuItem");
+            Assert.Equal(saved, s.Cell("反向限位脉冲", 2));
+            s.SetCell("反向限位脉冲", 2, old);
+            s.Menu("writeFileToolStripMenuItem");
+        }
+    }
+
+    [Fact]
+    public void ClosingWithChangesOffersParamSaveFormAndWritesTheCard()
+    {
+        using (var s = new Config("DMC5800-0"))
+        {
+            int limit = PositiveSoftLimit(1) + 4321;
+            s.SetCell("正向限位脉冲", 2, limit.ToString());
+            WithDialog<paramSaveForm>(dlg => ((Button)dlg.Controls["cardSave"]).PerformClick(), () => s.Form.Close());
+            Assert.Equal(limit, PositiveSoftLimit(1));
+            Assert.False(configurationForm.m_bWritePARAM);
+            Assert.False(GlobalVariables.m_bConfig);
+
+            // the window opens again
+            var again = new Config(null, 0, s.Main);
+            Assert.NotSame(s.Form, again.Form);
+        }
+    }
+
+    [Fact]
+    public void DontSaveDropsTheChanges()
+    {
+        using (var s = new Config("DMC5800-0"))
+        {
+            string old = s.Cell("反向限位脉冲", 1);
+            s.SetCell("反向限位脉冲", 1, (int.Parse(old) + 5).ToString());
+            WithDialog<paramSaveForm>(dlg => ((Button)dlg.Controls["cancel"]).PerformClick(), () => s.Form.Close());
+            Assert.False(configurationForm.m_bWritePARAM);
+
+            var again = new Config(null, 0, s.Main);
+            Assert.Equal(old, again.Cell("反向限位脉冲", 1));
+        }
+    }
+
+    [Fact]
+    public void StatusFollowsAMoveStartedFromTheMotionTest()
+    {
+        var main = Start();
+        try
+        {
+            Connect(main, 0, "DMC5800-0");
+            Press(main, 0, "statusButton");
+            var grid = Find<DataGridView>(Application.OpenForms.OfType<statusForm>().Single(), "statusData");
+            Func<int, string> axis0 = row => grid.Rows[row].Cells[1].Value.ToString();
+
+            Press(main, 0, "moveTest");
+            var test = Find<moveTestControl>(Application.OpenForms.OfType<moveTestForm>().Single());
+            Pump(100);
+            Func<string, object> field = name =>
+                typeof(moveTestControl).GetField(name, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(test);
+            ((Button)field("clearBtn")).PerformClick();   // 计数器清零
+            WaitFor(() => axis0(0) == "0" && axis0(1) == "0" && axis0(3) == "停止" && axis0(8) == "有效");
+
+            Action<string, string, object> set = (gridName, title, value) =>
+                ((DataGridView)field(gridName)).Rows.Cast<DataGridViewRow>()
+                    .First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[1].Value = value;
+            set("singleDataGridLeft", "运动轴选择", true);
+            set("singleDataGridLeft", "终点位置", "4000");
+            set("singleDataGridLeft", "最大速度(p/s)", "8000");
+            set("singleDataGridLeft", "运动方向", "正向");
+            set("singleDataGridRight", "运动方式选择", "单轴定长运动");
+            set("singleDataGridRight", "位置坐标类型", "相对坐标");
+            ((Button)field("testBtn")).PerformClick();
+
+            WaitFor(() => axis0(3) == "运动" && int.Parse(axis0(0)) > 0);
+            Assert.Equal("8000", axis0(2));
+            Assert.Equal("无效", axis0(8));             // off the origin
+            WaitFor(() => axis0(3) == "停止");
+            Assert.Equal("4000", axis0(0));
+            Assert.Equal("4000", axis0(1));
+            Assert.Equal("0", axis0(2));
+        }
+        finally { Close(main); }
+    }
+
+    [Fact]
+    public void CanOutputIsWrittenAndReadBack()
+    {
+        var main = Start();
+        try
+        {
+            Connect(main, 0, "DMC5800-0");
+            Press(main, 0, "statusButton");
+            var form = Application.OpenForms.OfType<statusForm>().Single();
+            Pump(100);
+            var can = Find<CANIOModule>(form);
+            ((TabControl)form.Controls["mainTabControl"]).SelectedIndex = 1;   // CANIO测试
+            Find<Button>(can, "connectBtn").PerformClick();
+            Assert.Equal("已连接", Find<Label>(can, "stateLabel").Text);
+
+            var out3 = Find<CheckBox>(can, "out3");
+            MethodInfo click = typeof(CheckBox).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic);
+            click.Invoke(out3, new object[] { EventArgs.Empty });
+            Assert.Equal(1, CardFunction.m_LTDMC.read_can_outbit(0, 1, 3));
+            Assert.Equal(0, CardFunction.m_LTDMC.read_can_outbit(0, 1, 2));
+            Pump(300);                                   // refreshed from the card
+            Assert.True(out3.Checked);
+
+            click.Invoke(out3, new object[] { EventArgs.Empty });
+            Assert.Equal(0, CardFunction.m_LTDMC.read_can_outbit(0, 1, 3));
+        }
+        finally { Close(main); }
+    }
+}

@@ -1,0 +1,145 @@
+using System;
+using System.Data;
+using System.Drawing;
+using System.Reflection;
+using System.Windows.Forms;
+using FenroFen;
+using Xunit;
+
+public class MainFormTests
+{
+    // Starts the main window the way Program.Main does.
+    static mainForm Start()
+    {
+        GlobalVariables.g_LangManager.LoadIniFile("中文");
+        var form = new mainForm();
+        form.Show();
+        return form;
+    }
+
+    static TabControl Tabs(mainForm form) => (TabControl)form.Controls["mainTabControl"];
+
+    static void Click(mainForm form, int tab, string button)
+    {
+        Tabs(form).SelectedIndex = tab;
+        var toolbar = (connectControl)Tabs(form).TabPages[tab].Controls[0];
+        ((Button)toolbar.Controls[button]).PerformClick();
+    }
+
+    // Clicks 连接设备 on the tab; while connectForm is open, reads its list (name -> status icon
+    // colour), clicks the row named card and confirms.
+    static string[] Connect(mainForm form, int tab, string card)
+    {
+        string[] rows = null;
+        var timer = new Timer { Interval = 50 };
+        timer.Tick += (s, e) =>
+        {
+            foreach (Form f in Application.OpenForms)
+            {
+                var dlg = f as connectForm;
+                if (dlg == null || !dlg.Visible) continue;
+                timer.Stop();
+                var list = (ListView)dlg.Controls["deviceListView"];
+                rows = new string[list.Items.Count];
+                foreach (ListViewItem item in list.Items)
+                {
+                    var icon = (Bitmap)list.SmallImageList.Images[item.ImageIndex];
+                    rows[item.Index] = item.SubItems[1].Text + " " + Status(icon.GetPixel(8, 8));
+                    item.Selected = item.SubItems[1].Text == card;
+                }
+                typeof(Control).GetMethod("OnMouseClick", BindingFlags.Instance | BindingFlags.NonPublic)
+                    .Invoke(list, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0) });
+                ((Button)dlg.Controls["confirmButton"]).PerformClick();
+                if (dlg.Visible) dlg.Close();
+                return;
+            }
+        };
+        timer.Start();
+        Click(form, tab, "connectButton");
+        timer.Dispose();
+        return rows;
+    }
+
+    // The placeholder icons differ by colour: connected green, disconnect red, add (free) blue.
+    static string Status(Color c) => c.G > 150 ? "connected" : c.R > 150 ? "disconnect" : "free";
+
+    static string Model(DataTable table)
+    {
+        foreach (DataRow row in table.Rows)
+            if (row["配置类型"].ToString() == "0")
+                return row["配置名称"].ToString();
+        return null;
+    }
+
+    [Fact]
+    public void StartOpensTabsAllDisconnected()
+    {
+        using (var form = Start())
+        {
+            Assert.Equal(3, Tabs(form).TabCount);
+            foreach (TabPage page in Tabs(form).TabPages)
+                Assert.Equal("Disconnect   ", page.Text);
+            Assert.Equal(3, GlobalVariables.m_connectionList.Count);
+            Assert.All(GlobalVariables.m_connectionList, c => Assert.Equal(0, c.m_connectStatus));
+            Assert.Equal(3, mainForm.m_tableList.Count);
+        }
+    }
+
+    [Fact]
+    public void ConnectNamesTabAndLoadsItsModelTable()
+    {
+        using (var form = Start())
+        {
+            string[] first = Connect(form, 0, "DMC5800-0");
+            Assert.Equal(new[] { "DMC5480-0 free", "DMC2410C-0 free", "DMC5800-0 free" }, first);
+            Assert.Equal("DMC5800-0   ", Tabs(form).TabPages[0].Text);
+            Assert.Equal("DMC5800", Model(mainForm.m_tableList[0]));
+
+            string[] second = Connect(form, 1, "DMC2410C-0");
+            Assert.Contains("DMC5800-0 connected", second);
+            Assert.Equal("DMC2410C-0   ", Tabs(form).TabPages[1].Text);
+            Assert.Equal("DMC2410C", Model(mainForm.m_tableList[1]));
+            Assert.Equal("DMC5800", Model(mainForm.m_tableList[0]));
+            Assert.Equal(3, mainForm.m_tableList.Count);
+        }
+    }
+
+    [Fact]
+    public void DisconnectAndReconnectSetTheTabsConnectionState()
+    {
+        using (var form = Start())
+        {
+            Connect(form, 1, "DMC5480-0");
+
+            Click(form, 1, "disconnectButton");
+            Assert.Equal(0, GlobalVariables.m_connectionList[1].m_connectStatus);
+            Assert.Equal("DMC5480-0   ", Tabs(form).TabPages[1].Text);
+            Assert.Contains("DMC5480-0 disconnect", Connect(form, 0, ""));
+
+            Click(form, 1, "reconnectButton");
+            Assert.Equal(1, GlobalVariables.m_connectionList[1].m_connectStatus);
+            Assert.Equal("DMC5480-0   ", Tabs(form).TabPages[1].Text);
+        }
+    }
+
+    [Fact]
+    public void SavedTableIsReadBackByLoadTable()
+    {
+        mainForm.m_tableList.Clear();
+        mainForm.m_curindex = 0;
+        mainForm.loadTable("DMC5800-0");
+        DataTable table = mainForm.m_tableList[0];
+        DataRow row = table.Select("配置类型 = '1' AND 级别 = '2'")[0];
+        string item = row["配置项"].ToString(), axis = row["轴数"].ToString(), old = row["配置值"].ToString();
+        row["配置值"] = old + "7";
+        GlobalVariables.saveTable("DMC5800", table);
+
+        mainForm.m_tableList.Clear();
+        mainForm.loadTable("DMC5800-0");
+        DataRow back = mainForm.m_tableList[0].Select("配置类型 = '1' AND 级别 = '2' AND 配置项 = '" + item + "' AND 轴数 = '" + axis + "'")[0];
+        Assert.Equal(old + "7", back["配置值"].ToString());
+
+        back["配置值"] = old;
+        GlobalVariables.saveTable("DMC5800", mainForm.m_tableList[0]);
+    }
+}

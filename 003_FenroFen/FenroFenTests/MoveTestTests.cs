@@ -1,0 +1,397 @@
+using System;
+using System.Data;
+using System.Diagnostics;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using FenroFen;
+using Xunit;
+
+// 运动测试 (moveTestControl) jobs: a tab connected to a simulated card → 运动测试, then the page's
+// own grids and buttons.
+public class MoveTestTests
+{
+    // ---- the way a user gets there: main window, 连接设备, 运动测试 ----
+
+    static TabControl Tabs(mainForm form) => (TabControl)form.Controls["mainTabControl"];
+
+    static connectControl Toolbar(mainForm form, int tab) => (connectControl)Tabs(form).TabPages[tab].Controls[0];
+
+    // Clicks 连接设备 on the tab and, while connectForm is open, picks the card and confirms.
+    static void Connect(mainForm form, int tab, string card)
+    {
+        Tabs(form).SelectedIndex = tab;
+        var timer = new Timer { Interval = 50 };
+        timer.Tick += (s, e) =>
+        {
+            var dlg = Application.OpenForms.OfType<connectForm>().FirstOrDefault(f => f.Visible);
+            if (dlg == null) return;
+            timer.Stop();
+            var list = (ListView)dlg.Controls["deviceListView"];
+            foreach (ListViewItem item in list.Items) item.Selected = item.SubItems[1].Text == card;
+            typeof(Control).GetMethod("OnMouseClick", BindingFlags.Instance | BindingFlags.NonPublic)
+                .Invoke(list, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0) });
+            ((Button)dlg.Controls["confirmButton"]).PerformClick();
+            if (dlg.Visible) dlg.Close();
+        };
+        timer.Start();
+        ((Button)Toolbar(form, tab).Controls["connectButton"]).PerformClick();
+        timer.Dispose();
+    }
+
+    // Starts the program's main window, connects the card on a tab and clicks 运动测试 there.
+    sealed class Session : IDisposable
+    {
+        public mainForm Main;
+        public moveTestForm Form;
+        public moveTestControl Page;
+
+        public Session(string card, int tab = 0)
+        {
+            GlobalVariables.g_LangManager.LoadIniFile("中文");
+            Main = new mainForm();
+            Main.Show();
+            Connect(Main, tab, card);
+            Assert.Equal(card + "   ", Tabs(Main).TabPages[tab].Text);
+            ((Button)Toolbar(Main, tab).Controls["moveTest"]).PerformClick();
+            Form = Application.OpenForms.OfType<moveTestForm>().Single();
+            Pump(100);
+            Page = Find<moveTestControl>(Form);
+            Click("clearBtn");   // 计数器清零: every job starts from position 0
+            Pump(50);
+        }
+
+        public T Get<T>(string field) =>
+            (T)typeof(moveTestControl).GetField(field, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(Page);
+
+        public void Click(string button) => Get<Button>(button).PerformClick();
+
+        // Ticks a check box as a mouse click does (toggle, then its Click handler).
+        public void Tick(string box) =>
+            typeof(CheckBox).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic)
+                .Invoke(Get<CheckBox>(box), new object[] { EventArgs.Empty });
+
+        // Types a value into the grid row whose first cell shows title (column = axis number).
+        public void Set(string grid, string title, int column, object value)
+        {
+            var dgv = Get<DataGridView>(grid);
+            var row = dgv.Rows.Cast<DataGridViewRow>().First(r => (r.Cells[0].Value ?? "").ToString() == title);
+            row.Cells[column].Value = value;
+        }
+
+        // Status grid cell: row 0 position, 1 speed, 2 state; column = axis + 1.
+        public string Status(int row, int axis, string grid = "singleStatusData") =>
+            Get<DataGridView>(grid).Rows[row].Cells[axis + 1].Value.ToString();
+
+        public long Pos(int axis, string grid = "singleStatusData") => long.Parse(Status(0, axis, grid));
+
+        public bool Stopped(int axis, string grid = "singleStatusData") => Status(2, axis, grid) == "停止";
+
+        public void Dispose()
+        {
+            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f != Main).ToList()) f.Close();
+            Main.Dispose();
+            Pump(50);
+        }
+    }
+
+    static T Find<T>(Control parent) where T : Control
+    {
+        foreach (Control c in parent.Controls)
+        {
+            if (c is T) return (T)c;
+            T found = Find<T>(c);
+            if (found != null) return found;
+        }
+        return null;
+    }
+
+    static void Pump(int ms)
+    {
+        var watch = Stopwatch.StartNew();
+        while (watch.ElapsedMilliseconds < ms) { Application.DoEvents(); System.Threading.Thread.Sleep(5); }
+    }
+
+    static void WaitFor(Func<bool> done, int ms = 5000)
+    {
+        var watch = Stopwatch.StartNew();
+        while (!done())
+        {
+            Assert.True(watch.ElapsedMilliseconds < ms, "timed out");
+            Application.DoEvents();
+            System.Threading.Thread.Sleep(5);
+        }
+    }
+
+    // 单轴运动 settings on axis 0 only.
+    static void SingleAxis0(Session s, string mode, string endPos, string maxSpeed)
+    {
+        s.Set("singleDataGridLeft", "运动轴选择", 1, true);
+        s.Set("singleDataGridLeft", "运动轴选择", 2, false);
+        s.Set("singleDataGridLeft", "终点位置", 1, endPos);
+        s.Set("singleDataGridLeft", "最大速度(p/s)", 1, maxSpeed);
+        s.Set("singleDataGridLeft", "运动方向", 1, "正向");
+        s.Set("singleDataGridRight", "运动方式选择", 1, mode);
+        s.Set("singleDataGridRight", "位置坐标类型", 1, "相对坐标");
+    }
+
+    // ---- job 1: 单轴运动 ----
+
+    [Fact]
+    public void FixedLengthMoveClimbsTo5000AndStops()
+    {
+        using (var s = new Session("DMC5800-0"))
+        {
+            Assert.Equal(0, s.Pos(0));
+            SingleAxis0(s, "单轴定长运动", "5000", "10000");
+            s.Click("testBtn");
+
+            bool climbing = false;
+            WaitFor(() =>
+            {
+                long p = s.Pos(0);
+                climbing |= p > 0 && p < 5000 && s.Status(2, 0).StartsWith("运动中");
+                return p == 5000 && s.Stopped(0);
+            });
+            Assert.True(climbing);
+            Assert.Equal(0, s.Pos(1));
+        }
+    }
+
+    [Fact]
+    public void SpeedMoveRunsUntilStopThenHomeReturnsToZero()
+    {
+        using (var s = new Session("DMC5800-0"))
+        {
+            SingleAxis0(s, "单轴速度运动", "5000", "20000");
+            s.Click("testBtn");
+            WaitFor(() => s.Pos(0) > 6000);          // past the 终点位置: a speed move has no end
+            Assert.False(s.Stopped(0));
+
+            s.Click("stopBtn");                       // 单轴停止
+            WaitFor(() => s.Stopped(0));
+            long stoppedAt = s.Pos(0);
+            Pump(200);
+            Assert.Equal(stoppedAt, s.Pos(0));
+
+            s.Set("singleDataGridRight", "运动方式选择", 1, "回原点");
+            s.Click("testBtn");
+            WaitFor(() => s.Pos(0) == 0 && s.Stopped(0));
+        }
+    }
+
+    [Fact]
+    public void OnlineSpeedAndPositionChangeActOnTheRunningMoveAndEmergencyStopHalts()
+    {
+        using (var s = new Session("DMC5800-0"))
+        {
+            SingleAxis0(s, "单轴定长运动", "50000", "2000");
+            s.Click("testBtn");
+            WaitFor(() => s.Pos(0) > 200);
+
+            s.Set("singleDataGridLeft", "最大速度(p/s)", 1, "8000");
+            s.Click("setSpeedBtn");                   // 在线变速
+            WaitFor(() => s.Status(1, 0) == "8000");
+
+            s.Set("singleDataGridLeft", "终点位置", 1, "3000");
+            s.Click("setPosBtn");                     // 在线变位
+            WaitFor(() => s.Pos(0) == 3000 && s.Stopped(0));
+
+            s.Click("testBtn");                       // 3000 further, relative
+            WaitFor(() => s.Pos(0) > 3200);
+            s.Click("emgStop");                       // 紧急停止
+            WaitFor(() => s.Stopped(0), 500);
+            long at = s.Pos(0);
+            Assert.InRange(at, 3200, 5999);
+            Pump(200);
+            Assert.Equal(at, s.Pos(0));
+        }
+    }
+
+    [Fact]
+    public void SaveCurrentSettingsPersistsThemInTheDatabase()
+    {
+        using (var s = new Session("DMC5800-0"))
+        {
+            DataTable table = mainForm.m_tableList[mainForm.m_curindex];
+            Func<DataTable, DataRow> endPos = t => t.Select("配置类型 = '5' AND 配置项 = '终点位置' AND 轴数 = '1'")[0];
+            string old = endPos(table)["配置值"].ToString();
+
+            s.Set("singleDataGridLeft", "终点位置", 1, "4321");
+            s.Click("saveBtn2");                      // 保存当前配置
+
+            mainForm.loadTable("DMC5800-0");          // read back from the database
+            DataTable saved = mainForm.m_tableList[mainForm.m_curindex];
+            mainForm.m_tableList.RemoveAt(mainForm.m_curindex);
+            Assert.Equal("4321", endPos(saved)["配置值"].ToString());
+
+            s.Set("singleDataGridLeft", "终点位置", 1, old);
+            s.Click("saveBtn2");
+        }
+    }
+
+    // ---- job 2: 多轴运动 ----
+
+    static void MultiAxes(Session s, bool axis0, bool axis1, string mode)
+    {
+        s.Get<TabControl>("testControl").SelectedIndex = 1;
+        s.Set("multiDataGridLeft", "运动轴选择", 1, axis0);
+        s.Set("multiDataGridLeft", "运动轴选择", 2, axis1);
+        s.Set("multiDataGridRight", "运动方式选择", 1, mode);
+        s.Set("multiDataGridRight", "位置坐标类型", 1, "绝对坐标");
+    }
+
+    [Fact]
+    public void LineAndCentreArcEndOnTheirEndPoints()
+    {
+        using (var s = new Session("DMC5800-0"))
+        {
+            MultiAxes(s, true, true, "直线插补运动");
+            s.Set("multiDataGridLeft", "插补终点", 1, "3000");
+            s.Set("multiDataGridLeft", "插补终点", 2, "4000");
+            s.Click("multiBtn");
+            WaitFor(() => s.Pos(0, "MultiStatusData") == 3000 && s.Pos(1, "MultiStatusData") == 4000
+                          && s.Stopped(0, "MultiStatusData") && s.Stopped(1, "MultiStatusData"));
+
+            // half circle around (3000, 2000) from (3000, 4000) to (3000, 0)
+            s.Set("multiDataGridRight", "运动方式选择", 1, "圆心终点式圆弧/螺旋线");
+            s.Set("multiDataGridLeft", "插补终点", 2, "0");
+            s.Set("multiDataGridLeft", "圆心位置", 1, "3000");
+            s.Set("multiDataGridLeft", "圆心位置", 2, "2000");
+            s.Click("multiBtn");
+            long widest = 0;
+            WaitFor(() =>
+            {
+                widest = Math.Max(widest, Math.Abs(s.Pos(0, "MultiStatusData") - 3000));
+                return s.Pos(0, "MultiStatusData") == 3000 && s.Pos(1, "MultiStatusData") == 0 && s.Stopped(1, "MultiStatusData");
+            });
+            Assert.InRange(widest, 1500, 2000);        // it went round, not straight down
+        }
+    }
+
+    [Fact]
+    public void LineWithOneAxisIsAnsweredWithTheAxisCountMessage()
+    {
+        using (var s = new Session("DMC5800-0"))
+        {
+            MultiAxes(s, true, false, "直线插补运动");
+            s.Set("multiDataGridLeft", "插补终点", 1, "3000");
+            string title = null;
+            var timer = new Timer { Interval = 50 };
+            timer.Tick += (o, e) =>
+            {
+                var box = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.Visible && f.Text == "提示");
+                if (box == null) return;
+                timer.Stop();
+                title = box.Text + ":" + MessageText(box);
+                box.Close();
+            };
+            timer.Start();
+            s.Click("multiBtn");
+            timer.Dispose();
+            Assert.Equal("提示:该模式至少要选择两个运动轴", title);
+            Pump(200);
+            Assert.Equal(0, s.Pos(0, "MultiStatusData"));
+        }
+    }
+
+    // The text of a MessageBox window (a label on .NET, a field of Mono's message box form).
+    static string MessageText(Form box)
+    {
+        var field = box.GetType().GetField("msgbox_text", BindingFlags.Instance | BindingFlags.NonPublic);
+        if (field != null) return (string)field.GetValue(box);
+        return Find<Label>(box)?.Text;
+    }
+
+    // ---- job 3: scopes ----
+
+    [Fact]
+    public void TickedCurvesOpenTheirScopesOnStartAndWaveformButtonOpensScope()
+    {
+        using (var s = new Session("DMC5800-0"))
+        {
+            SingleAxis0(s, "单轴定长运动", "5000", "10000");
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "1 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            foreach (string box in new[] { "STcheckBox1", "PTcheckBox1", "ATcheckBox1", "XYcheckBox1" }) s.Tick(box);
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "2 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            s.Click("testBtn");
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "3 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.Single(Application.OpenForms.OfType<scopeST>());
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "4 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.Single(Application.OpenForms.OfType<scopePT>());
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "5 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.Single(Application.OpenForms.OfType<scopeAT>());
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "6 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.Single(Application.OpenForms.OfType<scopeXY>());
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "7 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Pump(100);
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "8 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            // the four windows repaint every 10 ms; closed again so the rest of the test runs quickly
+            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Name.StartsWith("scope")).ToList()) f.Close();
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "9 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            WaitFor(() => s.Pos(0) == 5000 && s.Stopped(0));
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "10 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Pump(100);
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "11 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+
+            // what they plot: the sampled run of axis 0 (samples interleaved over the axes)
+            var axis0 = moveTestControl.m_posData.Where((p, i) => i % s.Page.m_totalAxisNum == 0).ToList();
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "12 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.Contains(axis0, p => p > 0 && p < 5000);
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "13 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.Equal(5000, moveTestControl.m_rangePos[1]);
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "14 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.Equal(10000, moveTestControl.m_rangeSpeed[1], 3);
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "15 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+
+            s.Get<TabControl>("testControl").SelectedIndex = 1;
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "16 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            s.Tick("STcheckBox");
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "17 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.True(s.Get<Button>("multiScope").Visible);
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "18 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            s.Click("multiScope");                    // 波形显示
+            var scopeWindow = Application.OpenForms.OfType<scope>().Single();
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "19 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.Equal("scope-多轴运动", scopeWindow.Text);
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "20 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.True(GlobalVariables.m_bScope);
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "21 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            scopeWindow.Close();
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "22 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+            Assert.False(GlobalVariables.m_bScope);
+            System.IO.File.AppendAllText("/tmp/g-timing.txt", "23 " + System.DateTime.Now.ToString("ss.fff") + "\n");
+        }
+    }
+
+    // ---- job 4: Ctrl+O output log ----
+
+    [Fact]
+    public void CtrlOOpensTheOutputWithTheCallsReturnCodes()
+    {
+        using (var s = new Session("DMC5800-0"))
+        {
+            SingleAxis0(s, "单轴定长运动", "1000", "10000");
+            s.Click("testBtn");
+            typeof(Control).GetMethod("OnKeyDown", BindingFlags.Instance | BindingFlags.NonPublic)
+                .Invoke(s.Form, new object[] { new KeyEventArgs(Keys.Control | Keys.O) });
+            var output = Application.OpenForms.OfType<OutputForm>().Single();
+            string log = output.Controls["outputText"].Text;
+            Assert.Contains("set_profile 返回值 = 0", log);
+            Assert.Contains("pmove1 返回值 = 0", log);
+        }
+    }
+
+    // ---- DMC2410C: the same fixed-length move through the Dmc2410C card class ----
+
+    [Fact]
+    public void FixedLengthMoveOnDmc2410C()
+    {
+        using (var s = new Session("DMC2410C-0", 1))
+        {
+            SingleAxis0(s, "单轴定长运动", "5000", "10000");
+            s.Click("testBtn");
+            WaitFor(() => s.Pos(0) == 5000 && s.Stopped(0));
+        }
+    }
+}
