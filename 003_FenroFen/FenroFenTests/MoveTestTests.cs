@@ -89,6 +89,12 @@ public class MoveTestTests
 
         public void Dispose()
         {
+            // leave the card as found: command and encoder positions back at 0
+            Get<TabControl>("testControl").SelectedIndex = 0;
+            Click("emgStop");
+            Click("clearBtn");
+            Set("singleDataGridRight", "位置计数选择", 1, "反馈位置");
+            Click("clearBtn");
             foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f != Main).ToList()) f.Close();
             Main.Dispose();
             Pump(50);
@@ -311,56 +317,32 @@ public class MoveTestTests
         using (var s = new Session("DMC5800-0"))
         {
             SingleAxis0(s, "单轴定长运动", "5000", "10000");
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "1 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             foreach (string box in new[] { "STcheckBox1", "PTcheckBox1", "ATcheckBox1", "XYcheckBox1" }) s.Tick(box);
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "2 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             s.Click("testBtn");
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "3 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.Single(Application.OpenForms.OfType<scopeST>());
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "4 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.Single(Application.OpenForms.OfType<scopePT>());
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "5 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.Single(Application.OpenForms.OfType<scopeAT>());
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "6 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.Single(Application.OpenForms.OfType<scopeXY>());
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "7 " + System.DateTime.Now.ToString("ss.fff") + "\n");
-            Pump(100);
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "8 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             // the four windows repaint every 10 ms; closed again so the rest of the test runs quickly
             foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Name.StartsWith("scope")).ToList()) f.Close();
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "9 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             WaitFor(() => s.Pos(0) == 5000 && s.Stopped(0));
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "10 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Pump(100);
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "11 " + System.DateTime.Now.ToString("ss.fff") + "\n");
 
             // what they plot: the sampled run of axis 0 (samples interleaved over the axes)
             var axis0 = moveTestControl.m_posData.Where((p, i) => i % s.Page.m_totalAxisNum == 0).ToList();
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "12 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.Contains(axis0, p => p > 0 && p < 5000);
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "13 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.Equal(5000, moveTestControl.m_rangePos[1]);
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "14 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.Equal(10000, moveTestControl.m_rangeSpeed[1], 3);
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "15 " + System.DateTime.Now.ToString("ss.fff") + "\n");
 
             s.Get<TabControl>("testControl").SelectedIndex = 1;
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "16 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             s.Tick("STcheckBox");
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "17 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.True(s.Get<Button>("multiScope").Visible);
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "18 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             s.Click("multiScope");                    // 波形显示
             var scopeWindow = Application.OpenForms.OfType<scope>().Single();
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "19 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.Equal("scope-多轴运动", scopeWindow.Text);
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "20 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.True(GlobalVariables.m_bScope);
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "21 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             scopeWindow.Close();
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "22 " + System.DateTime.Now.ToString("ss.fff") + "\n");
             Assert.False(GlobalVariables.m_bScope);
-            System.IO.File.AppendAllText("/tmp/g-timing.txt", "23 " + System.DateTime.Now.ToString("ss.fff") + "\n");
         }
     }
 

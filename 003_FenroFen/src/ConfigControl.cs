@@ -3285,7 +3285,7 @@ namespace FenroFen
                         // Pulse equivalent is sent only for this subset, the same subset
                         // configLoad reads it for.
                         CardFunction.m_LTDMC.set_equiv(cardNo, i, equiv[i]);//4
-                        LTDMC.dmc_set_backlash_unit(cardNo, i, backlash[i]);//42反向间隙补偿时间
+                        LTDMC.dmc_set_backlash_unit(cardNo, i, backlashTime[i]);//42反向间隙补偿时间
                     }
 
                 }

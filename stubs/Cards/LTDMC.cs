@@ -77,7 +77,7 @@ namespace FenroFen
         public static short dmc_get_backlash(ushort c, ushort a, ref int v) { v = I(G(c, "bl" + a, 0)[0]); return 0; }
         public static short dmc_set_backlashTime(ushort c, ushort a, double v) { return S(c).Set("blt" + a, v); }
         public static short dmc_get_backlashTime(ushort c, ushort a, ref double v) { v = G(c, "blt" + a, 0)[0]; return 0; }
-        public static short dmc_set_backlash_unit(ushort c, ushort a, int v) { return S(c).Set("blu" + a, v); }
+        public static short dmc_set_backlash_unit(ushort c, ushort a, double v) { return S(c).Set("blu" + a, v); }
         public static short dmc_get_backlash_unit(ushort c, ushort a, ref double v) { v = G(c, "blu" + a, 0)[0]; return 0; }
         public static short dmc_set_equiv(ushort c, ushort a, double v) { return S(c).Set("eq" + a, v); }
         public static short dmc_get_equiv(ushort c, ushort a, ref double v) { v = G(c, "eq" + a, 1)[0]; return 0; }
