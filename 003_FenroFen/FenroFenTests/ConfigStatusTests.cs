@@ -1,100 +1,16 @@
 using System;
 using System.Data;
-using System.Diagnostics;
 using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using FenroFen;
 using Xunit;
+using static TestSupport;
 
 // 参数配置 (configurationForm/configControl) and 运动状态 (statusForm: statusControl, CANIOModule)
 // jobs, reached from the main window as a user does.
 public class ConfigStatusTests
 {
-    static TabControl Tabs(mainForm form) => (TabControl)form.Controls["mainTabControl"];
-
-    static void Press(mainForm form, int tab, string button)
-    {
-        Tabs(form).SelectedIndex = tab;
-        var toolbar = (connectControl)Tabs(form).TabPages[tab].Controls[0];
-        ((Button)toolbar.Controls[button]).PerformClick();
-    }
-
-    // While the action runs, the first visible modal dialog of type T gets handle(dialog).
-    static void WithDialog<T>(Action<T> handle, Action action) where T : Form
-    {
-        var timer = new Timer { Interval = 50 };
-        timer.Tick += (s, e) =>
-        {
-            var dlg = Application.OpenForms.OfType<T>().FirstOrDefault(f => f.Visible);
-            if (dlg == null) return;
-            timer.Stop();
-            handle(dlg);
-        };
-        timer.Start();
-        action();
-        timer.Dispose();
-    }
-
-    // 连接设备 on the tab, picking the card in connectForm.
-    static void Connect(mainForm form, int tab, string card)
-    {
-        WithDialog<connectForm>(dlg =>
-        {
-            var list = (ListView)dlg.Controls["deviceListView"];
-            foreach (ListViewItem item in list.Items) item.Selected = item.SubItems[1].Text == card;
-            typeof(Control).GetMethod("OnMouseClick", BindingFlags.Instance | BindingFlags.NonPublic)
-                .Invoke(list, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0) });
-            ((Button)dlg.Controls["confirmButton"]).PerformClick();
-            if (dlg.Visible) dlg.Close();
-        }, () => Press(form, tab, "connectButton"));
-        Assert.Equal(card + "   ", Tabs(form).TabPages[tab].Text);
-    }
-
-    static mainForm Start()
-    {
-        GlobalVariables.g_LangManager.LoadIniFile("中文");
-        var main = new mainForm();
-        main.Show();
-        return main;
-    }
-
-    static void Close(mainForm main)
-    {
-        configurationForm.m_bWritePARAM = false;
-        foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f != main).ToList()) f.Close();
-        main.Dispose();
-        Pump(50);
-    }
-
-    static T Find<T>(Control parent, string name = null) where T : Control
-    {
-        foreach (Control c in parent.Controls)
-        {
-            if (c is T && (name == null || c.Name == name)) return (T)c;
-            T found = Find<T>(c, name);
-            if (found != null) return found;
-        }
-        return null;
-    }
-
-    static void Pump(int ms)
-    {
-        var watch = Stopwatch.StartNew();
-        while (watch.ElapsedMilliseconds < ms) { Application.DoEvents(); System.Threading.Thread.Sleep(5); }
-    }
-
-    static void WaitFor(Func<bool> done, int ms = 5000)
-    {
-        var watch = Stopwatch.StartNew();
-        while (!done())
-        {
-            Assert.True(watch.ElapsedMilliseconds < ms, "timed out");
-            Application.DoEvents();
-            System.Threading.Thread.Sleep(5);
-        }
-    }
-
     // A tab connected to the card with 参数配置 open on it.
     sealed class Config : IDisposable
     {
@@ -104,13 +20,10 @@ public class ConfigStatusTests
 
         public Config(string card, int tab = 0, mainForm main = null)
         {
-            Main = main ?? Start();
-            if (main == null) Connect(Main, tab, card);
+            Main = main ?? Open(card, tab);
             Assert.False(GlobalVariables.m_bConfig);
-            Press(Main, tab, "configurationButton");
-            Form = Application.OpenForms.OfType<configurationForm>().Single();
-            Pump(100);
-            Page = Find<configControl>(Form);
+            Page = OpenPage<configurationForm, configControl>(Main, tab, "configurationButton");
+            Form = (configurationForm)Page.FindForm();
         }
 
         DataGridView Grid => Find<DataGridView>(Page, "axisConfigLeft");
@@ -235,32 +148,17 @@ public class ConfigStatusTests
     [Fact]
     public void StatusFollowsAMoveStartedFromTheMotionTest()
     {
-        var main = Start();
+        var main = Open("DMC5800-0");
         try
         {
-            Connect(main, 0, "DMC5800-0");
-            Press(main, 0, "statusButton");
-            var grid = Find<DataGridView>(Application.OpenForms.OfType<statusForm>().Single(), "statusData");
+            var grid = Find<DataGridView>(OpenPage<statusForm, statusControl>(main, 0, "statusButton"), "statusData");
             Func<int, string> axis0 = row => grid.Rows[row].Cells[1].Value.ToString();
 
-            Press(main, 0, "moveTest");
-            var test = Find<moveTestControl>(Application.OpenForms.OfType<moveTestForm>().Single());
-            Pump(100);
-            Func<string, object> field = name =>
-                typeof(moveTestControl).GetField(name, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(test);
-            ((Button)field("clearBtn")).PerformClick();   // 计数器清零
+            var test = OpenMoveTest(main, 0);   // 紧急停止, 计数器清零
             WaitFor(() => axis0(0) == "0" && axis0(1) == "0" && axis0(3) == "停止" && axis0(8) == "有效");
 
-            Action<string, string, object> set = (gridName, title, value) =>
-                ((DataGridView)field(gridName)).Rows.Cast<DataGridViewRow>()
-                    .First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[1].Value = value;
-            set("singleDataGridLeft", "运动轴选择", true);
-            set("singleDataGridLeft", "终点位置", "4000");
-            set("singleDataGridLeft", "最大速度(p/s)", "8000");
-            set("singleDataGridLeft", "运动方向", "正向");
-            set("singleDataGridRight", "运动方式选择", "单轴定长运动");
-            set("singleDataGridRight", "位置坐标类型", "相对坐标");
-            ((Button)field("testBtn")).PerformClick();
+            SingleAxis0(test, "单轴定长运动", "4000", "8000");
+            Field<Button>(test, "testBtn").PerformClick();
 
             WaitFor(() => axis0(3) == "运动" && int.Parse(axis0(0)) > 0);
             Assert.Equal("8000", axis0(2));
@@ -276,15 +174,11 @@ public class ConfigStatusTests
     [Fact]
     public void CanOutputIsWrittenAndReadBack()
     {
-        var main = Start();
+        var main = Open("DMC5800-0");
         try
         {
-            Connect(main, 0, "DMC5800-0");
-            Press(main, 0, "statusButton");
-            var form = Application.OpenForms.OfType<statusForm>().Single();
-            Pump(100);
-            var can = Find<CANIOModule>(form);
-            ((TabControl)form.Controls["mainTabControl"]).SelectedIndex = 1;   // CANIO测试
+            var can = OpenPage<statusForm, CANIOModule>(main, 0, "statusButton");
+            ((TabControl)can.FindForm().Controls["mainTabControl"]).SelectedIndex = 1;   // CANIO测试
             Find<Button>(can, "connectBtn").PerformClick();
             Assert.Equal("已连接", Find<Label>(can, "stateLabel").Text);
 

@@ -1,68 +1,12 @@
 using System;
 using System.Data;
-using System.Drawing;
-using System.Reflection;
 using System.Windows.Forms;
 using FenroFen;
 using Xunit;
+using static TestSupport;
 
 public class MainFormTests
 {
-    // Starts the main window the way Program.Main does.
-    static mainForm Start()
-    {
-        GlobalVariables.g_LangManager.LoadIniFile("中文");
-        var form = new mainForm();
-        form.Show();
-        return form;
-    }
-
-    static TabControl Tabs(mainForm form) => (TabControl)form.Controls["mainTabControl"];
-
-    static void Click(mainForm form, int tab, string button)
-    {
-        Tabs(form).SelectedIndex = tab;
-        var toolbar = (connectControl)Tabs(form).TabPages[tab].Controls[0];
-        ((Button)toolbar.Controls[button]).PerformClick();
-    }
-
-    // Clicks 连接设备 on the tab; while connectForm is open, reads its list (name -> status icon
-    // colour), clicks the row named card and confirms.
-    static string[] Connect(mainForm form, int tab, string card)
-    {
-        string[] rows = null;
-        var timer = new Timer { Interval = 50 };
-        timer.Tick += (s, e) =>
-        {
-            foreach (Form f in Application.OpenForms)
-            {
-                var dlg = f as connectForm;
-                if (dlg == null || !dlg.Visible) continue;
-                timer.Stop();
-                var list = (ListView)dlg.Controls["deviceListView"];
-                rows = new string[list.Items.Count];
-                foreach (ListViewItem item in list.Items)
-                {
-                    var icon = (Bitmap)list.SmallImageList.Images[item.ImageIndex];
-                    rows[item.Index] = item.SubItems[1].Text + " " + Status(icon.GetPixel(8, 8));
-                    item.Selected = item.SubItems[1].Text == card;
-                }
-                typeof(Control).GetMethod("OnMouseClick", BindingFlags.Instance | BindingFlags.NonPublic)
-                    .Invoke(list, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0) });
-                ((Button)dlg.Controls["confirmButton"]).PerformClick();
-                if (dlg.Visible) dlg.Close();
-                return;
-            }
-        };
-        timer.Start();
-        Click(form, tab, "connectButton");
-        timer.Dispose();
-        return rows;
-    }
-
-    // The placeholder icons differ by colour: connected green, disconnect red, add (free) blue.
-    static string Status(Color c) => c.G > 150 ? "connected" : c.R > 150 ? "disconnect" : "free";
-
     static string Model(DataTable table)
     {
         foreach (DataRow row in table.Rows)
@@ -111,12 +55,12 @@ public class MainFormTests
         {
             Connect(form, 1, "DMC5480-0");
 
-            Click(form, 1, "disconnectButton");
+            Press(form, 1, "disconnectButton");
             Assert.Equal(0, GlobalVariables.m_connectionList[1].m_connectStatus);
             Assert.Equal("DMC5480-0   ", Tabs(form).TabPages[1].Text);
             Assert.Contains("DMC5480-0 disconnect", Connect(form, 0, ""));
 
-            Click(form, 1, "reconnectButton");
+            Press(form, 1, "reconnectButton");
             Assert.Equal(1, GlobalVariables.m_connectionList[1].m_connectStatus);
             Assert.Equal("DMC5480-0   ", Tabs(form).TabPages[1].Text);
         }

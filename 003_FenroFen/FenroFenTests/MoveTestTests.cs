@@ -1,45 +1,17 @@
 using System;
 using System.Data;
-using System.Diagnostics;
 using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using FenroFen;
 using Xunit;
+using static TestSupport;
 
 // 运动测试 (moveTestControl) jobs: a tab connected to a simulated card → 运动测试, then the page's
 // own grids and buttons.
 public class MoveTestTests
 {
-    // ---- the way a user gets there: main window, 连接设备, 运动测试 ----
-
-    static TabControl Tabs(mainForm form) => (TabControl)form.Controls["mainTabControl"];
-
-    static connectControl Toolbar(mainForm form, int tab) => (connectControl)Tabs(form).TabPages[tab].Controls[0];
-
-    // Clicks 连接设备 on the tab and, while connectForm is open, picks the card and confirms.
-    static void Connect(mainForm form, int tab, string card)
-    {
-        Tabs(form).SelectedIndex = tab;
-        var timer = new Timer { Interval = 50 };
-        timer.Tick += (s, e) =>
-        {
-            var dlg = Application.OpenForms.OfType<connectForm>().FirstOrDefault(f => f.Visible);
-            if (dlg == null) return;
-            timer.Stop();
-            var list = (ListView)dlg.Controls["deviceListView"];
-            foreach (ListViewItem item in list.Items) item.Selected = item.SubItems[1].Text == card;
-            typeof(Control).GetMethod("OnMouseClick", BindingFlags.Instance | BindingFlags.NonPublic)
-                .Invoke(list, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0) });
-            ((Button)dlg.Controls["confirmButton"]).PerformClick();
-            if (dlg.Visible) dlg.Close();
-        };
-        timer.Start();
-        ((Button)Toolbar(form, tab).Controls["connectButton"]).PerformClick();
-        timer.Dispose();
-    }
-
-    // Starts the program's main window, connects the card on a tab and clicks 运动测试 there.
+    // The program's main window, the card connected on a tab, 运动测试 clicked there.
     sealed class Session : IDisposable
     {
         public mainForm Main;
@@ -48,21 +20,12 @@ public class MoveTestTests
 
         public Session(string card, int tab = 0)
         {
-            GlobalVariables.g_LangManager.LoadIniFile("中文");
-            Main = new mainForm();
-            Main.Show();
-            Connect(Main, tab, card);
-            Assert.Equal(card + "   ", Tabs(Main).TabPages[tab].Text);
-            ((Button)Toolbar(Main, tab).Controls["moveTest"]).PerformClick();
-            Form = Application.OpenForms.OfType<moveTestForm>().Single();
-            Pump(100);
-            Page = Find<moveTestControl>(Form);
-            Click("clearBtn");   // 计数器清零: every job starts from position 0
-            Pump(50);
+            Main = Open(card, tab);
+            Page = OpenMoveTest(Main, tab);   // every job starts from position 0
+            Form = (moveTestForm)Page.FindForm();
         }
 
-        public T Get<T>(string field) =>
-            (T)typeof(moveTestControl).GetField(field, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(Page);
+        public T Get<T>(string field) => Field<T>(Page, field);
 
         public void Click(string button) => Get<Button>(button).PerformClick();
 
@@ -71,13 +34,7 @@ public class MoveTestTests
             typeof(CheckBox).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic)
                 .Invoke(Get<CheckBox>(box), new object[] { EventArgs.Empty });
 
-        // Types a value into the grid row whose first cell shows title (column = axis number).
-        public void Set(string grid, string title, int column, object value)
-        {
-            var dgv = Get<DataGridView>(grid);
-            var row = dgv.Rows.Cast<DataGridViewRow>().First(r => (r.Cells[0].Value ?? "").ToString() == title);
-            row.Cells[column].Value = value;
-        }
+        public void Set(string grid, string title, int column, object value) => SetRow(Page, grid, title, column, value);
 
         // Status grid cell: row 0 position, 1 speed, 2 state; column = axis + 1.
         public string Status(int row, int axis, string grid = "singleStatusData") =>
@@ -87,58 +44,7 @@ public class MoveTestTests
 
         public bool Stopped(int axis, string grid = "singleStatusData") => Status(2, axis, grid) == "停止";
 
-        public void Dispose()
-        {
-            // leave the card as found: command and encoder positions back at 0
-            Get<TabControl>("testControl").SelectedIndex = 0;
-            Click("emgStop");
-            Click("clearBtn");
-            Set("singleDataGridRight", "位置计数选择", 1, "反馈位置");
-            Click("clearBtn");
-            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f != Main).ToList()) f.Close();
-            Main.Dispose();
-            Pump(50);
-        }
-    }
-
-    static T Find<T>(Control parent) where T : Control
-    {
-        foreach (Control c in parent.Controls)
-        {
-            if (c is T) return (T)c;
-            T found = Find<T>(c);
-            if (found != null) return found;
-        }
-        return null;
-    }
-
-    static void Pump(int ms)
-    {
-        var watch = Stopwatch.StartNew();
-        while (watch.ElapsedMilliseconds < ms) { Application.DoEvents(); System.Threading.Thread.Sleep(5); }
-    }
-
-    static void WaitFor(Func<bool> done, int ms = 5000)
-    {
-        var watch = Stopwatch.StartNew();
-        while (!done())
-        {
-            Assert.True(watch.ElapsedMilliseconds < ms, "timed out");
-            Application.DoEvents();
-            System.Threading.Thread.Sleep(5);
-        }
-    }
-
-    // 单轴运动 settings on axis 0 only.
-    static void SingleAxis0(Session s, string mode, string endPos, string maxSpeed)
-    {
-        s.Set("singleDataGridLeft", "运动轴选择", 1, true);
-        s.Set("singleDataGridLeft", "运动轴选择", 2, false);
-        s.Set("singleDataGridLeft", "终点位置", 1, endPos);
-        s.Set("singleDataGridLeft", "最大速度(p/s)", 1, maxSpeed);
-        s.Set("singleDataGridLeft", "运动方向", 1, "正向");
-        s.Set("singleDataGridRight", "运动方式选择", 1, mode);
-        s.Set("singleDataGridRight", "位置坐标类型", 1, "相对坐标");
+        public void Dispose() => Close(Main);
     }
 
     // ---- job 1: 单轴运动 ----
@@ -149,7 +55,7 @@ public class MoveTestTests
         using (var s = new Session("DMC5800-0"))
         {
             Assert.Equal(0, s.Pos(0));
-            SingleAxis0(s, "单轴定长运动", "5000", "10000");
+            SingleAxis0(s.Page, "单轴定长运动", "5000", "10000");
             s.Click("testBtn");
 
             bool climbing = false;
@@ -169,7 +75,7 @@ public class MoveTestTests
     {
         using (var s = new Session("DMC5800-0"))
         {
-            SingleAxis0(s, "单轴速度运动", "5000", "20000");
+            SingleAxis0(s.Page, "单轴速度运动", "5000", "20000");
             s.Click("testBtn");
             WaitFor(() => s.Pos(0) > 6000);          // past the 终点位置: a speed move has no end
             Assert.False(s.Stopped(0));
@@ -191,7 +97,7 @@ public class MoveTestTests
     {
         using (var s = new Session("DMC5800-0"))
         {
-            SingleAxis0(s, "单轴定长运动", "50000", "2000");
+            SingleAxis0(s.Page, "单轴定长运动", "50000", "2000");
             s.Click("testBtn");
             WaitFor(() => s.Pos(0) > 200);
 
@@ -283,18 +189,11 @@ public class MoveTestTests
             MultiAxes(s, true, false, "直线插补运动");
             s.Set("multiDataGridLeft", "插补终点", 1, "3000");
             string title = null;
-            var timer = new Timer { Interval = 50 };
-            timer.Tick += (o, e) =>
+            WithDialog<Form>(box =>
             {
-                var box = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.Visible && f.Text == "提示");
-                if (box == null) return;
-                timer.Stop();
                 title = box.Text + ":" + MessageText(box);
                 box.Close();
-            };
-            timer.Start();
-            s.Click("multiBtn");
-            timer.Dispose();
+            }, () => s.Click("multiBtn"), f => f.Text == "提示");
             Assert.Equal("提示:该模式至少要选择两个运动轴", title);
             Pump(200);
             Assert.Equal(0, s.Pos(0, "MultiStatusData"));
@@ -316,7 +215,7 @@ public class MoveTestTests
     {
         using (var s = new Session("DMC5800-0"))
         {
-            SingleAxis0(s, "单轴定长运动", "5000", "10000");
+            SingleAxis0(s.Page, "单轴定长运动", "5000", "10000");
             foreach (string box in new[] { "STcheckBox1", "PTcheckBox1", "ATcheckBox1", "XYcheckBox1" }) s.Tick(box);
             s.Click("testBtn");
             Assert.Single(Application.OpenForms.OfType<scopeST>());
@@ -353,7 +252,7 @@ public class MoveTestTests
     {
         using (var s = new Session("DMC5800-0"))
         {
-            SingleAxis0(s, "单轴定长运动", "1000", "10000");
+            SingleAxis0(s.Page, "单轴定长运动", "1000", "10000");
             s.Click("testBtn");
             typeof(Control).GetMethod("OnKeyDown", BindingFlags.Instance | BindingFlags.NonPublic)
                 .Invoke(s.Form, new object[] { new KeyEventArgs(Keys.Control | Keys.O) });
@@ -371,7 +270,7 @@ public class MoveTestTests
     {
         using (var s = new Session("DMC2410C-0", 1))
         {
-            SingleAxis0(s, "单轴定长运动", "5000", "10000");
+            SingleAxis0(s.Page, "单轴定长运动", "5000", "10000");
             s.Click("testBtn");
             WaitFor(() => s.Pos(0) == 5000 && s.Stopped(0));
         }

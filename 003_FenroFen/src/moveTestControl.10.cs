@@ -1,8 +1,6 @@
 using System;
 using System.Collections.Generic;
-using System.Data;
 using System.Drawing;
-using System.Linq;
 using System.Threading;
 using System.Windows.Forms;
 using MyDataGridView;
@@ -130,250 +128,12 @@ namespace FenroFen
         #endregion
 
         #region 多轴运动参数表格
-        // 功能： 绘制多轴运动的轴选择和终点圆心表格(配置类型 7)
+        // 功能： 绘制多轴运动的轴选择和终点圆心表格(配置类型 7), 与单轴表格同一画法
         // 参数： dgv = “要绘制的数据表格”
         // 返回： void
         private void creatMultiDataLeft(CollapseDataGridView dgv)
         {
-            // 先删除以前的所有数据
-            dgv.Columns.Clear();
-            dgv.Rows.Clear();
-            dgv.DataSource = null;
-            //根据配置文件中的轴数动态增加表格列数
-            string str = this.Text;
-            int totalAxisNum = 2; //轴数初始化值为2
-            //datagridview控件列数表头设置
-            if (m_table.Rows.Count > 0)
-            {
-                foreach (DataRow row in m_table.Rows)
-                {
-                    string forwhichType = row["配置类型"].ToString();
-                    if (forwhichType == "0")
-                    {
-                        string strAxis = row["轴数"].ToString();
-                        totalAxisNum = int.Parse(strAxis);
-                        if (totalAxisNum < 2)
-                        {
-                            totalAxisNum = 2;
-                        }
-                        DataGridViewColumn column = new DataGridViewTextBoxColumn();
-                        column.HeaderText = "参数项";
-                        str = column.HeaderText;
-                        GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                        column.HeaderText = str;
-                        column.Frozen = true;
-                        column.SortMode = DataGridViewColumnSortMode.NotSortable; //禁用单元格排序
-                        column.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter; //列表头文本居中
-                        column.DefaultCellStyle.BackColor = Color.LightGray; //列背景色
-                        int width = dgv.Width - column.Width - 25;
-
-                        dgv.Columns.Insert(0, column); //插入参数项列
-                        //每轴一列
-                        for (int i = 0; i < totalAxisNum; i++)
-                        {
-                            column = new DataGridViewTextBoxColumn();
-                            column.HeaderText = "#" + i.ToString();
-                            column.Width = width / totalAxisNum;
-                            if (column.Width < 50)
-                            {
-                                column.Width = 50;
-                            }
-                            column.SortMode = DataGridViewColumnSortMode.NotSortable; //禁用单元格排序
-                            column.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter; //列表头文本居中
-                            dgv.Columns.Insert(i + 1, column);
-                        }
-                    }
-                }
-            }
-
-            dgv.Rows.Clear();
-            dgv.DataSource = null;
-
-            if (m_table.Rows.Count > 0)
-            {
-                foreach (DataRow row in m_table.Rows)
-                {
-                    string forwhichType = row["配置类型"].ToString();
-                    String controlName = row["配置名称"].ToString();
-                    str = controlName;
-                    GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                    controlName = str;
-
-                    String controlKey = row["配置项"].ToString();
-                    str = controlKey;
-                    GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                    controlKey = str;
-
-                    String level = row["级别"].ToString();
-
-                    // 一级、轴数为 "0" 的行是可折叠的组头, 其子项为同名的二级行
-                    if (forwhichType == "7" && level == "1" && row["轴数"].ToString() == "0")
-                    {
-                        CollapseDataGridViewRow firstRow = new CollapseDataGridViewRow();
-                        firstRow.DefaultCellStyle.BackColor = Color.LightGray;                           //灰色
-                        firstRow.IsCollapse = true;                        //是否折叠
-                        DataGridViewTextBoxCell firstCell = new DataGridViewTextBoxCell();
-                        firstCell.Value = controlKey;
-                        System.Drawing.Font font = new Font(dgv.DefaultCellStyle.Font, dgv.DefaultCellStyle.Font.Style | FontStyle.Bold);
-                        firstCell.Style.Font = font;                                                    //字体加粗
-                        firstRow.Cells.Add(firstCell);
-                        firstRow.ReadOnly = true;
-
-                        //子一级菜单: 每项由第1轴的行建立, 各轴的值填在后面的列
-                        foreach (DataRow row2 in m_table.Rows)
-                        {
-                            string forwhichType2 = row2["配置类型"].ToString();
-                            String controlName2 = row2["配置名称"].ToString();
-                            str = controlName2;
-                            GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                            controlName2 = str;
-
-                            String controlKey2 = row2["配置项"].ToString();
-                            str = controlKey2;
-                            GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                            controlKey2 = str;
-
-                            String level2 = row2["级别"].ToString();
-                            String axisNum2 = row2["轴数"].ToString();
-                            if (forwhichType2 == "7" && controlName2 == controlName && level2 == "2" && axisNum2 == "1")
-                            {
-                                DataGridViewRow secondRow = new DataGridViewRow();
-
-                                DataGridViewTextBoxCell secondCell = new DataGridViewTextBoxCell();
-                                secondCell.Value = controlKey2;
-                                secondRow.Cells.Add(secondCell);
-                                secondCell.ReadOnly = true;
-
-                                //再往子表格行插入数据
-                                for (int i = 1; i <= totalAxisNum; i++)
-                                {
-                                    foreach (DataRow row3 in m_table.Rows)
-                                    {
-                                        String forwhichType3 = row3["配置类型"].ToString();
-                                        String controlName3 = row3["配置名称"].ToString();
-                                        str = controlName3;
-                                        GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                                        controlName3 = str;
-                                        String controlKey3 = row3["配置项"].ToString();
-                                        str = controlKey3;
-                                        GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                                        controlKey3 = str;
-                                        String level3 = row3["级别"].ToString();
-                                        String controlValue3 = row3["配置值"].ToString();
-                                        str = controlValue3;
-                                        GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                                        controlValue3 = str;
-                                        String content3 = row3["内容"].ToString();
-                                        int intControlType = int.Parse(row3["控件类型"].ToString());
-                                        int nAxisNum3 = int.Parse(row3["轴数"].ToString());
-                                        if (forwhichType3 == "7" && controlName3 == controlName && controlKey3 == controlKey2 && level3 == "2" && nAxisNum3 == i)
-                                        {
-                                            DataGridViewCell cell = creatCell(intControlType, controlValue3, content3);
-                                            if (cell != null)
-                                            {
-                                                secondRow.Cells.Add(cell);
-                                            }
-                                        }
-                                    }
-                                }
-                                firstRow.Rows.Add(secondRow);
-                            }
-                        }
-                        dgv.Rows.Add(firstRow);
-                    }
-
-                    // 一级、轴数为 "1" 的行是不折叠的单行(如 运动轴选择), 各轴的值取同名同项的一级行
-                    if (forwhichType == "7" && level == "1" && row["轴数"].ToString() == "1")
-                    {
-                        CollapseDataGridViewRow firstRow = new CollapseDataGridViewRow();
-                        firstRow.IsCollapse = false;                        //是否折叠
-                        DataGridViewTextBoxCell firstCell = new DataGridViewTextBoxCell();
-                        firstCell.Value = controlKey;
-                        System.Drawing.Font font = new Font(dgv.DefaultCellStyle.Font, dgv.DefaultCellStyle.Font.Style | FontStyle.Bold);
-                        firstCell.Style.Font = font;                                                    //字体加粗
-                        firstRow.Cells.Add(firstCell);
-                        firstCell.ReadOnly = true;
-
-                        for (int i = 1; i <= totalAxisNum; i++)
-                        {
-                            foreach (DataRow row2 in m_table.Rows)
-                            {
-                                String forwhichType2 = row2["配置类型"].ToString();
-                                String controlName2 = row2["配置名称"].ToString();
-                                str = controlName2;
-                                GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                                controlName2 = str;
-                                String controlKey2 = row2["配置项"].ToString();
-                                str = controlKey2;
-                                GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                                controlKey2 = str;
-                                String level2 = row2["级别"].ToString();
-                                String controlValue2 = row2["配置值"].ToString();
-                                str = controlValue2;
-                                GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                                controlValue2 = str;
-                                String content2 = row2["内容"].ToString();
-                                int intControlType = int.Parse(row2["控件类型"].ToString());
-                                int nAxisNum2 = int.Parse(row2["轴数"].ToString());
-                                if (forwhichType2 == "7" && controlName2 == controlName && controlKey2 == controlKey && level2 == "1" && nAxisNum2 == i)
-                                {
-                                    DataGridViewCell cell = creatCell(intControlType, controlValue2, content2);
-                                    if (cell != null)
-                                    {
-                                        firstRow.Cells.Add(cell);
-                                    }
-                                }
-                            }
-                        }
-                        dgv.Rows.Add(firstRow);
-                    }
-                }
-            }
-        }
-
-        /// <summary>
-        /// 按控件类型建立单元格: 1 文本框, 2 下拉框(内容以';'分隔), 3 勾选框("0" 不选), 4 按钮, 其他返回 null
-        /// </summary>
-        private DataGridViewCell creatCell(int controlType, string value, string content)
-        {
-            string str;
-            switch (controlType)
-            {
-                case 2:
-                    {
-                        DataGridViewComboBoxCell comboBox = new DataGridViewComboBoxCell();
-                        string[] stringSplit = content.Split(new Char[] { ';' });
-                        comboBox.Value = value;             // 设定默认值
-                        for (int j = 0, count = stringSplit.Count<string>(); j < count; j++)
-                        {
-                            str = stringSplit[j];                   //选择框内容
-                            GlobalVariables.g_LangManager.GetGridContext(str, ref str);
-                            comboBox.Items.Add(str);
-                        }
-                        return comboBox;
-                    }
-                case 3:
-                    {
-                        DataGridViewCheckBoxCell checkCell = new DataGridViewCheckBoxCell();
-                        checkCell.Value = true;
-                        if (value == "0")
-                        {
-                            checkCell.Value = false;
-                        }
-                        return checkCell;
-                    }
-                case 4:
-                    return new DataGridViewButtonCell();
-                case 1:
-                    {
-                        DataGridViewTextBoxCell inputCell = new DataGridViewTextBoxCell();
-                        inputCell.Value = value;
-                        return inputCell;
-                    }
-                default:
-                    // 0 或其他类型不建单元格
-                    return null;
-            }
+            creatSingleDataLeft(dgv, "7");
         }
         #endregion
 
@@ -624,28 +384,10 @@ namespace FenroFen
 
         private void scopePicM_MouseDown(object sender, MouseEventArgs e)
         {
-            // 与 scopePicS_MouseDown 相同, 打开多轴运动的示波器
-            if (m_bScopePicShow == false)
+            // 与 scopePicS_MouseDown 相同: 左键单击打开多轴运动的示波器, 同“波形显示”按钮
+            if (m_bScopePicShow == false && e.Button == MouseButtons.Left)
             {
-                if (e.Button == MouseButtons.Left && GlobalVariables.m_bScope == false)
-                {
-                    curScope = new scope();
-                    if (m_headText != "Disconnect   ")
-                    {
-                        string[] headTokens = m_headText.Split('-');
-                        curScope.m_cardNo = int.Parse(headTokens[1]);
-                    }
-                    else
-                    {
-                        curScope.m_cardNo = -1;
-                    }
-                    curScope.Text = "scope-多轴运动";
-                    curScope.m_moveType = 2;
-                    curScope.m_sampDis = GlobalVariables.m_sampDis;
-                    curScope.m_rangeTimeMin = GlobalVariables.m_sampTotal;
-                    curScope.Show();
-                    GlobalVariables.m_bScope = true;
-                }
+                multiScope_Click(sender, e);
             }
         }
         #endregion
@@ -680,11 +422,7 @@ namespace FenroFen
 
         private void singleDataGridLeft_CellEnter(object sender, DataGridViewCellEventArgs e)
         {
-            DataGridView dgv = (DataGridView)sender;
-            if (dgv.Rows[e.RowIndex].Cells[e.ColumnIndex] is DataGridViewComboBoxCell)
-            {
-                SendKeys.Send("{F4}");
-            }
+            singleDataGridRight_CellEnter(sender, e);
         }
 
         /// <summary>
@@ -692,27 +430,24 @@ namespace FenroFen
         /// </summary>
         private void singleDataGridLeft_CellFormatting(object sender, DataGridViewCellFormattingEventArgs e)
         {
-            if (singleDataGridLeft.CurrentCell == null || singleDataGridLeft.CurrentCell.ColumnIndex <= 0)
+            DataGridView dgv = (DataGridView)sender;
+            if (dgv.CurrentCell == null || dgv.CurrentCell.ColumnIndex <= 0)
             {
                 return;
             }
-            if (e.ColumnIndex > 0 && singleDataGridLeft.CurrentCell.ReadOnly == true)
+            if (e.ColumnIndex > 0 && dgv.CurrentCell.ReadOnly == true)
             {
                 e.CellStyle.SelectionBackColor = Color.LightGray;
             }
             else
             {
-                e.CellStyle.SelectionBackColor = singleDataGridLeft.DefaultCellStyle.SelectionBackColor;
+                e.CellStyle.SelectionBackColor = dgv.DefaultCellStyle.SelectionBackColor;
             }
         }
 
         private void multiDataGridRight_CellEnter(object sender, DataGridViewCellEventArgs e)
         {
-            DataGridView dgv = (DataGridView)sender;
-            if (dgv.Rows[e.RowIndex].Cells[e.ColumnIndex] is DataGridViewComboBoxCell)
-            {
-                SendKeys.Send("{F4}");
-            }
+            singleDataGridRight_CellEnter(sender, e);
         }
 
         /// <summary>
@@ -750,27 +485,12 @@ namespace FenroFen
 
         private void multiDataGridLeft_CellEnter(object sender, DataGridViewCellEventArgs e)
         {
-            DataGridView dgv = (DataGridView)sender;
-            if (dgv.Rows[e.RowIndex].Cells[e.ColumnIndex] is DataGridViewComboBoxCell)
-            {
-                SendKeys.Send("{F4}");
-            }
+            singleDataGridRight_CellEnter(sender, e);
         }
 
         private void multiDataGridLeft_CellFormatting(object sender, DataGridViewCellFormattingEventArgs e)
         {
-            if (multiDataGridLeft.CurrentCell == null || multiDataGridLeft.CurrentCell.ColumnIndex <= 0)
-            {
-                return;
-            }
-            if (e.ColumnIndex > 0 && multiDataGridLeft.CurrentCell.ReadOnly == true)
-            {
-                e.CellStyle.SelectionBackColor = Color.LightGray;
-            }
-            else
-            {
-                e.CellStyle.SelectionBackColor = multiDataGridLeft.DefaultCellStyle.SelectionBackColor;
-            }
+            singleDataGridLeft_CellFormatting(sender, e);
         }
         #endregion
     }

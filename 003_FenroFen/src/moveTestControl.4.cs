@@ -14,7 +14,8 @@ namespace FenroFen
         // 功能： 绘制一个表格，并显示数据
         // 参数： dgv = “要绘制的数据表格”
         // 返回： void
-        private void creatSingleDataLeft(DataGridView dgv)
+        // configType = 配置类型 ("5" 单轴运动, "7" 多轴运动)
+        private void creatSingleDataLeft(DataGridView dgv, string configType = "5")
         {
             // 先删除以前的所有数据
             dgv.Columns.Clear();
@@ -113,7 +114,7 @@ namespace FenroFen
 
                     // A level-1 type "5" row whose axis value is "0" is a collapsible group
                     // header. Its children are the level-2 rows with the same name.
-                    if (forwhichType == "5" && level == "1" && row["轴数"].ToString() == "0") //轿厢一级；
+                    if (forwhichType == configType && level == "1" && row["轴数"].ToString() == "0") //轿厢一级；
                     {
                         //创建第一列 - “参数项”
                         CollapseDataGridViewRow firstRow = new CollapseDataGridViewRow();                       //创建一个表格行对象"firstRow"
@@ -155,7 +156,7 @@ namespace FenroFen
                             // Only the axis-1 entry of each level-2 item creates a child row. The
                             // entries for the other axes supply that row's cells in the loop
                             // below, so each item gets one row, not one row per axis.
-                            if (forwhichType2 == "5" && controlName2 == controlName && level2 == "2" && axisNum2 == "1")  //轿厢  且 属于当前子菜单
+                            if (forwhichType2 == configType && controlName2 == controlName && level2 == "2" && axisNum2 == "1")  //轿厢  且 属于当前子菜单
                             {
                                 DataGridViewRow secondRow = new DataGridViewRow();       //大框内 中框
 
@@ -196,7 +197,7 @@ namespace FenroFen
                                         // exact axis number. If two rows match the same axis, both
                                         // append a cell and the row grows longer than the column
                                         // count.
-                                        if (forwhichType3 == "5" && controlName3 == controlName && controlKey3 == controlKey2 && level3 == "2" && nAxisNum3 == i)
+                                        if (forwhichType3 == configType && controlName3 == controlName && controlKey3 == controlKey2 && level3 == "2" && nAxisNum3 == i)
                                         {
                                             switch (intControlType)
                                             {
@@ -276,7 +277,7 @@ namespace FenroFen
                     // A level-1 type "5" row whose axis value is "1" is a standalone,
                     // non-collapsible row. Its values come from the level-1 rows with the same
                     // name and key for axes 1..totalAxisNum.
-                    if (forwhichType == "5" && level == "1" && row["轴数"].ToString() == "1") //轿厢一级；
+                    if (forwhichType == configType && level == "1" && row["轴数"].ToString() == "1") //轿厢一级；
                     {
                         CollapseDataGridViewRow firstRow = new CollapseDataGridViewRow();                       //创建一个表格行对象"firstRow"
                         firstRow.IsCollapse = false;                        //是否折叠
@@ -315,7 +316,7 @@ namespace FenroFen
                                 int nAxisNum2 = int.Parse(axisNum2);
                                 // Only level-1 rows whose name and key both match are used, so
                                 // rows belonging to other groups are never picked up.
-                                if (forwhichType2 == "5" && controlName2 == controlName && controlKey2 == controlKey && level2 == "1" && nAxisNum2 == i)
+                                if (forwhichType2 == configType && controlName2 == controlName && controlKey2 == controlKey && level2 == "1" && nAxisNum2 == i)
                                 {
                                     switch (intControlType)
                                     {

@@ -1,0 +1,177 @@
+using System;
+using System.Diagnostics;
+using System.Drawing;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using FenroFen;
+using Xunit;
+
+// What the test classes share: the main window and its tabs' toolbars, connectForm, modal dialogs,
+// the windows a toolbar button opens, 运动测试's page, and the message loop.
+static class TestSupport
+{
+    // Starts the main window the way Program.Main does.
+    public static mainForm Start()
+    {
+        GlobalVariables.g_LangManager.LoadIniFile("中文");
+        var main = new mainForm();
+        main.Show();
+        return main;
+    }
+
+    // The main window with the card connected on the tab.
+    public static mainForm Open(string card, int tab = 0)
+    {
+        var main = Start();
+        try
+        {
+            Connect(main, tab, card);
+            Assert.Equal(card + "   ", Tabs(main).TabPages[tab].Text);
+            return main;
+        }
+        catch { Close(main); throw; }
+    }
+
+    // Closes every window the test opened (configurationForm without asking to save).
+    public static void Close(mainForm main)
+    {
+        configurationForm.m_bWritePARAM = false;
+        foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f != main).ToList()) f.Close();
+        main.Dispose();
+        Pump(50);
+    }
+
+    public static TabControl Tabs(mainForm form) => (TabControl)form.Controls["mainTabControl"];
+
+    // Clicks a button of the tab's toolbar (connectControl).
+    public static void Press(mainForm form, int tab, string button)
+    {
+        Tabs(form).SelectedIndex = tab;
+        var toolbar = (connectControl)Tabs(form).TabPages[tab].Controls[0];
+        ((Button)toolbar.Controls[button]).PerformClick();
+    }
+
+    // Clicks 连接设备 on the tab; while connectForm is open, reads its list (name -> status icon
+    // colour), clicks the row named card and confirms.
+    public static string[] Connect(mainForm form, int tab, string card)
+    {
+        string[] rows = null;
+        WithDialog<connectForm>(dlg =>
+        {
+            var list = (ListView)dlg.Controls["deviceListView"];
+            rows = new string[list.Items.Count];
+            foreach (ListViewItem item in list.Items)
+            {
+                var icon = (Bitmap)list.SmallImageList.Images[item.ImageIndex];
+                rows[item.Index] = item.SubItems[1].Text + " " + Status(icon.GetPixel(8, 8));
+                item.Selected = item.SubItems[1].Text == card;
+            }
+            typeof(Control).GetMethod("OnMouseClick", BindingFlags.Instance | BindingFlags.NonPublic)
+                .Invoke(list, new object[] { new MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0) });
+            ((Button)dlg.Controls["confirmButton"]).PerformClick();
+            if (dlg.Visible) dlg.Close();
+        }, () => Press(form, tab, "connectButton"));
+        return rows;
+    }
+
+    // The placeholder icons differ by colour: connected green, disconnect red, add (free) blue.
+    static string Status(Color c) => c.G > 150 ? "connected" : c.R > 150 ? "disconnect" : "free";
+
+    // While the action runs, the first visible modal dialog of type T (that is which) gets handle(dialog).
+    public static void WithDialog<T>(Action<T> handle, Action action, Func<T, bool> which = null) where T : Form
+    {
+        var timer = new Timer { Interval = 50 };
+        timer.Tick += (s, e) =>
+        {
+            var dlg = Application.OpenForms.OfType<T>().FirstOrDefault(f => f.Visible && (which == null || which(f)));
+            if (dlg == null) return;
+            timer.Stop();
+            handle(dlg);
+        };
+        timer.Start();
+        action();
+        timer.Dispose();
+    }
+
+    // Clicks the toolbar button that opens window F and returns its page C.
+    public static C OpenPage<F, C>(mainForm main, int tab, string button) where F : Form where C : Control
+    {
+        Press(main, tab, button);
+        var form = Application.OpenForms.OfType<F>().Single();
+        Pump(100);
+        return Find<C>(form);
+    }
+
+    public static T Find<T>(Control parent, string name = null) where T : Control
+    {
+        foreach (Control c in parent.Controls)
+        {
+            if (c is T && (name == null || c.Name == name)) return (T)c;
+            T found = Find<T>(c, name);
+            if (found != null) return found;
+        }
+        return null;
+    }
+
+    public static void Pump(int ms)
+    {
+        var watch = Stopwatch.StartNew();
+        while (watch.ElapsedMilliseconds < ms) { Application.DoEvents(); System.Threading.Thread.Sleep(5); }
+    }
+
+    public static void WaitFor(Func<bool> done, int ms = 5000)
+    {
+        var watch = Stopwatch.StartNew();
+        while (!done())
+        {
+            Assert.True(watch.ElapsedMilliseconds < ms, "timed out");
+            Application.DoEvents();
+            System.Threading.Thread.Sleep(5);
+        }
+    }
+
+    // ---- 运动测试 (moveTestControl) ----
+
+    // 运动测试 on the tab, with the card in its start state (see Reset).
+    public static moveTestControl OpenMoveTest(mainForm main, int tab)
+    {
+        var page = OpenPage<moveTestForm, moveTestControl>(main, tab, "moveTest");
+        Reset(page);
+        return page;
+    }
+
+    // The card is static and keeps its state from test to test: every job starts with the axes
+    // stopped (紧急停止) and command and encoder positions at 0 (计数器清零 with 位置计数选择 on
+    // 指令位置, then on 反馈位置, then back to 指令位置 as in the table).
+    static void Reset(moveTestControl page)
+    {
+        Field<TabControl>(page, "testControl").SelectedIndex = 0;
+        Field<Button>(page, "emgStop").PerformClick();
+        Field<Button>(page, "clearBtn").PerformClick();
+        SetRow(page, "singleDataGridRight", "位置计数选择", 1, "反馈位置");
+        Field<Button>(page, "clearBtn").PerformClick();
+        SetRow(page, "singleDataGridRight", "位置计数选择", 1, "指令位置");
+        Pump(50);
+    }
+
+    public static T Field<T>(moveTestControl page, string name) =>
+        (T)typeof(moveTestControl).GetField(name, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(page);
+
+    // Types a value into the grid row whose first cell shows title (column = axis number).
+    public static void SetRow(moveTestControl page, string grid, string title, int column, object value) =>
+        Field<DataGridView>(page, grid).Rows.Cast<DataGridViewRow>()
+            .First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[column].Value = value;
+
+    // 单轴运动 settings on axis 0 only.
+    public static void SingleAxis0(moveTestControl page, string mode, string endPos, string maxSpeed)
+    {
+        SetRow(page, "singleDataGridLeft", "运动轴选择", 1, true);
+        SetRow(page, "singleDataGridLeft", "运动轴选择", 2, false);
+        SetRow(page, "singleDataGridLeft", "终点位置", 1, endPos);
+        SetRow(page, "singleDataGridLeft", "最大速度(p/s)", 1, maxSpeed);
+        SetRow(page, "singleDataGridLeft", "运动方向", 1, "正向");
+        SetRow(page, "singleDataGridRight", "运动方式选择", 1, mode);
+        SetRow(page, "singleDataGridRight", "位置坐标类型", 1, "相对坐标");
+    }
+}
