@@ -1,6 +1,4 @@
 Imports System.Drawing
-Imports System.Linq
-Imports System.Windows.Forms
 Imports Motion2210
 Imports Xunit
 
@@ -9,46 +7,18 @@ Imports Xunit
 ''' 红灯 = 信号为 1，绿灯 = 信号为 0。
 ''' </summary>
 Public Class IoFormControlTests
-    Implements IDisposable
+    Inherits TestSupport
 
-    Private Shared ReadOnly Lit As Integer = ColorTranslator.FromOle(&HFF).ToArgb()
-    Private Shared ReadOnly Dark As Integer = ColorTranslator.FromOle(&HFF00).ToArgb()
+    '实例字段：颜色在 TestSupport 占住 X 连接之后才算
+    Private ReadOnly Lit As Integer = ColorTranslator.FromOle(&HFF).ToArgb()
+    Private ReadOnly Dark As Integer = ColorTranslator.FromOle(&HFF00).ToArgb()
 
     Private ReadOnly form As IoFormControl
-    '代表测试进程的窗体，拒绝关闭：主窗体关闭时 Fenratix_Shutdown 关到它就停，不执行 End
-    Private ReadOnly host As New Form With {.ShowInTaskbar = False}
-    Private hostMayClose As Boolean
 
     Public Sub New()
-        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
-        AddHandler host.FormClosing, Sub(sender, e) e.Cancel = Not hostMayClose
-        host.Show()
         '如用户一样：主窗体启动（初始化卡、发送硬件参数），再点 I/O检测
-        Dim main As New MainForm()
-        main.Show()
-        main.CB_IoCheck.PerformClick()
-        form = Application.OpenForms.OfType(Of IoFormControl)().Single()
-        d2210_write_outport(0, 0)
+        form = Opens(Of IoFormControl)(Start().CB_IoCheck)
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        d2210_write_outport(0, 0)
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-            f.Close()
-        Next
-        hostMayClose = True
-        host.Close()
-    End Sub
-
-    '等 Timer1 把灯和文本刷新到条件成立
-    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-        Dim watch = Stopwatch.StartNew()
-        While Not condition() AndAlso watch.ElapsedMilliseconds < 3000
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
-        Return condition()
-    End Function
 
     <Fact>
     Public Sub OrgLamp_LitWhileAxisStandsAtZero()

@@ -4,57 +4,14 @@ Imports System.Windows.Forms
 Imports Motion2210
 Imports Xunit
 
-'窗体和模拟卡是全进程共用的，测试依次运行
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' 作业 1-4（启动、参数设置、计数功能、退出）经程序自己的窗体与 ModuleInner 走一遍，外加中文节名的 INI 往返。
-''' 在测试输出目录运行；每个测试结束时恢复 hardware_set.txt。
 ''' </summary>
 Public Class MainJobsTests
-    Implements IDisposable
+    Inherits TestSupport
 
     '读回卡上的脉冲输出模式，看参数是否到了卡上
     Private Declare Function d2210_get_pulse_outmode Lib "DMC2210.dll" (ByVal axis As Short) As Short
-
-    Private ReadOnly savedHardPara As Byte()
-    ''' <summary>
-    ''' 代表测试进程本身的窗体，先于程序的窗体打开、拒绝关闭：退出时 Fenratix_Shutdown 关到它就停，
-    ''' 不执行 End（否则测试进程随之结束）。
-    ''' </summary>
-    Private ReadOnly host As New Form With {.ShowInTaskbar = False}
-    Private hostMayClose As Boolean
-
-    Public Sub New()
-        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
-        savedHardPara = File.ReadAllBytes("hardware_set.txt")
-        AddHandler host.FormClosing, Sub(sender, e) e.Cancel = Not hostMayClose
-        host.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-            f.Close()
-        Next
-        hostMayClose = True
-        host.Close()
-        File.WriteAllBytes("hardware_set.txt", savedHardPara)
-    End Sub
-
-    Private Shared Function Start() As MainForm
-        Dim main As New MainForm()
-        main.Show()
-        Return main
-    End Function
-
-    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-        Dim watch = Stopwatch.StartNew()
-        While Not condition() AndAlso watch.ElapsedMilliseconds < 5000
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
-        Return condition()
-    End Function
 
     <Fact>
     Public Sub Start_ListsCardAndSendsHardwareSettings()
@@ -70,8 +27,7 @@ Public Class MainJobsTests
     <Fact>
     Public Sub ParaSet_SavesAxes0And1ToFileAndCard()
         Dim main = Start()
-        main.CB_ParaSet.PerformClick()
-        Dim para = Global.Motion2210.My.MyProject.Forms.ParaForm
+        Dim para = Opens(Of ParaForm)(main.CB_ParaSet)
         Assert.True(para.OB_PulseMode(0).Checked)
 
         para.OB_PulseMode(3).Checked = True
@@ -88,8 +44,7 @@ Public Class MainJobsTests
         Assert.Equal(5S, d2210_get_pulse_outmode(1))
 
         para.Close()
-        main.CB_ParaSet.PerformClick()
-        para = Global.Motion2210.My.MyProject.Forms.ParaForm
+        para = Opens(Of ParaForm)(main.CB_ParaSet)
         Assert.True(para.OB_PulseMode(3).Checked)
         Assert.Equal("1200", para.T_SPLPos.Text)
         para.OB_LoadHParaAxis(1).Checked = True
@@ -103,18 +58,15 @@ Public Class MainJobsTests
         SetFromCfg(".\hardware_set.txt", "第0轴", "SNLENABLE", 1)
         SetFromCfg(".\hardware_set.txt", "UTILITY", "LATCHALLAXIS", 0)
 
-        Start().CB_ParaSet.PerformClick()
+        Dim para = Opens(Of ParaForm)(Start().CB_ParaSet)
 
-        Dim para = Global.Motion2210.My.MyProject.Forms.ParaForm
         Assert.True(para.OB_SNLEnable(0).Checked)
         Assert.True(para.OptionLatchALL(1).Checked)
     End Sub
 
     <Fact>
     Public Sub Counter_ShowsCountsClearsThemAndOpensCounterTab()
-        Dim main = Start()
-        main.CommandCounter.PerformClick()
-        Dim counter = Global.Motion2210.My.MyProject.Forms.FormCounter
+        Dim counter = Opens(Of FormCounter)(Start().CommandCounter)
         Dim e0 = d2210_get_encoder(0), e1 = d2210_get_encoder(1)
 
         d2210_t_pmove(0, 300, 0)
@@ -124,17 +76,14 @@ Public Class MainJobsTests
         counter.commandClearCounter.PerformClick()
         Assert.True(WaitFor(Function() counter.T_PosAxis(0).Text = "0" AndAlso counter.T_PosAxis(1).Text = "0"))
 
-        counter.CommandConfigureCounter.PerformClick()
-        Dim para = Global.Motion2210.My.MyProject.Forms.ParaForm
+        Dim para = Opens(Of ParaForm)(counter.CommandConfigureCounter)
         Assert.True(para.Visible)
         Assert.Equal(2, para.SSTab1.SelectedIndex)
     End Sub
 
     <Fact>
     Public Sub Counter_LogsLatchAndResetButtonsClearCardFlags()
-        Dim main = Start()
-        main.CommandCounter.PerformClick()
-        Dim counter = Global.Motion2210.My.MyProject.Forms.FormCounter
+        Dim counter = Opens(Of FormCounter)(Start().CommandCounter)
         counter.OptionAutoLatch(1).Checked = True
         d2210_config_CUN_CLR(0, 0, 1)
         Try
@@ -157,8 +106,7 @@ Public Class MainJobsTests
     <Fact>
     Public Sub Exit_ClosesTheProgramsForms()
         Dim main = Start()
-        main.CB_ParaSet.PerformClick()
-        Dim para = Global.Motion2210.My.MyProject.Forms.ParaForm
+        Dim para = Opens(Of ParaForm)(main.CB_ParaSet)
 
         main.CB_Exit.PerformClick()
 

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Linq
-Imports System.Windows.Forms
 Imports Motion2210
 Imports Xunit
 
@@ -9,24 +6,12 @@ Imports Xunit
 ''' 在模拟卡上看 Timer1 显示的位置和速度。每个测试结束时恢复 Motion_set.txt。
 ''' </summary>
 Public Class MotionFormTests
-    Implements IDisposable
+    Inherits TestSupport
 
-    Private ReadOnly savedMotPara As Byte()
-    '先于程序的窗体打开、拒绝关闭：主窗体关闭时 Fenratix_Shutdown 关到它就停，不执行 End
-    Private ReadOnly host As New Form With {.ShowInTaskbar = False}
-    Private hostMayClose As Boolean
     Private ReadOnly f As MotionForm
 
     Public Sub New()
-        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
-        savedMotPara = File.ReadAllBytes("Motion_set.txt")
-        AddHandler host.FormClosing, Sub(sender, e) e.Cancel = Not hostMayClose
-        host.Show()
-
-        Dim main As New MainForm()
-        main.Show()
-        main.CB_TestMotion.PerformClick()
-        f = Global.Motion2210.My.MyProject.Forms.MotionForm
+        f = Opens(Of MotionForm)(Start().CB_TestMotion)
         '只选第0轴，速度调快，相对运动，位置清零
         f._ChB_MotionAxis_0.Checked = True
         f._ChB_MotionAxis_1.Checked = False
@@ -36,31 +21,12 @@ Public Class MotionFormTests
         f.CB_ClrPos.PerformClick()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        d2210_emg_stop()
-        For Each form As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-            form.Close()
-        Next
-        hostMayClose = True
-        host.Close()
-        File.WriteAllBytes("Motion_set.txt", savedMotPara)
-    End Sub
-
-    '处理窗体消息（Timer1 刷新显示），直到条件成立或超时；每轮调用 seen
-    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal ms As Integer = 5000, Optional ByVal seen As Action = Nothing) As Boolean
-        Dim watch = Stopwatch.StartNew()
-        While Not condition() AndAlso watch.ElapsedMilliseconds < ms
-            Application.DoEvents()
-            If seen IsNot Nothing Then seen()
-            Threading.Thread.Sleep(5)
-        End While
-        Return condition()
-    End Function
-
-    '先等显示出运动，再等两轴速度都回到 0
-    Private Function MoveDone() As Boolean
-        WaitFor(Function() f._T_SpeedAxis_0.Text <> "0" OrElse f._T_SpeedAxis_1.Text <> "0")
-        Return WaitFor(Function() f._T_SpeedAxis_0.Text = "0" AndAlso f._T_SpeedAxis_1.Text = "0")
+    '先等显示出运动，再等两轴速度都回到 0、位置显示赶上卡上停下的位置
+    '（Timer1 逐轴先读位置后读速度，运动在两次读之间结束时速度已是 0 而位置还是旧值）；每轮调用 seen
+    Private Function MoveDone(Optional ByVal seen As Action = Nothing) As Boolean
+        WaitFor(Function() f._T_SpeedAxis_0.Text <> "0" OrElse f._T_SpeedAxis_1.Text <> "0", 5000, seen)
+        Return WaitFor(Function() f._T_SpeedAxis_0.Text = "0" AndAlso f._T_SpeedAxis_1.Text = "0" AndAlso
+                           f._T_PosAxis_0.Text = CStr(d2210_get_position(0)) AndAlso f._T_PosAxis_1.Text = CStr(d2210_get_position(1)), 5000, seen)
     End Function
 
     <Fact>
@@ -133,9 +99,7 @@ Public Class MotionFormTests
 
         f.CB_Start.PerformClick()
 
-        WaitFor(Function() f._T_SpeedAxis_0.Text <> "0" OrElse f._T_SpeedAxis_1.Text <> "0")
-        Assert.True(WaitFor(Function() f._T_SpeedAxis_0.Text = "0" AndAlso f._T_SpeedAxis_1.Text = "0", 5000,
-                            Sub() below = below OrElse Val(f._T_PosAxis_1.Text) < 0))
+        Assert.True(MoveDone(Sub() below = below OrElse Val(f._T_PosAxis_1.Text) < 0))
         Assert.Equal("2000", f._T_PosAxis_0.Text)
         Assert.Equal("2000", f._T_PosAxis_1.Text)
         Assert.False(below)
