@@ -200,6 +200,25 @@ public class MoveTestTests
         }
     }
 
+    // A click on a drop-down cell of the 多轴运动 right grid makes it current and edits it (the
+    // first such edit on the page used to end in an exception); the choice is written when the
+    // edit ends, as when the grid is left.
+    [Fact]
+    public void ChoosingInAMultiAxisDropDownCellKeepsTheGrid()
+    {
+        using (var s = new Session("DMC5800-0"))
+        {
+            s.Get<TabControl>("testControl").SelectedIndex = 1;
+            var grid = s.Get<DataGridView>("multiDataGridRight");
+            Func<string, DataGridViewCell> cell = title => grid.Rows.Cast<DataGridViewRow>()
+                .First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[1];
+            grid.CurrentCell = cell("位置坐标类型");
+            ((ComboBox)grid.EditingControl).SelectedItem = "绝对坐标";
+            grid.EndEdit();
+            Assert.Equal("绝对坐标", cell("位置坐标类型").Value);
+        }
+    }
+
     // The text of a MessageBox window (a label on .NET, a field of Mono's message box form).
     static string MessageText(Form box)
     {

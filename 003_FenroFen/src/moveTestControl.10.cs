@@ -38,6 +38,10 @@ namespace FenroFen
         /// </summary>
         private void LayoutUI()
         {
+            // 在建表格之前先取一次 BindingContext, 让窗体现在就建立它。否则 Mono 到第一次编辑下拉框单元格时
+            // 才建立, 各表格随之结束编辑并提交正要编辑的单元格; 多轴运动右表格提交后立即重建
+            // (multiDataGridRight_CellValueChanged), 接着的 BeginEdit 就找不到原来的列而越界
+            BindingContext context = this.BindingContext;
             List<PictureBox>[] ledRows = new List<PictureBox>[] { p_ALM, p_PEL, p_MEL, p_EMG, p_ORG };
             List<PictureBox>[] ledRows2 = new List<PictureBox>[] { p_ALM2, p_PEL2, p_MEL2, p_EMG2, p_ORG2 };
             // 左边留给信号名称, 其余宽度按轴数平分
