@@ -55,7 +55,7 @@ public class MoveTestTests
         using (var s = new Session("DMC5800-0"))
         {
             Assert.Equal(0, s.Pos(0));
-            SingleAxis0(s.Page, "单轴定长运动", "5000", "10000");
+            SingleAxis0(s.Page, "单轴定长运动", "5000", "5000");     // one second: the climb is seen even on a busy machine
             s.Click("testBtn");
 
             bool climbing = false;
