@@ -66,7 +66,6 @@ namespace FenroFen
             this.enableCheck.TabIndex = 0;
             this.enableCheck.Text = "PWM使能";
             this.enableCheck.UseVisualStyleBackColor = true;
-            this.enableCheck.Click += new System.EventHandler(this.enableCheck_Click);
             // 
             // label1
             // 

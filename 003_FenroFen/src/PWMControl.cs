@@ -4,7 +4,7 @@ using System.Windows.Forms;
 namespace FenroFen
 {
     /// <summary>
-    /// PWM设置页：PWM 输出使能，按通道设置占空比和频率。
+    /// PWM设置页：PWM 使能，按通道设置占空比和频率，设置后由控制卡保持。
     /// </summary>
     public partial class PWMControl : UserControl
     {
@@ -20,31 +20,26 @@ namespace FenroFen
         {
             pwmNoCombo.SelectedIndex = 0;
             setString();
-            readPWM();
+            if (m_cardNo == -1)
+                return;
+            // 从控制卡读回使能状态
+            ushort enable = 0;
+            CardFunction.m_LTDMC.get_pwm_enable((ushort)m_cardNo, ref enable);
+            enableCheck.Checked = enable == 1;
         }
 
         /// <summary>
-        /// 从控制卡读回使能状态和当前通道的占空比、频率
+        /// 从控制卡读回当前通道的占空比、频率
         /// </summary>
         private void readPWM()
         {
             if (m_cardNo == -1)
                 return;
-            ushort enable = 0;
             double duty = 0;
             double fre = 0;
-            CardFunction.m_LTDMC.get_pwm_enable((ushort)m_cardNo, ref enable);
             CardFunction.m_LTDMC.get_pwm_output((ushort)m_cardNo, (ushort)pwmNoCombo.SelectedIndex, ref duty, ref fre);
-            enableCheck.Checked = enable == 1;
             dutyText.Text = duty.ToString();
             freText.Text = fre.ToString();
-        }
-
-        private void enableCheck_Click(object sender, EventArgs e)
-        {
-            if (m_cardNo == -1)
-                return;
-            CardFunction.m_LTDMC.set_pwm_enable((ushort)m_cardNo, (ushort)(enableCheck.Checked ? 1 : 0));
         }
 
         private void pwmNoCombo_SelectedIndexChanged(object sender, EventArgs e)
@@ -73,6 +68,7 @@ namespace FenroFen
                 return;
             }
             // 占空比 0~1，频率单位 Hz
+            CardFunction.m_LTDMC.set_pwm_enable((ushort)m_cardNo, (ushort)(enableCheck.Checked ? 1 : 0));
             CardFunction.m_LTDMC.set_pwm_output((ushort)m_cardNo, (ushort)pwmNoCombo.SelectedIndex, duty, fre);
             readPWM();
         }

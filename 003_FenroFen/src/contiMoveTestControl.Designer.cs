@@ -28,23 +28,13 @@ namespace FenroFen
         /// </summary>
         private void InitializeComponent()
         {
-            this.components = new System.ComponentModel.Container();
             this.axisGroup = new System.Windows.Forms.GroupBox();
-            this.label1 = new System.Windows.Forms.Label();
-            this.crdCombo = new System.Windows.Forms.ComboBox();
             this.contiDataGrid = new System.Windows.Forms.DataGridView();
             this.addBtn = new System.Windows.Forms.Button();
             this.deleteBtn = new System.Windows.Forms.Button();
             this.clearBtn = new System.Windows.Forms.Button();
             this.startBtn = new System.Windows.Forms.Button();
-            this.pauseBtn = new System.Windows.Forms.Button();
             this.stopBtn = new System.Windows.Forms.Button();
-            this.label2 = new System.Windows.Forms.Label();
-            this.stateLabel = new System.Windows.Forms.Label();
-            this.label3 = new System.Windows.Forms.Label();
-            this.markLabel = new System.Windows.Forms.Label();
-            this.label4 = new System.Windows.Forms.Label();
-            this.spaceLabel = new System.Windows.Forms.Label();
             this.label5 = new System.Windows.Forms.Label();
             this.label6 = new System.Windows.Forms.Label();
             this.typeCombo = new System.Windows.Forms.ComboBox();
@@ -65,7 +55,6 @@ namespace FenroFen
             this.leadColumn = new System.Windows.Forms.DataGridViewTextBoxColumn();
             this.pinColumn = new System.Windows.Forms.DataGridViewTextBoxColumn();
             this.timeColumn = new System.Windows.Forms.DataGridViewTextBoxColumn();
-            this.contiTimer = new System.Windows.Forms.Timer(this.components);
             ((System.ComponentModel.ISupportInitialize)(this.contiDataGrid)).BeginInit();
             this.SuspendLayout();
             // 
@@ -73,29 +62,10 @@ namespace FenroFen
             // 
             this.axisGroup.Location = new System.Drawing.Point(6, 6);
             this.axisGroup.Name = "axisGroup";
-            this.axisGroup.Size = new System.Drawing.Size(600, 55);
+            this.axisGroup.Size = new System.Drawing.Size(340, 55);
             this.axisGroup.TabIndex = 0;
             this.axisGroup.TabStop = false;
             this.axisGroup.Text = "插补轴选择";
-            // 
-            // label1
-            // 
-            this.label1.AutoSize = true;
-            this.label1.Location = new System.Drawing.Point(630, 30);
-            this.label1.Name = "label1";
-            this.label1.TabIndex = 1;
-            this.label1.Text = "坐标系";
-            // 
-            // crdCombo
-            // 
-            this.crdCombo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList;
-            this.crdCombo.Items.AddRange(new object[] {
-            "0",
-            "1"});
-            this.crdCombo.Location = new System.Drawing.Point(680, 26);
-            this.crdCombo.Name = "crdCombo";
-            this.crdCombo.Size = new System.Drawing.Size(60, 20);
-            this.crdCombo.TabIndex = 2;
             // 
             // contiDataGrid
             // 
@@ -308,106 +278,35 @@ namespace FenroFen
             this.startBtn.UseVisualStyleBackColor = true;
             this.startBtn.Click += new System.EventHandler(this.startBtn_Click);
             // 
-            // pauseBtn
-            // 
-            this.pauseBtn.Location = new System.Drawing.Point(384, 460);
-            this.pauseBtn.Name = "pauseBtn";
-            this.pauseBtn.Size = new System.Drawing.Size(75, 23);
-            this.pauseBtn.TabIndex = 8;
-            this.pauseBtn.Text = "暂停";
-            this.pauseBtn.UseVisualStyleBackColor = true;
-            this.pauseBtn.Click += new System.EventHandler(this.pauseBtn_Click);
-            // 
             // stopBtn
             // 
-            this.stopBtn.Location = new System.Drawing.Point(468, 460);
+            this.stopBtn.Location = new System.Drawing.Point(384, 460);
             this.stopBtn.Name = "stopBtn";
             this.stopBtn.Size = new System.Drawing.Size(75, 23);
-            this.stopBtn.TabIndex = 9;
+            this.stopBtn.TabIndex = 8;
             this.stopBtn.Text = "停止";
             this.stopBtn.UseVisualStyleBackColor = true;
             this.stopBtn.Click += new System.EventHandler(this.stopBtn_Click);
             // 
-            // label2
-            // 
-            this.label2.AutoSize = true;
-            this.label2.Location = new System.Drawing.Point(6, 500);
-            this.label2.Name = "label2";
-            this.label2.TabIndex = 10;
-            this.label2.Text = "运行状态";
-            // 
-            // stateLabel
-            // 
-            this.stateLabel.AutoSize = true;
-            this.stateLabel.Location = new System.Drawing.Point(70, 500);
-            this.stateLabel.Name = "stateLabel";
-            this.stateLabel.TabIndex = 11;
-            this.stateLabel.Text = "停止";
-            // 
-            // label3
-            // 
-            this.label3.AutoSize = true;
-            this.label3.Location = new System.Drawing.Point(160, 500);
-            this.label3.Name = "label3";
-            this.label3.TabIndex = 12;
-            this.label3.Text = "当前段号";
-            // 
-            // markLabel
-            // 
-            this.markLabel.AutoSize = true;
-            this.markLabel.Location = new System.Drawing.Point(224, 500);
-            this.markLabel.Name = "markLabel";
-            this.markLabel.TabIndex = 13;
-            this.markLabel.Text = "0";
-            // 
-            // label4
-            // 
-            this.label4.AutoSize = true;
-            this.label4.Location = new System.Drawing.Point(300, 500);
-            this.label4.Name = "label4";
-            this.label4.TabIndex = 14;
-            this.label4.Text = "剩余空间";
-            // 
-            // spaceLabel
-            // 
-            this.spaceLabel.AutoSize = true;
-            this.spaceLabel.Location = new System.Drawing.Point(364, 500);
-            this.spaceLabel.Name = "spaceLabel";
-            this.spaceLabel.TabIndex = 15;
-            this.spaceLabel.Text = "0";
-            // 
             // label5
             // 
             this.label5.AutoSize = true;
-            this.label5.Location = new System.Drawing.Point(6, 535);
+            this.label5.Location = new System.Drawing.Point(6, 500);
             this.label5.Name = "label5";
-            this.label5.TabIndex = 16;
+            this.label5.TabIndex = 9;
             this.label5.Text = "直线插补：参数1~6为各插补轴终点；圆弧插补：参数1、2为终点，参数3、4为圆心；螺旋插补：另以参数5为第三轴终点。坐标模式 0相对 1绝对；方向 0顺时针 1逆时针；IO输出时方向列为输出电平";
-            // 
-            // contiTimer
-            // 
-            this.contiTimer.Tick += new System.EventHandler(this.contiTimer_Tick);
             // 
             // contiMoveTestControl
             // 
             this.AutoScaleDimensions = new System.Drawing.SizeF(6F, 12F);
             this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
             this.Controls.Add(this.axisGroup);
-            this.Controls.Add(this.label1);
-            this.Controls.Add(this.crdCombo);
             this.Controls.Add(this.contiDataGrid);
             this.Controls.Add(this.addBtn);
             this.Controls.Add(this.deleteBtn);
             this.Controls.Add(this.clearBtn);
             this.Controls.Add(this.startBtn);
-            this.Controls.Add(this.pauseBtn);
             this.Controls.Add(this.stopBtn);
-            this.Controls.Add(this.label2);
-            this.Controls.Add(this.stateLabel);
-            this.Controls.Add(this.label3);
-            this.Controls.Add(this.markLabel);
-            this.Controls.Add(this.label4);
-            this.Controls.Add(this.spaceLabel);
             this.Controls.Add(this.label5);
             this.Controls.Add(this.label6);
             this.Controls.Add(this.typeCombo);
@@ -423,21 +322,12 @@ namespace FenroFen
         #endregion
 
         private System.Windows.Forms.GroupBox axisGroup;
-        private System.Windows.Forms.Label label1;
-        private System.Windows.Forms.ComboBox crdCombo;
         private System.Windows.Forms.DataGridView contiDataGrid;
         private System.Windows.Forms.Button addBtn;
         private System.Windows.Forms.Button deleteBtn;
         private System.Windows.Forms.Button clearBtn;
         private System.Windows.Forms.Button startBtn;
-        private System.Windows.Forms.Button pauseBtn;
         private System.Windows.Forms.Button stopBtn;
-        private System.Windows.Forms.Label label2;
-        private System.Windows.Forms.Label stateLabel;
-        private System.Windows.Forms.Label label3;
-        private System.Windows.Forms.Label markLabel;
-        private System.Windows.Forms.Label label4;
-        private System.Windows.Forms.Label spaceLabel;
         private System.Windows.Forms.Label label5;
         private System.Windows.Forms.Label label6;
         private System.Windows.Forms.ComboBox typeCombo;
@@ -458,6 +348,5 @@ namespace FenroFen
         private System.Windows.Forms.DataGridViewTextBoxColumn leadColumn;
         private System.Windows.Forms.DataGridViewTextBoxColumn pinColumn;
         private System.Windows.Forms.DataGridViewTextBoxColumn timeColumn;
-        private System.Windows.Forms.Timer contiTimer;
     }
 }

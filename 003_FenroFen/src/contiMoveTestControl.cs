@@ -5,8 +5,8 @@ using System.Windows.Forms;
 namespace FenroFen
 {
     /// <summary>
-    /// 连续运动测试页：编辑连续插补段列表（直线、圆弧、螺旋、延时、IO 输出），
-    /// 打开插补缓冲区逐段写入后启动，并显示插补状态。
+    /// 连续运动测试页：编辑连续插补段列表（直线、圆弧、螺旋、IO 输出），
+    /// 打开插补缓冲区逐段写入后启动，停止时结束插补。
     /// </summary>
     public partial class contiMoveTestControl : UserControl
     {
@@ -16,7 +16,7 @@ namespace FenroFen
 
         private List<operaTypeMsg> m_operaList = new List<operaTypeMsg>();
         // 插补类型，与 typeCombo 的选项顺序一致
-        private string[] m_typeNames = new string[] { "直线插补", "圆弧插补", "螺旋插补", "延时", "IO输出" };
+        private string[] m_typeNames = new string[] { "直线插补", "圆弧插补", "螺旋插补", "IO输出" };
         private CheckBox[] c_axis;
 
         public contiMoveTestControl()
@@ -35,9 +35,9 @@ namespace FenroFen
                 typeCombo.Items.Add(tmpString);
             }
             typeCombo.SelectedIndex = 0;
-            // 插补轴选择
-            c_axis = new CheckBox[m_totalAxisNum];
-            for (int i = 0; i < m_totalAxisNum; i++)
+            // 插补轴选择，每段最多 6 个轴
+            c_axis = new CheckBox[Math.Min(m_totalAxisNum, 6)];
+            for (int i = 0; i < c_axis.Length; i++)
             {
                 c_axis[i] = new CheckBox();
                 c_axis[i].AutoSize = true;
@@ -46,7 +46,6 @@ namespace FenroFen
                 c_axis[i].Location = new System.Drawing.Point(15 + i * 55, 22);
                 axisGroup.Controls.Add(c_axis[i]);
             }
-            crdCombo.SelectedIndex = 0;
             setString();
         }
 
@@ -145,9 +144,9 @@ namespace FenroFen
             if (m_cardNo == -1 || m_operaList.Count == 0)
                 return;
             ushort cardNo = (ushort)m_cardNo;
-            ushort crd = (ushort)crdCombo.SelectedIndex;
+            ushort crd = 0;
             List<ushort> axes = new List<ushort>();
-            for (int i = 0; i < m_totalAxisNum; i++)
+            for (int i = 0; i < c_axis.Length; i++)
             {
                 if (c_axis[i].Checked)
                     axes.Add((ushort)i);
@@ -178,7 +177,7 @@ namespace FenroFen
                     case 0:
                         // 直线插补：参数1~n 为各插补轴终点
                         int[] pos = new int[axisList.Length];
-                        for (int i = 0; i < axisList.Length && i < 6; i++)
+                        for (int i = 0; i < axisList.Length; i++)
                         {
                             pos[i] = (int)msg.axisList[i];
                         }
@@ -199,10 +198,6 @@ namespace FenroFen
                             new int[] { (int)msg.axisList[2], (int)msg.axisList[3] }, (ushort)msg.dir, msg.lead, (ushort)msg.posi_mode);
                         break;
                     case 3:
-                        // 延时：时间(ms)
-                        CardFunction.m_LTDMC.conti_delay(cardNo, crd, msg.reverseTime);
-                        break;
-                    case 4:
                         // IO输出：输出口、电平（方向列）、反转时间
                         CardFunction.m_LTDMC.conti_write_outbit(cardNo, crd, (ushort)msg.pin, (ushort)msg.dir, msg.reverseTime);
                         break;
@@ -210,14 +205,6 @@ namespace FenroFen
             }
             CardFunction.m_LTDMC.conti_start_list(cardNo, crd);
             CardFunction.m_LTDMC.conti_close_list(cardNo, crd);
-            contiTimer.Enabled = true;
-        }
-
-        private void pauseBtn_Click(object sender, EventArgs e)
-        {
-            if (m_cardNo == -1)
-                return;
-            CardFunction.m_LTDMC.conti_pause_list((ushort)m_cardNo, (ushort)crdCombo.SelectedIndex);
         }
 
         private void stopBtn_Click(object sender, EventArgs e)
@@ -225,26 +212,7 @@ namespace FenroFen
             if (m_cardNo == -1)
                 return;
             // 减速停止
-            CardFunction.m_LTDMC.conti_stop_list((ushort)m_cardNo, (ushort)crdCombo.SelectedIndex, 0);
-        }
-
-        /// <summary>
-        /// 插补状态：0 停止，其它为运行
-        /// </summary>
-        private void contiTimer_Tick(object sender, EventArgs e)
-        {
-            ushort cardNo = (ushort)m_cardNo;
-            ushort crd = (ushort)crdCombo.SelectedIndex;
-            short state = CardFunction.m_LTDMC.conti_get_run_state(cardNo, crd);
-            string stateText = (state == 0) ? "停止" : "运行";
-            GlobalVariables.g_LangManager.GetControlContext(stateText, ref stateText);
-            stateLabel.Text = stateText;
-            markLabel.Text = CardFunction.m_LTDMC.conti_read_current_mark(cardNo, crd).ToString();
-            spaceLabel.Text = CardFunction.m_LTDMC.conti_remain_space(cardNo, crd).ToString();
-            if (state == 0)
-            {
-                contiTimer.Enabled = false;
-            }
+            CardFunction.m_LTDMC.conti_stop_list((ushort)m_cardNo, 0, 0);
         }
 
         private void setString()
