@@ -104,7 +104,8 @@ namespace FenroFen
         public static short dmc_change_speed(ushort c, ushort a, double vel, double t) { return S(c).ChangeSpeed(a, vel); }
         public static short dmc_reset_target_position(ushort c, ushort a, int dist, ushort mode) { return S(c).ResetTarget(a, dist, mode == 0 ? 0 : 1); }
         public static short dmc_home_move(ushort c, ushort a) { double v = G(c, "home" + a, 0, 0, 0, 0)[1]; return S(c).Home(a, v > 0 ? v : AxMax(c, a)); }
-        public static short dmc_handwheel_move(ushort c, ushort a) { return S(c).HandMove(a); }
+        // 手轮运动：最近一次设置的是多轴手轮（_extern）时，表中各轴一起进入手轮模式
+        public static short dmc_handwheel_move(ushort c, ushort a) { double[] v = G(c, "hwx", 0, 0); if (G(c, "hwext", 0)[0] == 0) return S(c).HandMove(a); for (int i = 0; i < v[1]; i++) S(c).HandMove(I(v[2 + i])); return 0; }
         public static short dmc_stop(ushort c, ushort a, ushort mode) { return S(c).Stop(a); }
         public static short dmc_stop_multicoor(ushort c, ushort crd, ushort mode) { foreach (int a in S(c).GetCrd(crd)) S(c).Stop(a); return 0; }
         public static short dmc_emg_stop(ushort c) { return S(c).StopAll(); }
@@ -126,13 +127,14 @@ namespace FenroFen
         // 手轮
         public static short dmc_set_handwheel_channel(ushort c, ushort index) { return S(c).Set("hwch", index); }
         public static short dmc_get_handwheel_channel(ushort c, ref ushort index) { index = U(G(c, "hwch", 0)[0]); return 0; }
-        public static short dmc_set_handwheel_inmode(ushort c, ushort a, ushort mode, int multi, double vh) { return S(c).Set("hw" + a, mode, multi, vh); }
+        public static short dmc_set_handwheel_inmode(ushort c, ushort a, ushort mode, int multi, double vh) { S(c).Set("hwext", 0); return S(c).Set("hw" + a, mode, multi, vh); }
         public static short dmc_get_handwheel_inmode(ushort c, ushort a, ref ushort mode, ref int multi, ref double vh) { double[] v = G(c, "hw" + a, 0, 1, 0); mode = U(v[0]); multi = I(v[1]); vh = v[2]; return 0; }
         public static short dmc_set_handwheel_inmode_extern(ushort c, ushort mode, ushort n, ushort[] axes, int[] multi)
         {
             double[] v = new double[2 + 2 * n];
             v[0] = mode; v[1] = n;
             for (int i = 0; i < n; i++) { v[2 + i] = axes[i]; v[2 + n + i] = multi[i]; }
+            S(c).Set("hwext", 1);
             return S(c).Set("hwx", v);
         }
         public static short dmc_get_handwheel_inmode_extern(ushort c, ref ushort mode, ref ushort n, ushort[] axes, int[] multi)
@@ -144,7 +146,7 @@ namespace FenroFen
         }
 
         // 原点锁存
-        public static short dmc_set_homelatch_mode(ushort c, ushort a, ushort en, ushort logic, ushort src) { S(c).HomeLatchOn(a, en != 0); return S(c).Set("hl" + a, en, logic, src); }
+        public static short dmc_set_homelatch_mode(ushort c, ushort a, ushort en, ushort logic, ushort src) { S(c).HomeLatchOn(a, en != 0, src); return S(c).Set("hl" + a, en, logic, src); }
         public static short dmc_get_homelatch_mode(ushort c, ushort a, ref ushort en, ref ushort logic, ref ushort src) { double[] v = G(c, "hl" + a, 0, 0, 0); en = U(v[0]); logic = U(v[1]); src = U(v[2]); return 0; }
         public static short dmc_get_homelatch_flag(ushort c, ushort a) { return (short)S(c).HomeFlag(a); }
         public static short dmc_reset_homelatch_flag(ushort c, ushort a) { return S(c).HomeReset(a); }
@@ -153,7 +155,7 @@ namespace FenroFen
         // 高速锁存（设置锁存方式即使能；latch_source 0 锁指令位置，其余锁编码器）
         public static short dmc_set_ltc_mode(ushort c, ushort a, ushort logic, ushort mode, double filter) { return S(c).Set("ltc" + a, logic, mode, filter); }
         public static short dmc_get_ltc_mode(ushort c, ushort a, ref ushort logic, ref ushort mode, ref double filter) { double[] v = G(c, "ltc" + a, 0, 0, 0); logic = U(v[0]); mode = U(v[1]); filter = v[2]; return 0; }
-        public static short dmc_set_latch_mode(ushort c, ushort a, ushort mode, ushort src, ushort ch) { S(c).LatchOn(a, true, src); return S(c).Set("lm" + a, mode, src, ch); }
+        public static short dmc_set_latch_mode(ushort c, ushort a, ushort mode, ushort src, ushort ch) { S(c).LatchOn(a, true, src, mode == 0); return S(c).Set("lm" + a, mode, src, ch); }
         public static short dmc_get_latch_mode(ushort c, ushort a, ref ushort mode, ref ushort src, ref ushort ch) { double[] v = G(c, "lm" + a, 0, 0, 0); mode = U(v[0]); src = U(v[1]); ch = U(v[2]); return 0; }
         public static int dmc_get_latch_value(ushort c, ushort a) { return S(c).LatchValue(a, int.MaxValue); }
         public static short dmc_get_latch_flag(ushort c, ushort a) { return (short)(S(c).LatchCount(a) > 0 ? 1 : 0); }

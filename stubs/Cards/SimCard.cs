@@ -14,8 +14,8 @@ namespace FenroFen
         public double Pos, Shift, Vel;          // 指令位置、运动中改写位置的偏移、当前速度
         public int EncOff;                       // 编码器 = 指令位置 + EncOff
         public SimMove Mv;                       // 当前运动（null 为停止）
-        public bool Hand, LtcOn, HomeLtcOn, HomeFlag;
-        public int HomeVal, LtcSrc;
+        public bool Hand, LtcOn, LtcOnce, HomeLtcOn, HomeFlag;   // LtcOnce：单次锁存
+        public int HomeVal, LtcSrc, HomeSrc;                       // 锁存源：0 指令位置，其余编码器
         public List<int> Latched = new List<int>();
         public int CmdPos { get { return (int)Math.Round(Pos); } }
         public int Enc { get { return CmdPos + EncOff; } }
@@ -326,13 +326,13 @@ namespace FenroFen
             double op = x.Pos;
             x.Pos = np;
             if (!((op < 0 && np >= 0) || (op > 0 && np <= 0))) return;
-            if (x.HomeLtcOn && !x.HomeFlag) { x.HomeFlag = true; x.HomeVal = x.EncOff; }
-            if (x.LtcOn) x.Latched.Add(x.LtcSrc == 0 ? 0 : x.EncOff);
+            if (x.HomeLtcOn && !x.HomeFlag) { x.HomeFlag = true; x.HomeVal = x.HomeSrc == 0 ? 0 : x.EncOff; }
+            if (x.LtcOn && !(x.LtcOnce && x.Latched.Count > 0)) x.Latched.Add(x.LtcSrc == 0 ? 0 : x.EncOff);
         }
 
         // ---------------- 锁存 ----------------
-        public void LatchOn(int a, bool on, int src) { lock (this) { Ax(a).LtcOn = on; Ax(a).LtcSrc = src; } }
-        public void HomeLatchOn(int a, bool on) { lock (this) Ax(a).HomeLtcOn = on; }
+        public void LatchOn(int a, bool on, int src, bool once = false) { lock (this) { Ax(a).LtcOn = on; Ax(a).LtcSrc = src; Ax(a).LtcOnce = once; } }
+        public void HomeLatchOn(int a, bool on, int src = 1) { lock (this) { Ax(a).HomeLtcOn = on; Ax(a).HomeSrc = src; } }
         public int LatchCount(int a) { lock (this) { Tick(); return Ax(a).Latched.Count; } }
         public int LatchValue(int a, int i)
         {
