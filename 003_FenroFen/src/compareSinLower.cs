@@ -1900,9 +1900,9 @@ namespace FenroFen
             // These defaults apply when the table has no matching row. sPara 0 keeps the T profile
             // described at set_s_profile.
             double speed = 1e3, acc = 1e3, dec = 1e3, sPara = 0;
-            ushort dir = 1;
-            if (posRadio1.Checked == true)
-                dir = 0;
+            ushort dir = 0;
+            if (posRadio1.Checked != true)
+                dir = 1;
             if (m_table.Rows.Count > 0)
             {
                 foreach (DataRow dr in m_table.Rows)
