@@ -25,15 +25,13 @@ public class ComparePvtTests
             Main = Open(card, tab);
             try
             {
-                var tests = Field<TabControl>(OpenMoveTest(Main, tab), "testControl");   // every job starts from position 0
-                tests.SelectedTab = tests.TabPages.Cast<TabPage>().First(p => p.Text == title);
-                Page = (C)tests.SelectedTab.Controls[0];
-                Pump(100);                             // shown and painted: a graph takes its scale at paint
+                // every job starts from position 0; shown and painted: a graph takes its scale at paint
+                Page = ShowPage<C>(OpenMoveTest(Main, tab), title);
             }
             catch { Close(Main); throw; }
         }
 
-        public T Get<T>(string field) => (T)typeof(C).GetField(field, Hidden).GetValue(Page);
+        public T Get<T>(string field) => Field<T>(Page, field);
 
         public void Click(string button) => Get<Button>(button).PerformClick();
 
@@ -49,10 +47,6 @@ public class ComparePvtTests
 
     static void MouseDown(Control c, int x, int y) =>
         typeof(Control).GetMethod("OnMouseDown", Hidden).Invoke(c, new object[] { new MouseEventArgs(MouseButtons.Left, 1, x, y, 0) });
-
-    // Types a value into the grid row whose first cell shows title (column = axis number).
-    static void SetCell(DataGridView grid, string title, int column, object value) =>
-        grid.Rows.Cast<DataGridViewRow>().First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[column].Value = value;
 
     // The text of a MessageBox window (a label on .NET, a field of Mono's message box form).
     static string MessageText(Form box)
@@ -77,7 +71,7 @@ public class ComparePvtTests
     // 清除数据 and 配置比较器, axis 0 at 1000 p/s, 绝对坐标 (the clicked values are positions).
     static void Prepare(Session<compareSinLower> s)
     {
-        SetCell(s.Get<DataGridView>("sinCompareDgv"), "最大速度(p/s)", 1, "1000");
+        SetRow(s.Get<DataGridView>("sinCompareDgv"), "最大速度(p/s)", 1, "1000");
         s.Click("comClearPointBtn");
         s.Click("comConfigBtn");
         s.Get<RadioButton>("posRadio2").Checked = true;

@@ -183,14 +183,13 @@ public class ConfigStatusTests
             Assert.Equal("已连接", Find<Label>(can, "stateLabel").Text);
 
             var out3 = Find<CheckBox>(can, "out3");
-            MethodInfo click = typeof(CheckBox).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic);
-            click.Invoke(out3, new object[] { EventArgs.Empty });
+            Tick(out3);
             Assert.Equal(1, CardFunction.m_LTDMC.read_can_outbit(0, 1, 3));
             Assert.Equal(0, CardFunction.m_LTDMC.read_can_outbit(0, 1, 2));
             Pump(300);                                   // refreshed from the card
             Assert.True(out3.Checked);
 
-            click.Invoke(out3, new object[] { EventArgs.Empty });
+            Tick(out3);
             Assert.Equal(0, CardFunction.m_LTDMC.read_can_outbit(0, 1, 3));
         }
         finally { Close(main); }

@@ -12,24 +12,12 @@ public class ContiPwmTests
 {
     static IDMCCard<LTDMC> Card => CardFunction.m_LTDMC;
 
-    // The page named title of 运动测试, shown (its Load runs when it is first shown).
-    static T ShowPage<T>(moveTestControl test, string title) where T : Control
-    {
-        var tabs = Field<TabControl>(test, "testControl");
-        tabs.SelectedTab = tabs.TabPages.Cast<TabPage>().Single(p => p.Text == title);
-        Pump(100);
-        return Find<T>(tabs.SelectedTab);
-    }
-
-    static T Get<T>(Control page, string name) =>
-        (T)page.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(page);
-
     // 添加 with the chosen 插补类型, then the row's cells typed in (column index → text).
     static void AddRow(contiMoveTestControl page, string type, params object[] cells)
     {
-        Get<ComboBox>(page, "typeCombo").SelectedItem = type;
-        Get<Button>(page, "addBtn").PerformClick();
-        var grid = Get<DataGridView>(page, "contiDataGrid");
+        Field<ComboBox>(page, "typeCombo").SelectedItem = type;
+        Field<Button>(page, "addBtn").PerformClick();
+        var grid = Field<DataGridView>(page, "contiDataGrid");
         var row = grid.Rows[grid.Rows.Count - 1];
         for (int i = 0; i < cells.Length; i += 2) row.Cells[(int)cells[i]].Value = cells[i + 1];
     }
@@ -47,7 +35,7 @@ public class ContiPwmTests
             AddRow(page, "直线插补", 1, "3000", 2, "1000", 7, "10000", 13, "1");
             AddRow(page, "直线插补", 1, "1000", 2, "-2000", 7, "10000", 13, "1");
             AddRow(page, "IO输出", 15, "3", 12, "1");
-            Get<Button>(page, "startBtn").PerformClick();
+            Field<Button>(page, "startBtn").PerformClick();
 
             int farthest = 0;
             WaitFor(() =>
@@ -71,9 +59,9 @@ public class ContiPwmTests
             var page = ShowPage<contiMoveTestControl>(OpenMoveTest(main, 0), "连续运动测试");
             ushort card = (ushort)page.m_cardNo;
             AddRow(page, "直线插补", 1, "100000", 7, "10000");   // ten seconds
-            Get<Button>(page, "startBtn").PerformClick();
+            Field<Button>(page, "startBtn").PerformClick();
             WaitFor(() => Card.get_position(card, 0) > 1000);
-            Get<Button>(page, "stopBtn").PerformClick();
+            Field<Button>(page, "stopBtn").PerformClick();
             int stopped = Card.get_position(card, 0);
             Pump(200);
             Assert.Equal(stopped, Card.get_position(card, 0));
@@ -92,7 +80,7 @@ public class ContiPwmTests
         {
             var page = ShowPage<contiMoveTestControl>(OpenMoveTest(main, 0), "连续运动测试");
             AddRow(page, "直线插补");
-            var cell = Get<DataGridView>(page, "contiDataGrid").Rows[0].Cells[7];
+            var cell = Field<DataGridView>(page, "contiDataGrid").Rows[0].Cells[7];
             string text = null;
             WithDialog<Form>(box => { text = MessageText(box); box.Close(); }, () => cell.Value = "abc", f => f.Text == "提示");
             Assert.Equal("参数输入错误", text);
@@ -114,20 +102,20 @@ public class ContiPwmTests
         try
         {
             var page = ShowPage<PWMControl>(OpenMoveTest(main, 0), "PWM设置");
-            Get<CheckBox>(page, "enableCheck").Checked = true;
-            Get<ComboBox>(page, "pwmNoCombo").SelectedIndex = 1;
-            Get<TextBox>(page, "dutyText").Text = "0.3";
-            Get<TextBox>(page, "freText").Text = "2000";
-            Get<Button>(page, "setBtn").PerformClick();
+            Field<CheckBox>(page, "enableCheck").Checked = true;
+            Field<ComboBox>(page, "pwmNoCombo").SelectedIndex = 1;
+            Field<TextBox>(page, "dutyText").Text = "0.3";
+            Field<TextBox>(page, "freText").Text = "2000";
+            Field<Button>(page, "setBtn").PerformClick();
 
             page.FindForm().Close();
             Pump(100);
             page = ShowPage<PWMControl>(OpenMoveTest(main, 0), "PWM设置");
-            Assert.True(Get<CheckBox>(page, "enableCheck").Checked);
-            Assert.Equal("0", Get<TextBox>(page, "dutyText").Text);     // channel 0 untouched
-            Get<ComboBox>(page, "pwmNoCombo").SelectedIndex = 1;
-            Assert.Equal("0.3", Get<TextBox>(page, "dutyText").Text);
-            Assert.Equal("2000", Get<TextBox>(page, "freText").Text);
+            Assert.True(Field<CheckBox>(page, "enableCheck").Checked);
+            Assert.Equal("0", Field<TextBox>(page, "dutyText").Text);     // channel 0 untouched
+            Field<ComboBox>(page, "pwmNoCombo").SelectedIndex = 1;
+            Assert.Equal("0.3", Field<TextBox>(page, "dutyText").Text);
+            Assert.Equal("2000", Field<TextBox>(page, "freText").Text);
         }
         finally { Close(main); }
     }

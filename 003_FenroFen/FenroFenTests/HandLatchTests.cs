@@ -18,25 +18,19 @@ public class HandLatchTests
         public moveTestControl Move;
         public Control Page;
 
-        public Session(string card, Type page)
+        public Session(string card, string title)
         {
             Main = Open(card);
             Move = OpenMoveTest(Main, 0);    // every job starts from position 0
-            TabControl tabs = Field<TabControl>(Move, "testControl");
-            tabs.SelectedTab = tabs.TabPages.Cast<TabPage>().First(t => t.Controls.Count > 0 && t.Controls[0].GetType() == page);
-            Page = tabs.SelectedTab.Controls[0];
-            Pump(100);
+            Page = ShowPage<Control>(Move, title);
         }
 
-        public T Get<T>(string field) =>
-            (T)Page.GetType().GetField(field, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(Page);
+        public T Get<T>(string field) => Field<T>(Page, field);
 
         public void Click(string button) => Get<Button>(button).PerformClick();
 
         // Types a value into the page grid's row whose first cell shows title (column = axis or LTC + 1).
-        public void Set(string grid, string title, int column, object value) =>
-            Get<DataGridView>(grid).Rows.Cast<DataGridViewRow>()
-                .First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[column].Value = value;
+        public void Set(string grid, string title, int column, object value) => SetRow(Page, grid, title, column, value);
 
         public string Cell(string grid, int row, int column) => Get<DataGridView>(grid).Rows[row].Cells[column].Value.ToString();
 
@@ -66,10 +60,8 @@ public class HandLatchTests
 
     // ---- 手轮测试 ----
 
-    // Ticks an axis box as a mouse click does (toggle, then its Click handler).
-    static void Tick(Session s, int axis) =>
-        typeof(CheckBox).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic)
-            .Invoke(s.Get<List<CheckBox>>("m_axisCheck")[axis], new object[] { EventArgs.Empty });
+    // Ticks an axis box as a mouse click does.
+    static void Tick(Session s, int axis) => TestSupport.Tick(s.Get<List<CheckBox>>("m_axisCheck")[axis]);
 
     // The status LED shows led_down (red) while the card reports the axis idle.
     static bool Idle(Session s, int axis) =>
@@ -78,7 +70,7 @@ public class HandLatchTests
     [Fact]
     public void MultiAxisHandwheelStartsTheCheckedAxesWithTheChosenChannelModeAndMultipliers()
     {
-        using (var s = new Session("DMC5800-0", typeof(handTest)))
+        using (var s = new Session("DMC5800-0", "手轮测试"))
         {
             s.Set("handDataGridView", "手轮关联轴数", 1, "多轴");
             s.Set("handDataGridView", "手轮输入通道", 1, "通道1");
@@ -108,7 +100,7 @@ public class HandLatchTests
     [Fact]
     public void SingleAxisHandwheelKeepsOneAxisTickedAndRunsItOn2410C()
     {
-        using (var s = new Session("DMC2410C-0", typeof(handTest)))
+        using (var s = new Session("DMC2410C-0", "手轮测试"))
         {
             Tick(s, 0);
             Tick(s, 2);                                           // 单轴: ticking #2 unticks #0
@@ -125,7 +117,7 @@ public class HandLatchTests
     [Fact]
     public void PositionBoxesFollowTheCardAndClearZeroesThem()
     {
-        using (var s = new Session("DMC5800-0", typeof(handTest)))
+        using (var s = new Session("DMC5800-0", "手轮测试"))
         {
             s.MoveAxis0(4000);
             TextBox box = s.Get<List<TextBox>>("m_position")[0];
@@ -140,7 +132,7 @@ public class HandLatchTests
     [Fact]
     public void HomeLatchCatchesTheOriginCrossingAndLocatesIt()
     {
-        using (var s = new Session("DMC5800-0", typeof(homeLatchForm)))
+        using (var s = new Session("DMC5800-0", "原点锁存测试"))
         {
             Func<long> pos = () => long.Parse(s.Cell("homeLatchStatusDgv", 0, 1));
             s.Set("HomeLatchDgv", "运动轴选择", 1, true);
@@ -169,7 +161,7 @@ public class HandLatchTests
     [Fact]
     public void HomeLatchOn2410CHomesAcrossTheOrigin()
     {
-        using (var s = new Session("DMC2410C-0", typeof(homeLatchForm)))
+        using (var s = new Session("DMC2410C-0", "原点锁存测试"))
         {
             s.MoveAxis0(5000);
             s.Set("HomeLatchDgv", "运动轴选择", 1, true);
@@ -185,7 +177,7 @@ public class HandLatchTests
     [Fact]
     public void ContinuousLatchListsEachCrossingAndSearchClampsToTheLastOne()
     {
-        using (var s = new Session("DMC5800-0", typeof(HighSpeedLatchForm)))
+        using (var s = new Session("DMC5800-0", "高速锁存测试"))
         {
             s.Set("highSpeedLatchDgv", "高速锁存模式", 1, "连续锁存");   // LTC0: axes #0-#3
             s.Get<DataGridView>("searchStatusDgv").Rows[0].Cells[1].Value = "反馈位置";

@@ -29,10 +29,7 @@ public class MoveTestTests
 
         public void Click(string button) => Get<Button>(button).PerformClick();
 
-        // Ticks a check box as a mouse click does (toggle, then its Click handler).
-        public void Tick(string box) =>
-            typeof(CheckBox).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic)
-                .Invoke(Get<CheckBox>(box), new object[] { EventArgs.Empty });
+        public void Tick(string box) => TestSupport.Tick(Get<CheckBox>(box));
 
         public void Set(string grid, string title, int column, object value) => SetRow(Page, grid, title, column, value);
 

@@ -42,6 +42,10 @@ static class TestSupport
         Pump(50);
     }
 
+    // Ticks a check box as a mouse click does (toggle, then its Click handler).
+    public static void Tick(CheckBox box) =>
+        typeof(CheckBox).GetMethod("OnClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(box, new object[] { EventArgs.Empty });
+
     public static TabControl Tabs(mainForm form) => (TabControl)form.Controls["mainTabControl"];
 
     // Clicks a button of the tab's toolbar (connectControl).
@@ -155,12 +159,25 @@ static class TestSupport
         Pump(50);
     }
 
-    public static T Field<T>(moveTestControl page, string name) =>
-        (T)typeof(moveTestControl).GetField(name, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(page);
+    // A page's own (private) field.
+    public static T Field<T>(Control page, string name) =>
+        (T)page.GetType().GetField(name, BindingFlags.Instance | BindingFlags.NonPublic).GetValue(page);
+
+    // The page T on the tab titled title of 运动测试, shown (its Load runs when it is first shown).
+    public static T ShowPage<T>(moveTestControl test, string title) where T : Control
+    {
+        var tabs = Field<TabControl>(test, "testControl");
+        tabs.SelectedTab = tabs.TabPages.Cast<TabPage>().Single(p => p.Text == title);
+        Pump(100);
+        return Find<T>(tabs.SelectedTab);
+    }
 
     // Types a value into the grid row whose first cell shows title (column = axis number).
-    public static void SetRow(moveTestControl page, string grid, string title, int column, object value) =>
-        Field<DataGridView>(page, grid).Rows.Cast<DataGridViewRow>()
+    public static void SetRow(Control page, string grid, string title, int column, object value) =>
+        SetRow(Field<DataGridView>(page, grid), title, column, value);
+
+    public static void SetRow(DataGridView grid, string title, int column, object value) =>
+        grid.Rows.Cast<DataGridViewRow>()
             .First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[column].Value = value;
 
     // 单轴运动 settings on axis 0 only.
