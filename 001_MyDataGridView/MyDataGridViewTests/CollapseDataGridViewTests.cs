@@ -1,15 +1,21 @@
-using System.Reflection;
+using System;
 using System.Windows.Forms;
 using MyDataGridView;
 using Xunit;
 
 public class CollapseDataGridViewTests
 {
+    // Clicks the row's header as the mouse does: button down and up, sent to the grid's window.
     static void ClickRowHeader(CollapseDataGridView grid, int rowIndex)
     {
-        var args = new DataGridViewCellMouseEventArgs(-1, rowIndex, 5, 5, new MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0));
-        typeof(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.Instance | BindingFlags.NonPublic)
-            .Invoke(grid, new object[] { args });
+        var rect = grid.GetRowDisplayRectangle(rowIndex, false);
+        var at = (IntPtr)(((rect.Y + 5) << 16) | 5);
+        foreach (int msg in new[] { 0x0201, 0x0202 })   // WM_LBUTTONDOWN, WM_LBUTTONUP
+        {
+            var m = Message.Create(grid.Handle, msg, (IntPtr)(msg == 0x0201 ? 1 : 0), at);
+            grid.WindowTarget.OnMessage(ref m);
+        }
+        Application.DoEvents();
     }
 
     static DataGridViewRow TextRow(string text)

@@ -46,8 +46,25 @@ namespace MyDataGridView
             }
         }
 
+        private bool m_bRowHeaderClicked; // 本次单击已引发 RowHeaderMouseClick
+
+        protected override void OnMouseClick(MouseEventArgs e)
+        {
+            HitTestInfo hit = HitTest(e.X, e.Y);
+            m_bRowHeaderClicked = false;
+            base.OnMouseClick(e);
+            // .NET raises RowHeaderMouseClick from the base call; Mono raises none for a row
+            // header, so the click is passed on here, once.
+            if (hit.Type == DataGridViewHitTestType.RowHeader && !m_bRowHeaderClicked)
+            {
+                Rectangle rect = GetCellDisplayRectangle(-1, hit.RowIndex, false);
+                OnRowHeaderMouseClick(new DataGridViewCellMouseEventArgs(-1, hit.RowIndex, e.X - rect.X, e.Y - rect.Y, e));
+            }
+        }
+
         protected override void OnRowHeaderMouseClick(DataGridViewCellMouseEventArgs e)
         {
+            m_bRowHeaderClicked = true;
             var row = this.Rows[e.RowIndex];
             if (row is  CollapseDataGridViewRow)
             {

@@ -48,13 +48,6 @@ public class ComparePvtTests
     static void MouseDown(Control c, int x, int y) =>
         typeof(Control).GetMethod("OnMouseDown", Hidden).Invoke(c, new object[] { new MouseEventArgs(MouseButtons.Left, 1, x, y, 0) });
 
-    // The text of a MessageBox window (a label on .NET, a field of Mono's message box form).
-    static string MessageText(Form box)
-    {
-        var field = box.GetType().GetField("msgbox_text", Hidden);
-        return field != null ? (string)field.GetValue(box) : Find<Label>(box)?.Text;
-    }
-
     // ---- 单轴位置比较 ----
 
     // Clicks the graph's axis line at about each pulse value; returns the points the page took.

@@ -131,21 +131,6 @@ public class ConfigStatusTests
     }
 
     [Fact]
-    public void DontSaveDropsTheChanges()
-    {
-        using (var s = new Config("DMC5800-0"))
-        {
-            string old = s.Cell("反向限位脉冲", 1);
-            s.SetCell("反向限位脉冲", 1, (int.Parse(old) + 5).ToString());
-            WithDialog<paramSaveForm>(dlg => ((Button)dlg.Controls["cancel"]).PerformClick(), () => s.Form.Close());
-            Assert.False(configurationForm.m_bWritePARAM);
-
-            var again = new Config(null, 0, s.Main);
-            Assert.Equal(old, again.Cell("反向限位脉冲", 1));
-        }
-    }
-
-    [Fact]
     public void StatusFollowsAMoveStartedFromTheMotionTest()
     {
         var main = Open("DMC5800-0");

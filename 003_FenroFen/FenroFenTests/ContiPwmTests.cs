@@ -89,10 +89,6 @@ public class ContiPwmTests
         finally { Close(main); }
     }
 
-    // The text of a MessageBox window (a label on .NET, a field of Mono's message box form).
-    static string MessageText(Form box) =>
-        (string)box.GetType().GetField("msgbox_text", BindingFlags.Instance | BindingFlags.NonPublic)?.GetValue(box) ?? Find<Label>(box)?.Text;
-
     // 设置 sends 使能 and the channel's 占空比/频率; the card holds them, so 运动测试 opened
     // again shows them.
     [Fact]

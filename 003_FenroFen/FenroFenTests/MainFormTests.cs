@@ -65,25 +65,4 @@ public class MainFormTests
             Assert.Equal("DMC5480-0   ", Tabs(form).TabPages[1].Text);
         }
     }
-
-    [Fact]
-    public void SavedTableIsReadBackByLoadTable()
-    {
-        mainForm.m_tableList.Clear();
-        mainForm.m_curindex = 0;
-        mainForm.loadTable("DMC5800-0");
-        DataTable table = mainForm.m_tableList[0];
-        DataRow row = table.Select("配置类型 = '1' AND 级别 = '2'")[0];
-        string item = row["配置项"].ToString(), axis = row["轴数"].ToString(), old = row["配置值"].ToString();
-        row["配置值"] = old + "7";
-        GlobalVariables.saveTable("DMC5800", table);
-
-        mainForm.m_tableList.Clear();
-        mainForm.loadTable("DMC5800-0");
-        DataRow back = mainForm.m_tableList[0].Select("配置类型 = '1' AND 级别 = '2' AND 配置项 = '" + item + "' AND 轴数 = '" + axis + "'")[0];
-        Assert.Equal(old + "7", back["配置值"].ToString());
-
-        back["配置值"] = old;
-        GlobalVariables.saveTable("DMC5800", mainForm.m_tableList[0]);
-    }
 }

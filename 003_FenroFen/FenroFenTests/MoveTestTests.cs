@@ -163,7 +163,7 @@ public class MoveTestTests
                           && s.Stopped(0, "MultiStatusData") && s.Stopped(1, "MultiStatusData"));
 
             // half circle around (3000, 2000) from (3000, 4000) to (3000, 0)
-            s.Set("multiDataGridRight", "运动方式选择", 1, "圆心终点式圆弧/螺旋线");
+            Choose(s.Get<DataGridView>("multiDataGridRight"), "运动方式选择", "圆心终点式圆弧/螺旋线");
             s.Set("multiDataGridLeft", "插补终点", 2, "0");
             s.Set("multiDataGridLeft", "圆心位置", 1, "3000");
             s.Set("multiDataGridLeft", "圆心位置", 2, "2000");
@@ -197,31 +197,40 @@ public class MoveTestTests
         }
     }
 
-    // A click on a drop-down cell of the 多轴运动 right grid makes it current and edits it (the
-    // first such edit on the page used to end in an exception); the choice is written when the
-    // edit ends, as when the grid is left.
+    // With a left cell being edited, a pick in 运动方式选择 shows that mode's rows at once; a click
+    // on 保存当前配置, the pick back to the line, and a check-box click after 插补速度 was typed
+    // leave the right grid whole with what was entered.
     [Fact]
-    public void ChoosingInAMultiAxisDropDownCellKeepsTheGrid()
+    public void ChangingTheMoveModeWhileEditingKeepsTheRightGridWhole()
     {
         using (var s = new Session("DMC5800-0"))
         {
-            s.Get<TabControl>("testControl").SelectedIndex = 1;
-            var grid = s.Get<DataGridView>("multiDataGridRight");
-            Func<string, DataGridViewCell> cell = title => grid.Rows.Cast<DataGridViewRow>()
-                .First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[1];
-            grid.CurrentCell = cell("位置坐标类型");
-            ((ComboBox)grid.EditingControl).SelectedItem = "绝对坐标";
-            grid.EndEdit();
-            Assert.Equal("绝对坐标", cell("位置坐标类型").Value);
-        }
-    }
+            MultiAxes(s, true, true, "直线插补运动");
+            var left = s.Get<DataGridView>("multiDataGridLeft");
+            var right = s.Get<DataGridView>("multiDataGridRight");
+            Func<string, bool> shown = title => right.Rows.Cast<DataGridViewRow>().Any(r => (r.Cells[0].Value ?? "").ToString() == title);
 
-    // The text of a MessageBox window (a label on .NET, a field of Mono's message box form).
-    static string MessageText(Form box)
-    {
-        var field = box.GetType().GetField("msgbox_text", BindingFlags.Instance | BindingFlags.NonPublic);
-        if (field != null) return (string)field.GetValue(box);
-        return Find<Label>(box)?.Text;
+            Click(Cell(left, "插补终点", 1));
+            left.EditingControl.Text = "3000";
+            Choose(right, "运动方式选择", "圆心终点式圆弧/螺旋线");
+            Pump(100);
+            Assert.True(shown("圆弧方向选择") && shown("插补圈数"));
+
+            var save = s.Get<Button>("saveBtn");
+            Click(save, 5, 5);                                // 保存当前配置
+            Assert.Equal("3000", Cell(left, "插补终点", 1).Value);
+            Choose(right, "运动方式选择", "直线插补运动");
+            Pump(100);
+            Assert.False(shown("圆弧方向选择") || shown("插补圈数"));
+
+            Click(Cell(right, "插补速度(p/s)", 1));
+            right.EditingControl.Text = "20000";
+            Click(Cell(left, "运动轴选择", 3));                // a check box
+            Pump(100);
+            Assert.Equal(2, right.Columns.Count);
+            Assert.Equal("20000", Cell(right, "插补速度(p/s)", 1).Value.ToString());
+            Assert.True(s.Form.Visible && !s.Form.IsDisposed);
+        }
     }
 
     // ---- job 3: scopes ----
@@ -263,19 +272,33 @@ public class MoveTestTests
 
     // ---- job 4: Ctrl+O output log ----
 
+    // Ctrl+O typed while a grid cell is being edited opens 输出 with the calls' return codes;
+    // after 返回 and 运动测试 again, it opens 输出 again.
     [Fact]
-    public void CtrlOOpensTheOutputWithTheCallsReturnCodes()
+    public void CtrlOOpensTheOutputFromAnEditedCellAndAfterReopening()
     {
         using (var s = new Session("DMC5800-0"))
         {
             SingleAxis0(s.Page, "单轴定长运动", "1000", "10000");
             s.Click("testBtn");
-            typeof(Control).GetMethod("OnKeyDown", BindingFlags.Instance | BindingFlags.NonPublic)
-                .Invoke(s.Form, new object[] { new KeyEventArgs(Keys.Control | Keys.O) });
-            var output = Application.OpenForms.OfType<OutputForm>().Single();
-            string log = output.Controls["outputText"].Text;
-            Assert.Contains("set_profile 返回值 = 0", log);
-            Assert.Contains("pmove1 返回值 = 0", log);
+            var page = s.Page;
+            for (int round = 0; round < 2; round++)
+            {
+                var grid = Field<DataGridView>(page, "singleDataGridLeft");
+                grid.CurrentCell = grid.Rows.Cast<DataGridViewRow>().First(r => (r.Cells[0].Value ?? "").ToString() == "终点位置").Cells[1];
+                Assert.True(grid.IsCurrentCellInEditMode);
+                grid.EditingControl.Focus();
+                TypeKeys(page.FindForm(), "^o");
+                WaitFor(() => Application.OpenForms.OfType<OutputForm>().Any(f => f.Visible && f.Owner == page.FindForm()));
+                string log = Application.OpenForms.OfType<OutputForm>().Single().Controls["outputText"].Text;
+                Assert.Contains("set_profile 返回值 = 0", log);
+                Assert.Contains("pmove1 返回值 = 0", log);
+                if (round == 1) break;
+
+                Field<Button>(page, "cancelBtn").PerformClick();   // 返回
+                Pump(100);
+                page = OpenMoveTest(s.Main, 0);
+            }
         }
     }
 

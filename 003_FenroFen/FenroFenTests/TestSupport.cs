@@ -3,6 +3,7 @@ using System.Diagnostics;
 using System.Drawing;
 using System.Linq;
 using System.Reflection;
+using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using FenroFen;
 using Xunit;
@@ -107,6 +108,10 @@ static class TestSupport
         return Find<C>(form);
     }
 
+    // The text of a MessageBox window (a label on .NET, a field of Mono's message box form).
+    public static string MessageText(Form box) =>
+        (string)box.GetType().GetField("msgbox_text", BindingFlags.Instance | BindingFlags.NonPublic)?.GetValue(box) ?? Find<Label>(box)?.Text;
+
     public static T Find<T>(Control parent, string name = null) where T : Control
     {
         foreach (Control c in parent.Controls)
@@ -116,6 +121,63 @@ static class TestSupport
             if (found != null) return found;
         }
         return null;
+    }
+
+    // Clicks the control at (x, y) as the mouse does: left button down and up, sent to its window.
+    public static void Click(Control control, int x, int y)
+    {
+        foreach (int msg in new[] { 0x0201, 0x0202 })   // WM_LBUTTONDOWN, WM_LBUTTONUP
+        {
+            var m = Message.Create(control.Handle, msg, (IntPtr)(msg == 0x0201 ? 1 : 0), (IntPtr)((y << 16) | x));
+            control.WindowTarget.OnMessage(ref m);
+        }
+        Pump(50);
+    }
+
+    public static void Click(DataGridViewCell cell)
+    {
+        var rect = cell.DataGridView.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, false);
+        Click(cell.DataGridView, rect.X + 10, rect.Y + rect.Height / 2);
+    }
+
+    public static DataGridViewCell Cell(DataGridView grid, string title, int column) =>
+        grid.Rows.Cast<DataGridViewRow>().First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[column];
+
+    // Picks item in the drop-down cell of the row titled title as the mouse does: a click on the
+    // cell, then on the item in its open list (Mono's list window, found by its field).
+    public static void Choose(DataGridView grid, string title, string item)
+    {
+        Click(Cell(grid, title, 1));
+        var combo = (ComboBox)grid.EditingControl;
+        combo.DroppedDown = true;
+        var list = (Control)typeof(ComboBox).GetField("listbox_ctrl", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(combo);
+        Click(list, 10, combo.Items.IndexOf(item) * combo.ItemHeight + combo.ItemHeight / 2);
+    }
+
+    [DllImport("libX11.so.6")] static extern IntPtr XOpenDisplay(IntPtr name);
+    [DllImport("libX11.so.6")] static extern int XSetInputFocus(IntPtr display, IntPtr window, int revertTo, IntPtr time);
+    [DllImport("libX11.so.6")] static extern int XCloseDisplay(IntPtr display);
+
+    // Types keys (SendKeys syntax) into the control that has the focus in the window, as the
+    // keyboard does: the window gets the X input focus (a window manager's job when the user
+    // clicks it), then the keys go through the program's message loop, which (unlike DoEvents)
+    // lets the window see command keys first.
+    public static void TypeKeys(Form window, string keys)
+    {
+        IntPtr display = XOpenDisplay(IntPtr.Zero);
+        XSetInputFocus(display, window.Handle, 2, IntPtr.Zero);   // RevertToParent, CurrentTime
+        XCloseDisplay(display);
+        var loop = new ApplicationContext();
+        var timer = new Timer { Interval = 100 };
+        int ticks = 0;
+        timer.Tick += (s, e) =>
+        {
+            if (ticks++ == 0) SendKeys.Send(keys);
+            else { timer.Stop(); loop.ExitThread(); }
+        };
+        timer.Start();
+        Application.Run(loop);
+        timer.Dispose();
     }
 
     public static void Pump(int ms)

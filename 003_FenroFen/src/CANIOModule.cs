@@ -86,8 +86,6 @@ namespace FenroFen
         /// </summary>
         private void connectBtn_Click(object sender, EventArgs e)
         {
-            if (m_cardNo == -1)
-                return;
             ushort nodeNum = (ushort)(nodeNumCombo.SelectedIndex + 1);
             // 波特率序号：0 1000K，1 800K，2 500K，3 250K，4 125K，5 100K
             ushort baud = (ushort)baudCombo.SelectedIndex;
@@ -104,8 +102,6 @@ namespace FenroFen
 
         private void disconnectBtn_Click(object sender, EventArgs e)
         {
-            if (m_cardNo == -1)
-                return;
             ushort nodeNum = (ushort)(nodeNumCombo.SelectedIndex + 1);
             ushort baud = (ushort)baudCombo.SelectedIndex;
             CardFunction.m_LTDMC.set_can_state((ushort)m_cardNo, nodeNum, 0, baud);
@@ -117,8 +113,6 @@ namespace FenroFen
         /// </summary>
         private void output_Click(object sender, EventArgs e)
         {
-            if (m_cardNo == -1)
-                return;
             CheckBox box = (CheckBox)sender;
             ushort node = (ushort)(nodeCombo.SelectedIndex + 1);
             ushort onOff = (ushort)(box.Checked ? 1 : 0);

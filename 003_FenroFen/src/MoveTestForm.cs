@@ -43,9 +43,22 @@ namespace FenroFen
 
             setString();
         }
+        /// <summary>
+        /// 命令键不论焦点在哪个子控件都先到这里; Mono 下正在编辑的表格单元格把按键留给编辑框, KeyPreview 收不到
+        /// </summary>
+        protected override bool ProcessCmdKey(ref Message msg, Keys keyData)
+        {
+            if (keyData == (Keys.Control | Keys.O))
+            {
+                moveTestForm_KeyDown(this, new KeyEventArgs(keyData));
+                return true;
+            }
+            return base.ProcessCmdKey(ref msg, keyData);
+        }
+
         private void moveTestForm_KeyDown(object sender, KeyEventArgs e)
         {
-            // Fires even when child controls have focus, because KeyPreview is on.
+            // Ctrl+O comes here from ProcessCmdKey, whatever has the focus.
             if ((e.Control == true) && (e.KeyCode == Keys.O)) // Ctrl+O
             {
                 OutputForm.Show(this);

@@ -26,6 +26,11 @@ namespace FenroFen
         /// <param name="owner">所属窗口</param>
         public static new void Show(IWin32Window owner)
         {
+            // 所属窗口关闭时 Mono 不关闭输出窗口, 只留下看不见的无主窗口: 关掉它, 下面再开一个
+            if (m_outputForm != null && !m_outputForm.IsDisposed && m_outputForm.Owner == null)
+            {
+                m_outputForm.Close();
+            }
             if (m_outputForm == null || m_outputForm.IsDisposed)
             {
                 m_outputForm = new OutputForm();

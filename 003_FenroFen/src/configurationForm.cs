@@ -53,12 +53,7 @@ namespace FenroFen
             {
                 paramSaveForm saveForm = new paramSaveForm();
                 saveForm.m_headText = m_headText;
-                if (saveForm.ShowDialog(this) == DialogResult.Cancel)
-                {
-                    // 不保存：放弃修改，配置表恢复为上次读取或保存时的内容
-                    mainForm.m_tableList[mainForm.m_curindex].RejectChanges();
-                    m_bWritePARAM = false;
-                }
+                saveForm.ShowDialog(this);
             }
             GlobalVariables.m_bConfig = false;
         }

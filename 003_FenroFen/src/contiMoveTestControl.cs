@@ -154,7 +154,7 @@ namespace FenroFen
             // 圆弧需要两个轴，螺旋需要三个轴
             if (axes.Count < 2)
             {
-                String errorStr = "请至少选择两个插补轴";
+                String errorStr = "该模式至少要选择两个运动轴";
                 String promptStr = "提示";
                 GlobalVariables.g_LangManager.GetPromptContext(errorStr, ref errorStr);
                 GlobalVariables.g_LangManager.GetPromptContext(promptStr, ref promptStr);

@@ -39,9 +39,8 @@ namespace FenroFen
         private void LayoutUI()
         {
             // 在建表格之前先取一次 BindingContext, 让窗体现在就建立它。否则 Mono 到第一次编辑下拉框单元格时
-            // 才建立, 各表格随之结束编辑并提交正要编辑的单元格; 多轴运动右表格提交后立即重建
-            // (multiDataGridRight_CellValueChanged), 接着的 BeginEdit 就找不到原来的列而越界
-            BindingContext context = this.BindingContext;
+            // 才建立, 各表格随之结束编辑, 正要编辑的下拉框单元格随即失去编辑框
+            _ = this.BindingContext;
             List<PictureBox>[] ledRows = new List<PictureBox>[] { p_ALM, p_PEL, p_MEL, p_EMG, p_ORG };
             List<PictureBox>[] ledRows2 = new List<PictureBox>[] { p_ALM2, p_PEL2, p_MEL2, p_EMG2, p_ORG2 };
             // 左边留给信号名称, 其余宽度按轴数平分
@@ -477,6 +476,18 @@ namespace FenroFen
                 textBox.KeyPress -= multiDataGridRight_KeyPress;
                 textBox.KeyPress += multiDataGridRight_KeyPress;
             }
+            // Mono 不引发 CurrentCellDirtyStateChanged: 下拉框选定后, 待它处理完再提交(.NET 那时已提交)
+            ComboBox comboBox = e.Control as ComboBox;
+            if (comboBox != null)
+            {
+                comboBox.SelectionChangeCommitted -= multiDataGridRight_SelectionChangeCommitted;
+                comboBox.SelectionChangeCommitted += multiDataGridRight_SelectionChangeCommitted;
+            }
+        }
+
+        private void multiDataGridRight_SelectionChangeCommitted(object sender, EventArgs e)
+        {
+            BeginInvoke(new EventHandler(multiDataGridRight_CurrentCellDirtyStateChanged), sender, e);
         }
 
         private void multiDataGridRight_KeyPress(object sender, KeyPressEventArgs e)

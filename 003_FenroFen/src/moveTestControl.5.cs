@@ -802,10 +802,17 @@ namespace FenroFen
                 string type = "8";
                 writeTable(e.ColumnIndex, title, Value, type);
 
-                // The grid is rebuilt after the table write, so the new value and the new m_strFob
-                // list both take effect in the redrawn rows.
-                creatMultiDataRight(multiDataGridRight);
-                GlobalVariables.openGrid(multiDataGridRight);
+                // Only the move mode decides the rows (m_strFob), so only its change rebuilds the
+                // grid: after the table write, and after the grid's own commit or focus change has
+                // returned, since the rebuild clears the columns that grid is still using.
+                if (title_name == "运动方式选择")
+                {
+                    BeginInvoke(new MethodInvoker(delegate
+                    {
+                        creatMultiDataRight(multiDataGridRight);
+                        GlobalVariables.openGrid(multiDataGridRight);
+                    }));
+                }
             }
             catch
             {
