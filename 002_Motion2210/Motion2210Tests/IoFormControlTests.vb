@@ -1,4 +1,3 @@
-Imports System.Drawing
 Imports Motion2210
 Imports Xunit
 
@@ -8,10 +7,6 @@ Imports Xunit
 ''' </summary>
 Public Class IoFormControlTests
     Inherits TestSupport
-
-    '实例字段：颜色在 TestSupport 占住 X 连接之后才算
-    Private ReadOnly Lit As Integer = ColorTranslator.FromOle(&HFF).ToArgb()
-    Private ReadOnly Dark As Integer = ColorTranslator.FromOle(&HFF00).ToArgb()
 
     Private ReadOnly form As IoFormControl
 
@@ -74,10 +69,10 @@ Public Class IoFormControlTests
     <Fact>
     Public Sub HexTexts_ShowTheCardStatusWords()
         d2210_write_outport(0, &H15)
-        Assert.True(WaitFor(Function() form.TextOutState.Text = "15"))
+        d2210_t_vmove(0, 1)
+        Assert.True(WaitFor(Function() form.TextOutState.Text = "15" AndAlso form.TextOption.Item(0).Text = "1"))
         Assert.Equal("0", form.TextState.Text)
-        Assert.Equal(Hex(d2210_axis_status(0)), form.TextOption.Item(0).Text)
-        Assert.Equal(Hex(d2210_read_pcl_register(0, 1, &HDD)), form.TextRenv2.Item(1).Text)
+        Assert.Equal("0", form.TextOption.Item(1).Text)
     End Sub
 
 End Class

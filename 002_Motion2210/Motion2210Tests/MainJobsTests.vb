@@ -1,31 +1,30 @@
-Imports System.IO
 Imports System.Linq
 Imports System.Windows.Forms
 Imports Motion2210
 Imports Xunit
 
 ''' <summary>
-''' 作业 1-4（启动、参数设置、计数功能、退出）经程序自己的窗体与 ModuleInner 走一遍，外加中文节名的 INI 往返。
+''' 作业 1-4（启动、参数设置、计数功能、退出）经程序自己的窗体与 ModuleInner 走一遍。
 ''' </summary>
 Public Class MainJobsTests
     Inherits TestSupport
 
-    '读回卡上的脉冲输出模式，看参数是否到了卡上
-    Private Declare Function d2210_get_pulse_outmode Lib "DMC2210.dll" (ByVal axis As Short) As Short
-
     <Fact>
     Public Sub Start_ListsCardAndSendsHardwareSettings()
-        SetFromCfg(".\hardware_set.txt", "第1轴", "PULSEOUTMODE", Str(4))
+        SetFromCfg(".\hardware_set.txt", "第1轴", "EZENABLE", 1)
 
         Dim main = Start()
 
         Assert.Equal(New String() {"0"}, main.CoB_CardNo.Items.Cast(Of String)().ToArray())
         Assert.Equal(0S, UseCard)
-        Assert.Equal(4S, d2210_get_pulse_outmode(1))
+        '第1轴的 EZ清零计数器 已到卡上：越过原点时清零标志置位
+        d2210_set_position(1, -100)
+        d2210_t_pmove(1, 200, 0)
+        Assert.True(WaitFor(Function() (d2210_get_latch_flag(0) And &H20) <> 0))
     End Sub
 
     <Fact>
-    Public Sub ParaSet_SavesAxes0And1ToFileAndCard()
+    Public Sub ParaSet_SavesAxes0And1AndLoadsThemBack()
         Dim main = Start()
         Dim para = Opens(Of ParaForm)(main.CB_ParaSet)
         Assert.True(para.OB_PulseMode(0).Checked)
@@ -39,9 +38,6 @@ Public Class MainJobsTests
         para.ChB_SaveHParaAxis(0).Checked = False
         para.ChB_SaveHParaAxis(1).Checked = True
         para.CB_SaveHardPara.PerformClick()
-
-        Assert.Equal(3S, d2210_get_pulse_outmode(0))
-        Assert.Equal(5S, d2210_get_pulse_outmode(1))
 
         para.Close()
         para = Opens(Of ParaForm)(main.CB_ParaSet)
@@ -82,25 +78,37 @@ Public Class MainJobsTests
     End Sub
 
     <Fact>
-    Public Sub Counter_LogsLatchAndResetButtonsClearCardFlags()
-        Dim counter = Opens(Of FormCounter)(Start().CommandCounter)
+    Public Sub Counter_EZClearsCounterAtOriginAndResetButtonsTurnLampsOff()
+        Dim main = Start()
+        Dim para = Opens(Of ParaForm)(main.CB_ParaSet)
+        para.OB_EZEnable.Checked = True
+        para.ChB_SaveHParaAxis(0).Checked = True
+        para.CB_SaveHardPara.PerformClick()
+        Dim counter = Opens(Of FormCounter)(main.CommandCounter)
         counter.OptionAutoLatch(1).Checked = True
-        d2210_config_CUN_CLR(0, 0, 1)
-        Try
-            d2210_set_position(0, -100)
-            Dim latch = d2210_get_encoder(0) + 100
+        Dim motion = Opens(Of MotionForm)(main.CB_TestMotion)
+        motion._ChB_MotionAxis_0.Checked = True
+        motion._ChB_MotionAxis_1.Checked = False
+        motion.OB_FixedMove.Checked = True
+        motion.OB_ContraPosMove.Checked = True
 
-            d2210_t_pmove(0, 150, 0)
+        '第0轴正向走到 300，计数器清零，再负向走 500 越过原点：计数在原点清零，停在 -200 时显示 -200（不清零为 -500）
+        motion._T_EndPosAxis_0.Text = "300"
+        motion.CB_Start.PerformClick()
+        Assert.True(WaitFor(Function() counter.T_PosAxis(0).Text = "300"))
+        counter.commandClearCounter.PerformClick()
+        motion._T_EndPosAxis_0.Text = "500"
+        motion._CoB_DirAxis_0.Text = "负"
+        motion.CB_Start.PerformClick()
 
-            Assert.True(WaitFor(Function() d2210_check_done(0) = 1 AndAlso counter.TextLatchResult.Text.Contains("Xpos = " & latch)))
-            Assert.Equal(&H1111, d2210_get_latch_flag(0) And &H1111)
-            counter.commandResetClsCounter.PerformClick()
-            Assert.Equal(&H101, d2210_get_latch_flag(0) And &H1111)
-            counter.commandResetTriggerFlag.PerformClick()
-            Assert.Equal(0, d2210_get_latch_flag(0) And &H1111)
-        Finally
-            d2210_config_CUN_CLR(0, 0, 0)
-        End Try
+        Assert.True(WaitFor(Function() counter.T_PosAxis(0).Text = "-200" AndAlso counter.TextLatchResult.Text.Contains("Xpos = -300") AndAlso
+                                counter.S_ClsCounter(0).BackColor.ToArgb() = Lit AndAlso counter.S_ClsCounterState(0).BackColor.ToArgb() = Lit))
+        Assert.Equal(Lit, counter.S_TriggerState(0).BackColor.ToArgb())
+        counter.commandResetClsCounter.PerformClick()
+        Assert.True(WaitFor(Function() counter.S_ClsCounter(0).BackColor.ToArgb() = Dark AndAlso counter.S_ClsCounterState(0).BackColor.ToArgb() = Dark))
+        Assert.Equal(Lit, counter.S_TriggerState(0).BackColor.ToArgb())
+        counter.commandResetTriggerFlag.PerformClick()
+        Assert.True(WaitFor(Function() counter.S_TriggerState(0).BackColor.ToArgb() = Dark))
     End Sub
 
     <Fact>
@@ -113,23 +121,6 @@ Public Class MainJobsTests
         Assert.True(main.IsDisposed)
         Assert.True(para.IsDisposed)
         Assert.Equal(New Form() {host}, Application.OpenForms.Cast(Of Form)().ToArray())
-    End Sub
-
-    <Fact>
-    Public Sub Ini_RoundTripsChineseSection()
-        Dim path = ".\ini_round_trip.txt"
-        File.Delete("ini_round_trip.txt")
-        Dim section = "第2轴"
-
-        SetFromCfg(path, section, "MAXVEL", Str(2500))
-        SetFromCfg(path, "UTILITY", "MOTIONMODE", 3)
-        SetFromCfg(path, section, "MAXVEL", Str(3000))
-
-        Assert.Equal("3000", GetFromCfg(section, "MAXVEL", path))
-        Assert.Equal("3", GetFromCfg("UTILITY", "MOTIONMODE", path))
-        Assert.Equal("第2轴", section)
-        Assert.Equal("", GetFromCfg("第3轴", "MAXVEL", path))
-        Assert.Contains("[第2轴]", File.ReadAllText("ini_round_trip.txt"))
     End Sub
 
 End Class

@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 Imports System.Linq
 Imports System.Windows.Forms
@@ -23,12 +24,16 @@ Public MustInherit Class TestSupport
     Protected ReadOnly host As New Form With {.ShowInTaskbar = False}
     Private hostMayClose As Boolean
 
+    '灯色：红 = 信号为 1，绿 = 信号为 0（实例字段：在 host 占住 X 连接之后才算）
+    Protected ReadOnly Lit As Integer = ColorTranslator.FromOle(&HFF).ToArgb()
+    Protected ReadOnly Dark As Integer = ColorTranslator.FromOle(&HFF00).ToArgb()
+
     Protected Sub New()
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         savedHardPara = File.ReadAllBytes("hardware_set.txt")
         savedMotPara = File.ReadAllBytes("Motion_set.txt")
-        d2210_emg_stop()
         For axis As Short = 0 To 3
+            d2210_imd_stop(axis)
             d2210_set_position(axis, 0)
             d2210_set_encoder(axis, 0)
         Next
@@ -40,7 +45,9 @@ Public MustInherit Class TestSupport
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        d2210_emg_stop()
+        For axis As Short = 0 To 3
+            d2210_imd_stop(axis)
+        Next
         d2210_write_outport(0, 0)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             f.Close()

@@ -12,9 +12,9 @@ typedef struct {
     int kind, grp, home, role;      /* role：圆弧中 0 为 X（cos），1 为 Y（sin） */
     double t0, dur, p0, p1, v, cx, cy, r, a0, sweep;
     double pos, enc_off;            /* 编码器 = 指令位置 + enc_off */
-    double min_vel, max_vel, tacc, tdec, tsacc, tsdec, speed_range;
+    double min_vel, max_vel, tacc, tdec, tsacc, tsdec;
     short outmode, org_logic, home_mode, ez_logic, ez_mode, ltc_logic, ltc_mode, ltc_on, cnt_mode;
-    short sd[3], inp[2], alm[2], pcs[2], erc[4], el_mode, sevon, erc_pin, cmp_pin, cun_clr;
+    short sd[3], inp[2], alm[2], pcs[2], erc[4], el_mode, sevon, erc_pin, cmp_pin;
     int latch;
 } axis_t;
 
@@ -32,7 +32,7 @@ static double now(void)
 
 static int ok(int a) { return a >= 0 && a < NAXES; }
 
-/* 把轴 a 推进到当前时刻；经过原点（位置 0）时锁存、清计数器 */
+/* 把轴 a 推进到当前时刻；经过原点（位置 0）时锁存，ez_mode 非 0 时计数器在原点清零 */
 static void update(int a)
 {
     axis_t *x = &ax[a];
@@ -53,7 +53,7 @@ static void update(int a)
     }
     if ((last < 0 && x->pos >= 0) || (last > 0 && x->pos <= 0)) {
         if (x->ltc_on) { x->latch = (int)lround(x->enc_off); latch_flag |= (1 << a) | (1 << (a + 8)); }
-        if (x->cun_clr) { x->enc_off = -x->pos; latch_flag |= (1 << (a + 4)) | (1 << (a + 12)); }
+        if (x->ez_mode) { x->enc_off = 0; latch_flag |= (1 << (a + 4)) | (1 << (a + 12)); }
     }
 }
 
@@ -114,7 +114,6 @@ int d2210_board_close(void) { return 0; }
 
 /* ---- 硬件配置 ---- */
 int d2210_set_pulse_outmode(short a, short m) { if (!ok(a)) return 1; ax[a].outmode = m; return 0; }
-short d2210_get_pulse_outmode(short a) { return ok(a) ? ax[a].outmode : 0; }
 int d2210_set_HOME_pin_logic(short a, short logic, short filter) { if (!ok(a)) return 1; ax[a].org_logic = logic; (void)filter; return 0; }
 int d2210_config_home_mode(short a, short mode, short ez) { if (!ok(a)) return 1; ax[a].home_mode = mode; (void)ez; return 0; }
 int d2210_config_EZ_PIN(short a, short logic, short mode) { if (!ok(a)) return 1; ax[a].ez_logic = logic; ax[a].ez_mode = mode; return 0; }
@@ -129,7 +128,6 @@ int d2210_config_ERC_PIN(short a, short en, short logic, short width, short off)
 int d2210_config_EL_MODE(short a, short mode) { if (!ok(a)) return 1; ax[a].el_mode = mode; return 0; }
 int d2210_config_EMG_PIN(short card, short en, short logic) { (void)card; emg[0] = en; emg[1] = logic; return 0; }
 int d2210_config_latch_mode(short card, short all) { (void)card; latch_all = all; return 0; }
-void d2210_config_CUN_CLR(short a, short mode, short en) { (void)mode; if (ok(a)) ax[a].cun_clr = en; }
 
 /* ---- 通用 I/O 与专用信号（输入均为 0） ---- */
 int d2210_read_inbit(short card, short bit) { (void)card; (void)bit; return 0; }
@@ -180,7 +178,6 @@ int d2210_set_speaker_logic(short card, short logic) { (void)card; speaker = log
 int d2210_triger_chunnel(short card, short num) { (void)card; chunnel = num; return 0; }
 
 /* ---- 寄存器 ---- */
-void d2210_write_pcl_register(short card, short a, short reg, int v) { (void)card; if (ok(a)) pcl[a][reg & 0xFF] = v; }
 int d2210_read_pcl_register(short card, short a, short reg) { (void)card; return ok(a) ? pcl[a][reg & 0xFF] : 0; }
 int write_word_pcl_otpw(short card, short off, short v) { (void)card; otpw[off & 0xFF] = v; return 0; }
 void write_dword_pld_register(short card, short reg, int v) { (void)card; pld[reg & 0xFF] = v; }
@@ -212,7 +209,6 @@ double d2210_read_current_speed(short a)
     }
     return 0;
 }
-short d2210_check_done(short a) { if (!ok(a)) return 1; update(a); return ax[a].kind == IDLE; }
 
 /* ---- 单轴运动 ---- */
 int d2210_set_profile(short a, double min, double max, double tacc, double tdec)
@@ -239,8 +235,6 @@ int d2210_change_speed(short a, double v)
     else if (x->kind == LINE && x->grp == 0 && v != 0) { x->p0 = x->pos; x->t0 = now(); x->dur = fabs(x->p1 - x->pos) / fabs(v); }
     return 0;
 }
-int d2210_variety_speed_range(short a, short en, double max)
-{ if (!ok(a)) return 1; ax[a].speed_range = en ? max : 0; return 0; }
 
 /* ---- 插补运动 ---- */
 int d2210_set_vector_profile(double min, double max, double tacc, double tdec)
@@ -291,4 +285,3 @@ int d2210_arc_move(const short *axes, const int *target, const int *cen, short d
 int d2210_decel_stop(short a) { if (!ok(a)) return 1; stop(a); return 0; }
 int d2210_imd_stop(short a) { if (!ok(a)) return 1; stop(a); return 0; }
 int d2210_simultaneous_stop(short a) { if (!ok(a)) return 1; stop(a); return 0; }
-int d2210_emg_stop(void) { int i; for (i = 0; i < NAXES; i++) stop(i); return 0; }

@@ -55,9 +55,8 @@ Module DMC2210
     Public Declare Function d2210_get_position Lib "DMC2210.dll" (ByVal axis As Short) As Integer
     Public Declare Function d2210_set_position Lib "DMC2210.dll" (ByVal axis As Short, ByVal current_position As Integer) As Integer
     Public Declare Function d2210_read_current_speed Lib "DMC2210.dll" (ByVal axis As Short) As Double
-    Public Declare Function d2210_check_done Lib "DMC2210.dll" (ByVal axis As Short) As Short
 
-    '单轴运动：posi_mode 0 相对、1 绝对；dir 0 负向、1 正向；check_done 运动中为 0，停止后为 1
+    '单轴运动：posi_mode 0 相对、1 绝对；dir 0 负向、1 正向
     Public Declare Function d2210_set_profile Lib "DMC2210.dll" (ByVal axis As Short, ByVal Min_Vel As Double, ByVal Max_Vel As Double, ByVal Tacc As Double, ByVal Tdec As Double) As Integer
     Public Declare Function d2210_set_s_profile Lib "DMC2210.dll" (ByVal axis As Short, ByVal Min_Vel As Double, ByVal Max_Vel As Double, ByVal Tacc As Double, ByVal Tdec As Double, ByVal Tsacc As Double, ByVal Tsdec As Double) As Integer
     Public Declare Function d2210_t_pmove Lib "DMC2210.dll" (ByVal axis As Short, ByVal Dist As Integer, ByVal posi_mode As Short) As Integer
@@ -66,7 +65,6 @@ Module DMC2210
     Public Declare Function d2210_s_vmove Lib "DMC2210.dll" (ByVal axis As Short, ByVal dir As Short) As Integer
     Public Declare Function d2210_home_move Lib "DMC2210.dll" (ByVal axis As Short) As Integer
     Public Declare Function d2210_change_speed Lib "DMC2210.dll" (ByVal axis As Short, ByVal Curr_Vel As Double) As Integer
-    Public Declare Function d2210_variety_speed_range Lib "DMC2210.dll" (ByVal axis As Short, ByVal chg_enable As Short, ByVal Max_Vel As Double) As Integer
 
     '插补运动（axis、位置数组按首元素传递）：posi_mode 0 相对、1 绝对；t_line3 的 axis 为 3 个轴号，t_line4 用卡的 0-3 轴；
     'arc_move 的 axis、target_pos（终点，绝对）、cen_pos（圆心，绝对）各 2 个元素，arc_dir 0 顺时针、1 逆时针
@@ -79,7 +77,6 @@ Module DMC2210
     '停止
     Public Declare Function d2210_decel_stop Lib "DMC2210.dll" (ByVal axis As Short) As Integer
     Public Declare Function d2210_imd_stop Lib "DMC2210.dll" (ByVal axis As Short) As Integer
-    Public Declare Function d2210_emg_stop Lib "DMC2210.dll" () As Integer
     Public Declare Function d2210_simultaneous_stop Lib "DMC2210.dll" (ByVal axis As Short) As Integer
 
 End Module
