@@ -50,6 +50,34 @@ public class ContiPwmTests
         finally { Close(main); }
     }
 
+    // 螺旋插补 on #0 #1 #2: 参数1、2 end, 参数3、4 centre, 参数5 #2's end, 14 螺距. The 螺距 is the
+    // helix's travel, not a number of turns: half a circle of radius 1000 while #2 rises 1000, about
+    // 3300 long, takes two thirds of a second at 5000.
+    [Fact]
+    public void HelixWithALeadEndsOnItsEndPointInTheTimeItsLengthTakes()
+    {
+        var main = Open("DMC5800-0");
+        try
+        {
+            var page = ShowPage<contiMoveTestControl>(OpenMoveTest(main, 0), "连续运动测试");
+            ushort card = (ushort)page.m_cardNo;
+            Field<CheckBox[]>(page, "c_axis")[2].Checked = true;
+            AddRow(page, "螺旋插补", 1, "2000", 2, "0", 3, "1000", 4, "0", 5, "1000", 7, "5000", 13, "1", 14, "1000");
+            var watch = System.Diagnostics.Stopwatch.StartNew();
+            Field<Button>(page, "startBtn").PerformClick();
+            int widest = 0;
+            WaitFor(() =>
+            {
+                widest = Math.Max(widest, Math.Abs(Card.get_position(card, 1)));
+                return Card.get_position(card, 0) == 2000 && Card.get_position(card, 1) == 0
+                    && Card.get_position(card, 2) == 1000 && Card.check_done(card, 0) == 1;
+            });
+            Assert.InRange(watch.ElapsedMilliseconds, 600, 5000);
+            Assert.InRange(widest, 800, 1000);            // round the centre, not straight along
+        }
+        finally { Close(main); }
+    }
+
     [Fact]
     public void StopEndsTheListWhereItIs()
     {

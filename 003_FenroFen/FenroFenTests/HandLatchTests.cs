@@ -55,6 +55,14 @@ public class HandLatchTests
             WaitFor(() => status.Rows[0].Cells[1].Value.ToString() == target.ToString() && status.Rows[2].Cells[1].Value.ToString() == "停止");
         });
 
+        // 计数器清零 of the encoder only: 位置计数选择 on 反馈位置, then back on 指令位置.
+        public void ZeroEncoder() => OnSingleTab(() =>
+        {
+            SetRow(Move, "singleDataGridRight", "位置计数选择", 1, "反馈位置");
+            Field<Button>(Move, "clearBtn").PerformClick();
+            SetRow(Move, "singleDataGridRight", "位置计数选择", 1, "指令位置");
+        });
+
         public void Dispose() => Close(Main);
     }
 
@@ -164,11 +172,13 @@ public class HandLatchTests
         using (var s = new Session("DMC2410C-0", "原点锁存测试"))
         {
             s.MoveAxis0(5000);
+            s.ZeroEncoder();                                      // the encoder reads -5000 at the origin
             s.Set("HomeLatchDgv", "运动轴选择", 1, true);
             s.Click("setHomeLatchBtn");
             WaitFor(() => s.Cell("homeLatchStatusDgv", 2, 1) == "未锁存");
             s.Click("startBtn");                                  // this card's 启动 homes
             WaitFor(() => s.Cell("homeLatchStatusDgv", 2, 1) == "已锁存" && s.Cell("homeLatchStatusDgv", 0, 1) == "0");
+            Assert.Equal("-5000", s.Cell("homeLatchStatusDgv", 3, 1));   // caught before homing zeroes it
         }
     }
 
@@ -185,14 +195,12 @@ public class HandLatchTests
 
             s.MoveAxis0(3000);
             s.MoveAxis0(-6000);                                   // across the origin, encoder 0 there
-            s.OnSingleTab(() =>                                   // 计数器清零 of the encoder at -3000
-            {
-                SetRow(s.Move, "singleDataGridRight", "位置计数选择", 1, "反馈位置");
-                Field<Button>(s.Move, "clearBtn").PerformClick();
-                SetRow(s.Move, "singleDataGridRight", "位置计数选择", 1, "指令位置");
-            });
+            s.ZeroEncoder();                                      // at -3000
             s.MoveAxis0(6000);                                    // across again, encoder 3000 there
             WaitFor(() => s.Cell("searchStatusDgv", 0, 4) == "0,3000,");
+            // LTC0 latched #1-#3 with #0; the group's 已锁存个数 box shows #3's count
+            Assert.Equal("2", s.Get<List<TextBox>>("m_latched")[0].Text);
+            Assert.Equal("0", s.Get<List<TextBox>>("m_latched")[1].Text);
 
             TextBox index = s.Get<List<TextBox>>("m_searchIndex")[0];
             index.Text = "5";

@@ -34,7 +34,10 @@ namespace FenroFen
         public static short dmc_download_configfile(ushort c, string file) { return (short)(System.IO.File.Exists(file) ? 0 : 1); }
         public static short dmc_download_firmware(ushort c, string file) { return (short)(System.IO.File.Exists(file) ? 0 : 1); }
         public static short dmc_set_axis_io_map(ushort c, ushort a, ushort type, ushort mapType, ushort mapIndex, double filter) { return S(c).Set("iomap" + a + "_" + type, mapType, mapIndex, filter); }
-        public static short dmc_get_axis_io_map(ushort c, ushort a, ushort type, ref ushort mapType, ref ushort mapIndex, ref double filter) { double[] v = G(c, "iomap" + a + "_" + type, type, a, 0); mapType = U(v[0]); mapIndex = U(v[1]); filter = v[2]; return 0; }
+        // 新卡上每个信号映射到本轴上以它命名的类型：信号 0 PEL→0 正限位，1 NEL→1 负限位，2 ORG→2 原点，
+        // 5 ALM→3 伺服报警，7 INP→5 伺服到位；没有同名类型的（3 EMG、4 DSTP、6）为 6 通用输入
+        static readonly double[] OwnMap = { 0, 1, 2, 6, 6, 3, 6, 5 };
+        public static short dmc_get_axis_io_map(ushort c, ushort a, ushort type, ref ushort mapType, ref ushort mapIndex, ref double filter) { double[] v = G(c, "iomap" + a + "_" + type, OwnMap[type], a, 0); mapType = U(v[0]); mapIndex = U(v[1]); filter = v[2]; return 0; }
 
         // 轴参数
         public static short dmc_set_softlimit(ushort c, ushort a, ushort en, ushort src, ushort act, int n, int p) { return S(c).Set("sl" + a, en, src, act, n, p); }
@@ -228,15 +231,16 @@ namespace FenroFen
         public static short dmc_PvtsTable(ushort c, ushort a, uint n, double[] t, int[] p, double vb, double ve) { double[] T = SimCard.Take(t, (int)n), P = D(p, (int)n); return S(c).PvtSet(a, new[] { T, P, PvtMath.Speeds(T, P, vb, ve, null) }); }
         public static short dmc_PvtMove(ushort c, ushort n, ushort[] axes) { return S(c).PvtMove(Ax(axes, n)); }
 
-        // 插补（合成速度取 dmc_set_vector_profile_multicoor / _unit 的最大速度；圆弧方向 0 顺时针，1 逆时针）
+        // 插补（合成速度取 dmc_set_vector_profile_multicoor / _unit 的最大速度；圆弧方向 0 顺时针，1 逆时针；
+        // 螺旋线的 lead（螺距）是轴向行程，由第三轴终点给出，不是多转的圈数）
         public static short dmc_line_multicoor(ushort c, ushort crd, ushort n, ushort[] axes, int[] dist, ushort mode) { return S(c).LineTo(crd, Ax(axes, n), D(dist, n), mode, VMax(c, crd)); }
         public static short dmc_arc_move_multicoor(ushort c, ushort crd, ushort[] axes, int[] tgt, int[] cen, ushort dir, ushort mode) { return S(c).ArcTo(crd, Ax(axes, 2), D(tgt, 2), D(cen, 2), dir, 0, mode, VMax(c, crd)); }
         public static short dmc_arc_move_center(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] cen, ushort dir, ushort mode) { return S(c).ArcTo(crd, Ax(axes, n), D(tgt, n), D(cen, 2), dir, 0, mode, VMax(c, crd)); }
         public static short dmc_arc_move_radius(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int r, ushort dir, ushort mode) { return S(c).ArcRTo(crd, Ax(axes, n), D(tgt, n), r, dir, 0, mode, VMax(c, crd)); }
         public static short dmc_arc_move_3points(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] mid, ushort mode) { return S(c).Arc3To(crd, Ax(axes, n), D(tgt, n), D(mid, 2), 0, mode, VMax(c, crd)); }
-        public static short dmc_helix_move_center(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] cen, ushort dir, int lead, ushort mode) { return S(c).ArcTo(crd, Ax(axes, n), D(tgt, n), D(cen, 2), dir, lead, mode, VMax(c, crd)); }
-        public static short dmc_helix_move_radius(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int r, ushort dir, int lead, ushort mode) { return S(c).ArcRTo(crd, Ax(axes, n), D(tgt, n), r, dir, lead, mode, VMax(c, crd)); }
-        public static short dmc_helix_move_3points(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] mid, int lead, ushort mode) { return S(c).Arc3To(crd, Ax(axes, n), D(tgt, n), D(mid, 2), lead, mode, VMax(c, crd)); }
+        public static short dmc_helix_move_center(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] cen, ushort dir, int lead, ushort mode) { return S(c).ArcTo(crd, Ax(axes, n), D(tgt, n), D(cen, 2), dir, 0, mode, VMax(c, crd)); }
+        public static short dmc_helix_move_radius(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int r, ushort dir, int lead, ushort mode) { return S(c).ArcRTo(crd, Ax(axes, n), D(tgt, n), r, dir, 0, mode, VMax(c, crd)); }
+        public static short dmc_helix_move_3points(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] mid, int lead, ushort mode) { return S(c).Arc3To(crd, Ax(axes, n), D(tgt, n), D(mid, 2), 0, mode, VMax(c, crd)); }
         public static short dmc_line_unit(ushort c, ushort crd, ushort n, ushort[] axes, double[] tgt, ushort mode) { return S(c).LineTo(crd, Ax(axes, n), Pulse(c, axes, tgt, n), mode, VMaxU(c, crd, axes)); }
         public static short dmc_arc_move_center_unit(ushort c, ushort crd, ushort n, ushort[] axes, double[] tgt, double[] cen, ushort dir, int circle, ushort mode) { return S(c).ArcTo(crd, Ax(axes, n), Pulse(c, axes, tgt, n), Pulse(c, axes, cen, 2), dir, circle, mode, VMaxU(c, crd, axes)); }
         public static short dmc_arc_move_radius_unit(ushort c, ushort crd, ushort n, ushort[] axes, double[] tgt, double r, ushort dir, int circle, ushort mode) { return S(c).ArcRTo(crd, Ax(axes, n), Pulse(c, axes, tgt, n), r * Eq(c, axes[0]), dir, circle, mode, VMaxU(c, crd, axes)); }
@@ -265,9 +269,9 @@ namespace FenroFen
         public static short dmc_conti_arc_move_center(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] cen, ushort dir, ushort mode) { return S(c).CArc(crd, Ax(axes, n), D(tgt, n), D(cen, 2), dir, 0, mode, CMax(c, crd), 0); }
         public static short dmc_conti_arc_move_radius(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int r, ushort dir, ushort mode) { return S(c).CArcR(crd, Ax(axes, n), D(tgt, n), r, dir, 0, mode, CMax(c, crd), 0); }
         public static short dmc_conti_arc_move_3points(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] mid, ushort mode) { return S(c).CArc3(crd, Ax(axes, n), D(tgt, n), D(mid, 2), 0, mode, CMax(c, crd), 0); }
-        public static short dmc_conti_helix_move_center(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] cen, ushort dir, int lead, ushort mode) { return S(c).CArc(crd, Ax(axes, n), D(tgt, n), D(cen, 2), dir, lead, mode, CMax(c, crd), 0); }
-        public static short dmc_conti_helix_move_radius(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int r, ushort dir, int lead, ushort mode) { return S(c).CArcR(crd, Ax(axes, n), D(tgt, n), r, dir, lead, mode, CMax(c, crd), 0); }
-        public static short dmc_conti_helix_move_3points(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] mid, int lead, ushort mode) { return S(c).CArc3(crd, Ax(axes, n), D(tgt, n), D(mid, 2), lead, mode, CMax(c, crd), 0); }
+        public static short dmc_conti_helix_move_center(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] cen, ushort dir, int lead, ushort mode) { return S(c).CArc(crd, Ax(axes, n), D(tgt, n), D(cen, 2), dir, 0, mode, CMax(c, crd), 0); }
+        public static short dmc_conti_helix_move_radius(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int r, ushort dir, int lead, ushort mode) { return S(c).CArcR(crd, Ax(axes, n), D(tgt, n), r, dir, 0, mode, CMax(c, crd), 0); }
+        public static short dmc_conti_helix_move_3points(ushort c, ushort crd, ushort n, ushort[] axes, int[] tgt, int[] mid, int lead, ushort mode) { return S(c).CArc3(crd, Ax(axes, n), D(tgt, n), D(mid, 2), 0, mode, CMax(c, crd), 0); }
         public static short dmc_conti_line_unit(ushort c, ushort crd, ushort n, ushort[] axes, double[] tgt, ushort mode, int mark) { return S(c).CLine(crd, Ax(axes, n), Pulse(c, axes, tgt, n), mode, CMaxU(c, crd, axes), mark); }
         public static short dmc_conti_arc_move_center_unit(ushort c, ushort crd, ushort n, ushort[] axes, double[] tgt, double[] cen, ushort dir, int circle, ushort mode, int mark) { return S(c).CArc(crd, Ax(axes, n), Pulse(c, axes, tgt, n), Pulse(c, axes, cen, 2), dir, circle, mode, CMaxU(c, crd, axes), mark); }
         public static short dmc_conti_arc_move_radius_unit(ushort c, ushort crd, ushort n, ushort[] axes, double[] tgt, double r, ushort dir, int circle, ushort mode, int mark) { return S(c).CArcR(crd, Ax(axes, n), Pulse(c, axes, tgt, n), r * Eq(c, axes[0]), dir, circle, mode, CMaxU(c, crd, axes), mark); }

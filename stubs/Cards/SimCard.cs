@@ -212,7 +212,7 @@ namespace FenroFen
                 SimAxis x = Ax(a);
                 SimMove m = new SimMove();
                 m.Add(Line(new[] { x.Pos }, new[] { 0.0 }, speed));
-                m.Add(new SimSeg { Dur = 0, F = t => new[] { 0.0 }, Act = () => { x.EncOff = 0; } });
+                m.Add(new SimSeg { Dur = 0, F = t => new[] { 0.0 }, Act = () => { Move(x, 0); x.EncOff = 0; } });   // 先到原点（锁存），再清零
                 Go(new[] { a }, m);
                 return 0;
             }
@@ -320,14 +320,19 @@ namespace FenroFen
             Compare();
         }
 
-        /// <summary>改变轴位置；经过位置 0（原点）时触发已使能的锁存</summary>
+        /// <summary>改变轴位置；经过位置 0（原点）时触发已使能的原点锁存，并触发该轴所在组（每 4 轴共用一个高速锁存输入：
+        /// 轴 0-3、4-7 …）的高速锁存：组内每个已使能的轴锁存自己的位置</summary>
         void Move(SimAxis x, double np)
         {
             double op = x.Pos;
             x.Pos = np;
             if (!((op < 0 && np >= 0) || (op > 0 && np <= 0))) return;
             if (x.HomeLtcOn && !x.HomeFlag) { x.HomeFlag = true; x.HomeVal = x.HomeSrc == 0 ? 0 : x.EncOff; }
-            if (x.LtcOn && !(x.LtcOnce && x.Latched.Count > 0)) x.Latched.Add(x.LtcSrc == 0 ? 0 : x.EncOff);
+            for (int g = axes.IndexOf(x) / 4 * 4, i = g; i < g + 4; i++)
+            {
+                SimAxis y = Ax(i);
+                if (y.LtcOn && !(y.LtcOnce && y.Latched.Count > 0)) y.Latched.Add((y == x ? 0 : y.CmdPos) + (y.LtcSrc == 0 ? 0 : y.EncOff));
+            }
         }
 
         // ---------------- 锁存 ----------------
