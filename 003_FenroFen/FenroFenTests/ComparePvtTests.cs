@@ -202,11 +202,20 @@ public class ComparePvtTests
         {
             s.Get<ComboBox>("axisXcombo").SelectedIndex = 2;
             s.Get<ComboBox>("axisYcombo").SelectedIndex = 3;
-            s.Get<TextBox>("moveSpeedTextBox").Text = "5000";
             Point[] pts = ClickXY(s, 400, 400, 800, -400, 1200, 800);
             bool lit = s.Lit("outputStatus");
 
-            s.Click("startBtn");                      // 启动
+            s.Get<TextBox>("moveSpeedTextBox").Text = "abc";
+            s.Click("startBtn");                      // 启动: the run's thread refuses the speed
+            Form box = null;
+            WaitFor(() => (box = Application.OpenForms.OfType<Form>().FirstOrDefault(f => f.Visible && f.Text == "提示")) != null);
+            Assert.Equal("数据输入错误", MessageText(box));
+            box.Invoke((Action)box.Close);
+            WaitFor(() => !s.Get<bool>("m_bComMove"));   // the refused run has ended
+            Assert.Equal(0, CardFunction.m_LTDMC.get_position(0, 2));
+
+            s.Get<TextBox>("moveSpeedTextBox").Text = "5000";
+            s.Click("startBtn");                      // 启动 with the corrected speed
             WaitFor(() => Here(s) == pts[2] && s.Num("runnedPointTextBox") == 3 && s.Lit("xStatusPic") && s.Lit("yStatusPic"));
             Assert.Equal(0, s.Num("remainPointTextBox"));
             Assert.NotEqual(lit, s.Lit("outputStatus"));   // inverted at each of the three points

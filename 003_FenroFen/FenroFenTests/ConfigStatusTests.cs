@@ -43,6 +43,16 @@ public class ConfigStatusTests
         // A click into the grid makes the cell the current one.
         public void Select(string title, int column) => Grid.CurrentCell = Row(title).Cells[column];
 
+        // A click into a drop-down cell edits it, and the pick made in its list stays in edit, as
+        // under Mono, until something ends it. (Under Mono the page's first such click only builds
+        // the form's binding context, which ends the edit: the user clicks again.)
+        public void Pick(string title, int column, string value)
+        {
+            Select(title, column);
+            Select(title, column);
+            ((ComboBox)Grid.EditingControl).SelectedItem = value;
+        }
+
         public void Dispose() => Close(Main);
     }
 
@@ -60,38 +70,46 @@ public class ConfigStatusTests
         using (var s = new Config("DMC5800-0"))
         {
             s.Menu("readCardToolStripMenuItem");
+            // the card maps each signal on the option that names it (EMG, named by none, on 通用输入),
+            // on the axis's own input
+            Assert.Equal(new[] { "正限位", "原点", "伺服报警", "通用输入", "伺服到位", "1" },
+                new[] { "PEL", "ORG", "ALM", "EMG", "INP" }.Select(n => s.Cell(n + "轴映射类型", 2)).Concat(new[] { s.Cell("ALM轴映射编号", 2) }));
             int limit = PositiveSoftLimit(0) + 1234;
-            s.SetCell("脉冲类型", 1, "类型3(脉冲+方向)");
             s.SetCell("正向限位脉冲", 1, limit.ToString());
             s.SetCell("反向间隙设置", 1, "7");
+            s.SetCell("反向间隙时间", 1, "0.5");
+            s.Pick("脉冲类型", 1, "类型4(双脉冲)");
             Assert.True(configurationForm.m_bWritePARAM);
 
             s.Menu("writeCardToolStripMenuItem");
             Assert.False(configurationForm.m_bWritePARAM);
             ushort mode = 0;
             CardFunction.m_LTDMC.get_pulse_outmode(0, 0, ref mode);
-            Assert.Equal(3, mode);
+            Assert.Equal(4, mode);
             Assert.Equal(limit, PositiveSoftLimit(0));
 
             s.SetCell("正向限位脉冲", 1, "0");       // only in the table, not on the card
             s.Select("正向限位脉冲", 2);
             s.Menu("readCardToolStripMenuItem");
-            Assert.Equal("类型3(脉冲+方向)", s.Cell("脉冲类型", 1));
+            Assert.Equal("类型4(双脉冲)", s.Cell("脉冲类型", 1));
             Assert.Equal(limit.ToString(), s.Cell("正向限位脉冲", 1));
             Assert.Equal("7", s.Cell("反向间隙设置", 1));
+            Assert.Equal("0.5", s.Cell("反向间隙时间", 1));
         }
     }
 
     [Fact]
     public void ConfigurationSavedToFileIsReloadedAndSurvivesARestart()
     {
-        string old, saved;
+        string old, saved, oldType;
         using (var s = new Config("DMC5800-0", 1))
         {
             DataTable firstTab = mainForm.m_tableList[0];
             old = s.Cell("反向限位脉冲", 2);
+            oldType = s.Cell("脉冲类型", 2);
             saved = (int.Parse(old) + 111).ToString();
             s.SetCell("反向限位脉冲", 2, saved);
+            s.Pick("脉冲类型", 2, "类型5(双脉冲)");
             s.Menu("writeFileToolStripMenuItem");
             Assert.False(configurationForm.m_bWritePARAM);
 
@@ -99,6 +117,7 @@ public class ConfigStatusTests
             s.Select("反向限位脉冲", 1);
             s.Menu("readFileToolStripMenuItem");
             Assert.Equal(saved, s.Cell("反向限位脉冲", 2));
+            Assert.Equal("类型5(双脉冲)", s.Cell("脉冲类型", 2));
             // the reload replaces this tab's table only
             Assert.Equal(3, mainForm.m_tableList.Count);
             Assert.Same(firstTab, mainForm.m_tableList[0]);
@@ -108,6 +127,7 @@ public class ConfigStatusTests
             s.Menu("readFileToolStripMenuItem");
             Assert.Equal(saved, s.Cell("反向限位脉冲", 2));
             s.SetCell("反向限位脉冲", 2, old);
+            s.SetCell("脉冲类型", 2, oldType);
             s.Menu("writeFileToolStripMenuItem");
         }
     }

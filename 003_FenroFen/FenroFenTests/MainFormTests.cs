@@ -1,5 +1,6 @@
 using System;
 using System.Data;
+using System.Linq;
 using System.Windows.Forms;
 using FenroFen;
 using Xunit;
@@ -45,6 +46,27 @@ public class MainFormTests
             Assert.Equal("DMC2410C", Model(mainForm.m_tableList[1]));
             Assert.Equal("DMC5800", Model(mainForm.m_tableList[0]));
             Assert.Equal(3, mainForm.m_tableList.Count);
+        }
+    }
+
+    // 刷新 scans the card families again: the list is the one the dialog opened with.
+    [Fact]
+    public void RefreshListsTheCardsTheDialogOpenedWith()
+    {
+        using (var form = Start())
+        {
+            string[] opened = null, refreshed = null;
+            Func<connectForm, string[]> names = dlg => ((ListView)dlg.Controls["deviceListView"]).Items
+                .Cast<ListViewItem>().Select(item => item.SubItems[1].Text).ToArray();
+            WithDialog<connectForm>(dlg =>
+            {
+                opened = names(dlg);
+                ((Button)dlg.Controls["RefreshButton"]).PerformClick();
+                refreshed = names(dlg);
+                dlg.Close();
+            }, () => Press(form, 0, "connectButton"));
+            Assert.Equal(new[] { "DMC5480-0", "DMC2410C-0", "DMC5800-0" }, opened);
+            Assert.Equal(opened, refreshed);
         }
     }
 

@@ -2260,7 +2260,8 @@ namespace FenroFen
                     // shows the backlash time read by dmc_get_backlash_unit.
                     if (configType == "1" && configName == "反向间隙设置" && axisCount == i)
                     {
-                        configValue = backlash[i - 1].ToString();
+                        if (configItem == "反向间隙设置")
+                            configValue = backlash[i - 1].ToString();
                         if (configItem == "反向间隙时间" && (m_cardType == "DMC5400" || m_cardType == "DMC5600" || m_cardType == "DMC5800" || m_cardType == "DMC5C00"|| m_cardType== "DMC5801"|| m_cardType== "DMC5401"))
                         {
                             configValue = backlashTime[i - 1].ToString();
@@ -3617,6 +3618,7 @@ namespace FenroFen
         private void writeFileToolStripMenuItem_Click(object sender, EventArgs e)
         {
 
+            axisConfigLeft.EndEdit();//先提交正在编辑的单元格，Mono 下点菜单时下拉单元格仍在编辑中
             // The flag is lowered after the table is handed to saveTable, the same as after a card
             // write.
             GlobalVariables.saveTable(m_cardType, m_table);//写入选定文件
@@ -3631,6 +3633,7 @@ namespace FenroFen
         /// <param name="e"></param>
         private void writeCardToolStripMenuItem_Click(object sender, EventArgs e)
         {
+            axisConfigLeft.EndEdit();//先提交正在编辑的单元格，Mono 下点菜单时下拉单元格仍在编辑中
             // The flag is lowered only when confingSend returns normally, and that includes the
             // early return for card number -1. A parse exception leaves the flag raised.
             confingSend();

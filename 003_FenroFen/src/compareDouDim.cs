@@ -750,6 +750,7 @@ namespace FenroFen
                 GlobalVariables.g_LangManager.GetPromptContext(context, ref context);
                 GlobalVariables.g_LangManager.GetPromptContext(context1, ref context1);
                 MessageBox.Show(context, context1);
+                m_bComMove = false;
                 return;
             }
             double endSpeed = 1000.0;
@@ -762,6 +763,7 @@ namespace FenroFen
                 GlobalVariables.g_LangManager.GetPromptContext(context, ref context);
                 GlobalVariables.g_LangManager.GetPromptContext(context1, ref context1);
                 MessageBox.Show(context, context1);
+                m_bComMove = false;
                 myThread.Abort();
             }
             int iMain = 0;
