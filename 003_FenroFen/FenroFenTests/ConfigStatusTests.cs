@@ -49,8 +49,7 @@ public class ConfigStatusTests
         public void Pick(string title, int column, string value)
         {
             Select(title, column);
-            Select(title, column);
-            ((ComboBox)Grid.EditingControl).SelectedItem = value;
+            Choose(Grid, title, value, column);
         }
 
         public void Dispose() => Close(Main);

@@ -285,7 +285,7 @@ public class MoveTestTests
             for (int round = 0; round < 2; round++)
             {
                 var grid = Field<DataGridView>(page, "singleDataGridLeft");
-                grid.CurrentCell = grid.Rows.Cast<DataGridViewRow>().First(r => (r.Cells[0].Value ?? "").ToString() == "终点位置").Cells[1];
+                grid.CurrentCell = Cell(grid, "终点位置", 1);
                 Assert.True(grid.IsCurrentCellInEditMode);
                 grid.EditingControl.Focus();
                 TypeKeys(page.FindForm(), "^o");

@@ -140,14 +140,11 @@ static class TestSupport
         Click(cell.DataGridView, rect.X + 10, rect.Y + rect.Height / 2);
     }
 
-    public static DataGridViewCell Cell(DataGridView grid, string title, int column) =>
-        grid.Rows.Cast<DataGridViewRow>().First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[column];
-
     // Picks item in the drop-down cell of the row titled title as the mouse does: a click on the
     // cell, then on the item in its open list (Mono's list window, found by its field).
-    public static void Choose(DataGridView grid, string title, string item)
+    public static void Choose(DataGridView grid, string title, string item, int column = 1)
     {
-        Click(Cell(grid, title, 1));
+        Click(Cell(grid, title, column));
         var combo = (ComboBox)grid.EditingControl;
         combo.DroppedDown = true;
         var list = (Control)typeof(ComboBox).GetField("listbox_ctrl", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(combo);
@@ -239,8 +236,11 @@ static class TestSupport
         SetRow(Field<DataGridView>(page, grid), title, column, value);
 
     public static void SetRow(DataGridView grid, string title, int column, object value) =>
-        grid.Rows.Cast<DataGridViewRow>()
-            .First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[column].Value = value;
+        Cell(grid, title, column).Value = value;
+
+    // The cell in the given column of the grid row whose first cell shows title.
+    public static DataGridViewCell Cell(DataGridView grid, string title, int column) =>
+        grid.Rows.Cast<DataGridViewRow>().First(r => (r.Cells[0].Value ?? "").ToString() == title).Cells[column];
 
     // 单轴运动 settings on axis 0 only.
     public static void SingleAxis0(moveTestControl page, string mode, string endPos, string maxSpeed)
