@@ -44,13 +44,8 @@ public class ConfigStatusTests
         public void Select(string title, int column) => Grid.CurrentCell = Row(title).Cells[column];
 
         // A click into a drop-down cell edits it, and the pick made in its list stays in edit, as
-        // under Mono, until something ends it. (Under Mono the page's first such click only builds
-        // the form's binding context, which ends the edit: the user clicks again.)
-        public void Pick(string title, int column, string value)
-        {
-            Select(title, column);
-            Choose(Grid, title, value, column);
-        }
+        // under Mono, until something ends it.
+        public void Pick(string title, int column, string value) => Choose(Grid, title, value, column);
 
         public void Dispose() => Close(Main);
     }
@@ -106,6 +101,9 @@ public class ConfigStatusTests
             DataTable firstTab = mainForm.m_tableList[0];
             old = s.Cell("反向限位脉冲", 2);
             oldType = s.Cell("脉冲类型", 2);
+            string axis0Type = s.Cell("脉冲类型", 1);
+            Click(Cell(Find<DataGridView>(s.Page, "axisConfigLeft"), "脉冲类型", 1));   // the page's first drop-down click
+            Assert.Equal(axis0Type, s.Cell("脉冲类型", 1));
             saved = (int.Parse(old) + 111).ToString();
             s.SetCell("反向限位脉冲", 2, saved);
             s.Pick("脉冲类型", 2, "类型5(双脉冲)");
@@ -117,6 +115,7 @@ public class ConfigStatusTests
             s.Menu("readFileToolStripMenuItem");
             Assert.Equal(saved, s.Cell("反向限位脉冲", 2));
             Assert.Equal("类型5(双脉冲)", s.Cell("脉冲类型", 2));
+            Assert.Equal(axis0Type, s.Cell("脉冲类型", 1));
             // the reload replaces this tab's table only
             Assert.Equal(3, mainForm.m_tableList.Count);
             Assert.Same(firstTab, mainForm.m_tableList[0]);
@@ -143,9 +142,11 @@ public class ConfigStatusTests
             Assert.False(configurationForm.m_bWritePARAM);
             Assert.False(GlobalVariables.m_bConfig);
 
-            // the window opens again
+            // the window opens again, and reads back the NEL mapping the prompt wrote
             var again = new Config(null, 0, s.Main);
             Assert.NotSame(s.Form, again.Form);
+            again.Menu("readCardToolStripMenuItem");
+            Assert.Equal("负限位", again.Cell("NEL轴映射类型", 2));
         }
     }
 

@@ -199,7 +199,7 @@ public class MoveTestTests
 
     // With a left cell being edited, a pick in 运动方式选择 shows that mode's rows at once; a click
     // on 保存当前配置, the pick back to the line, and a check-box click after 插补速度 was typed
-    // leave the right grid whole with what was entered.
+    // leave the right grid whole with what was entered. So do keyboard picks in the open list.
     [Fact]
     public void ChangingTheMoveModeWhileEditingKeepsTheRightGridWhole()
     {
@@ -230,6 +230,18 @@ public class MoveTestTests
             Assert.Equal(2, right.Columns.Count);
             Assert.Equal("20000", Cell(right, "插补速度(p/s)", 1).Value.ToString());
             Assert.True(s.Form.Visible && !s.Form.IsDisposed);
+
+            // Down in the open list (then Enter), and Down again; the grid keeps the input focus
+            foreach (Keys[] keys in new[] { new[] { Keys.Down, Keys.Enter }, new[] { Keys.Down } })
+            {
+                Click(Cell(right, "运动方式选择", 1));
+                ((ComboBox)right.EditingControl).DroppedDown = true;
+                foreach (Keys key in keys) Key(right, key);
+            }
+            Click(Cell(right, "插补速度(p/s)", 1));
+            Assert.Equal("半径终点式圆弧/螺旋线", Cell(right, "运动方式选择", 1).Value);
+            Assert.True(shown("圆弧半径") && shown("插补圈数"));
+            Assert.Equal(2, right.Columns.Count);
         }
     }
 

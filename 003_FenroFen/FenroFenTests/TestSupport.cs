@@ -134,6 +134,18 @@ static class TestSupport
         Pump(50);
     }
 
+    // Presses the key as the keyboard does in the control that has the input focus: key down and
+    // up, sent to its window.
+    public static void Key(Control control, Keys key)
+    {
+        foreach (int msg in new[] { 0x0100, 0x0101 })   // WM_KEYDOWN, WM_KEYUP
+        {
+            var m = Message.Create(control.Handle, msg, (IntPtr)key, (IntPtr)1);
+            control.WindowTarget.OnMessage(ref m);
+        }
+        Pump(50);
+    }
+
     public static void Click(DataGridViewCell cell)
     {
         var rect = cell.DataGridView.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, false);

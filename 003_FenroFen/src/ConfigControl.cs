@@ -81,6 +81,8 @@ namespace FenroFen
             // configLoad uses m_cardType and m_totalAxisNum from the loop above and writes card
             // values into m_table. It must run before configCreat builds the grids from the table.
             configLoad();//根据配置项的数量确定从控制卡获取多少个运动参数
+            // 建表格之前先取一次 BindingContext, 否则 Mono 到第一次编辑下拉框单元格时才建立它, 随之结束编辑, 该单元格被清空
+            _ = this.BindingContext;
             configCreat();//重载两个DataView
 
             GlobalVariables.openGrid(axisConfigLeft);

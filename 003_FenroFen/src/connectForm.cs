@@ -100,7 +100,7 @@ namespace FenroFen
             this.RefreshButton.TabIndex = 4;
             this.RefreshButton.Text = "刷新";
             this.RefreshButton.UseVisualStyleBackColor = true;
-            this.RefreshButton.Click += new System.EventHandler(this.RefreshButton_Click);
+            this.RefreshButton.Click += new System.EventHandler(this.connectForm_Load);
             // 
             // deviceListView
             // 
@@ -426,12 +426,107 @@ namespace FenroFen
         }
 
         /// <summary>
-        /// Rescans every card family as the dialog does when it opens, so the list is the same, and
-        /// the "no free card" check applies here too.
+        /// Rescans the 5480 and LTDMC families into the device list.
         /// </summary>
         private void RefreshButton_Click(object sender, System.EventArgs e)
         {
-            connectForm_Load(sender, e);
+            //创建ListView的列
+            deviceListView.Clear();
+            imageListView.Dispose();
+            System.Windows.Forms.ColumnHeader cmdHeader = new System.Windows.Forms.ColumnHeader();
+            cmdHeader.Text = "状态";
+            cmdHeader.Width = 40;
+            cmdHeader.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
+            System.Windows.Forms.ColumnHeader cmdHeader2 = new System.Windows.Forms.ColumnHeader();
+            cmdHeader2.Text = "设备名称";
+            cmdHeader2.Width = deviceListView.Width - cmdHeader.Width;
+            cmdHeader2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center;
+            deviceListView.Columns.Add(cmdHeader);
+            deviceListView.Columns.Add(cmdHeader2);
+
+            int index = 0;
+            int iRet = 0;
+                        
+            CardFunction.m_5480.board_close();
+            iRet = CardFunction.m_5480.board_init();
+            // 枚举连接的DMC5480
+            bool bAviable = true;
+            if (iRet > 0 && iRet < 9)
+            {
+                // 枚举到DMC5480控制卡
+                for (int i = 0; i < iRet; i++)
+                {
+                    bAviable = true;
+                    string cardinfo = "DMC5480" + "-" + i.ToString();
+                    System.Windows.Forms.ListViewItem lvi = new System.Windows.Forms.ListViewItem();
+                    Image cardstatu = global::FenroFen.Properties.Resources.disconnect; 
+                        
+                    lvi.SubItems.Add(cardinfo);
+                    for (int j = 0; j < GlobalVariables.m_connectionList.Count; j++)
+                    {
+                        if (cardinfo.Trim() == GlobalVariables.m_connectionList[j].m_name)
+                        {
+                            if (GlobalVariables.m_connectionList[j].m_connectStatus == 0)  // m_connectionlist[j].connectstatus (0:断开  1: 连接)  (0 -> 断开)
+                                cardstatu = global::FenroFen.Properties.Resources.disconnect;   // 控制卡状态图标 断开
+                            else
+                                cardstatu = global::FenroFen.Properties.Resources.connected;  // 连接
+
+                            bAviable = false;
+                            break;
+                        }
+                    }
+
+                    if(bAviable == true)
+                        cardstatu = global::FenroFen.Properties.Resources.add;
+
+                    lvi.ImageIndex = index;
+                    deviceListView.Items.Add(lvi);
+                    imageListView.Images.Add(cardstatu);
+                    index++;
+                }
+            }
+   
+            CardFunction.m_LTDMC.board_close();
+            iRet = CardFunction.m_LTDMC.board_init();
+            if (iRet != 0)
+            {
+                ushort cardnumber = 0;
+                uint[] cardid = new uint[100];
+                ushort[] cardmodel = new ushort[100];
+                CardFunction.m_LTDMC.get_CardInfList(ref cardnumber, cardid, cardmodel);
+                for (int i = 0; i < cardnumber; i++)
+                {
+                    bAviable = true;
+                    string strCardId = Convert.ToString(cardid[i], 16);    /*10进制转成16进制*/
+                    string cardinfo = "DMC" + strCardId + "-" + cardmodel[i].ToString();
+                    System.Windows.Forms.ListViewItem lvi = new System.Windows.Forms.ListViewItem();
+                    Image cardstatu = global::FenroFen.Properties.Resources.disconnect;
+
+                    lvi.SubItems.Add(cardinfo);
+                    for (int j = 0; j < GlobalVariables.m_connectionList.Count; j++)
+                    {
+                        if (cardinfo.Trim() == GlobalVariables.m_connectionList[j].m_name)
+                        {
+                            if (GlobalVariables.m_connectionList[j].m_connectStatus == 0)  // m_connectionList[j].connectstatus (0:断开  1: 连接)  (0 -> 断开)
+                                cardstatu = global::FenroFen.Properties.Resources.disconnect;   // 控制卡状态图标 断开
+                            else
+                                cardstatu = global::FenroFen.Properties.Resources.connected;  // 连接
+
+                            bAviable = false;
+                            break;
+                        }
+                    }
+
+                    if (bAviable == true)
+                        cardstatu = global::FenroFen.Properties.Resources.add;
+
+                    lvi.ImageIndex = index;
+                    deviceListView.Items.Add(lvi);
+                    imageListView.Images.Add(cardstatu);
+                    index++;
+                }
+            }
+            deviceListView.SmallImageList = imageListView;
         }
 
         /// <summary>

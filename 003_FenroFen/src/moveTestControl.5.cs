@@ -804,11 +804,14 @@ namespace FenroFen
 
                 // Only the move mode decides the rows (m_strFob), so only its change rebuilds the
                 // grid: after the table write, and after the grid's own commit or focus change has
-                // returned, since the rebuild clears the columns that grid is still using.
+                // returned, since the rebuild clears the columns that grid is still using. The
+                // current cell is released first: under Mono a key (Down in the open list) commits
+                // by moving into the next cell's edit, which clearing the columns would leave out of range.
                 if (title_name == "运动方式选择")
                 {
                     BeginInvoke(new MethodInvoker(delegate
                     {
+                        multiDataGridRight.CurrentCell = null;
                         creatMultiDataRight(multiDataGridRight);
                         GlobalVariables.openGrid(multiDataGridRight);
                     }));

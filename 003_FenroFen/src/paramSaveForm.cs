@@ -995,9 +995,7 @@ namespace FenroFen
                     {
                         PEL_filter[axisNum - 1] = double.Parse(configValue);
                     }
-                    // The section name is matched exactly as written here, so the NEL rows in the
-                    // table must carry this same text.
-                    if (configType == "1" && configName == "正限位NEL信号" && configItem == "NEL轴映射类型" && num_axis == axisNum)
+                    if (configType == "1" && configName == "负限位NEL信号" && configItem == "NEL轴映射类型" && num_axis == axisNum)
                     {
                         if (configValue == "正限位")
                         {
@@ -1028,11 +1026,11 @@ namespace FenroFen
                             NEL_map_type[axisNum - 1] = 6;
                         }
                     }
-                    if (configType == "1" && configName == "正限位NEL信号" && configItem == "NEL轴映射编号" && num_axis == axisNum)
+                    if (configType == "1" && configName == "负限位NEL信号" && configItem == "NEL轴映射编号" && num_axis == axisNum)
                     {
                         NEL_map_num[axisNum - 1] = ushort.Parse(configValue);
                     }
-                    if (configType == "1" && configName == "正限位NEL信号" && configItem == "NEL滤波时间" && num_axis == axisNum)
+                    if (configType == "1" && configName == "负限位NEL信号" && configItem == "NEL滤波时间" && num_axis == axisNum)
                     {
                         NEL_filter[axisNum - 1] = double.Parse(configValue);
                     }
