@@ -26,7 +26,7 @@ public class ConfigStatusTests
             Form = (configurationForm)Page.FindForm();
         }
 
-        DataGridView Grid => Find<DataGridView>(Page, "axisConfigLeft");
+        public DataGridView Grid => Find<DataGridView>(Page, "axisConfigLeft");
 
         public void Menu(string item) =>
             ((ToolStripMenuItem)((MenuStrip)Page.Controls["fileMenuStrip"]).Items[0]).DropDownItems[item].PerformClick();
@@ -102,7 +102,7 @@ public class ConfigStatusTests
             old = s.Cell("反向限位脉冲", 2);
             oldType = s.Cell("脉冲类型", 2);
             string axis0Type = s.Cell("脉冲类型", 1);
-            Click(Cell(Find<DataGridView>(s.Page, "axisConfigLeft"), "脉冲类型", 1));   // the page's first drop-down click
+            Click(Cell(s.Grid, "脉冲类型", 1));   // the page's first drop-down click
             Assert.Equal(axis0Type, s.Cell("脉冲类型", 1));
             saved = (int.Parse(old) + 111).ToString();
             s.SetCell("反向限位脉冲", 2, saved);
