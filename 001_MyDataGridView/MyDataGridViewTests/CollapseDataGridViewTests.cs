@@ -46,6 +46,13 @@ public class CollapseDataGridViewTests
 
             ClickRowHeader(grid, 0);
             Assert.Equal(new[] { "parent", "next" }, Names(grid));
+
+            var other = new CollapseDataGridViewRow();    // a new row starts collapsed
+            other.Cells.Add(new DataGridViewTextBoxCell { Value = "other" });
+            other.Rows.Add(TextRow("child 3"));
+            grid.Rows.Add(other);
+            ClickRowHeader(grid, 2);
+            Assert.Equal(new[] { "parent", "next", "other", "child 3" }, Names(grid));
         }
     }
 

@@ -15,9 +15,9 @@ namespace MyDataGridView
         /// </summary>
         private CollapseDataGridViewRowCollection collectionRow = new CollapseDataGridViewRowCollection();
         /// <summary>
-        /// New rows start expanded.
+        /// New rows start collapsed.
         /// </summary>
-        private bool isCollapse = false;
+        private bool isCollapse = true;
         
     }
 }
