@@ -48,7 +48,7 @@ namespace MyDataGridView
             }
             else
             {
-                throw new ArgumentOutOfRangeException("集合为空");
+                yield break;
                 
             }
 
@@ -65,7 +65,7 @@ namespace MyDataGridView
             }
             else
             {
-                throw new ArgumentOutOfRangeException("集合为空");
+                yield break;
 
             }
         }
