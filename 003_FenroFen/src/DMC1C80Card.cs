@@ -59,14 +59,10 @@ namespace FenroFen
             return 0;
         }
 
-        /// <summary>
-        /// CardVersion is never written. The card version comes back only as the return value, cast
-        /// to ushort, so a caller reading it as a status code will see a nonzero "error" that is
-        /// really the version.
-        /// </summary>
         public ushort get_card_version(ushort CardNo, ref uint CardVersion)
         {
-            return (ushort)DMC1C80.d1c80_get_card_version(CardNo);
+            CardVersion = (uint)DMC1C80.d1c80_get_card_version(CardNo);
+            return 0;
 
         }
 
@@ -91,7 +87,7 @@ namespace FenroFen
         public ushort get_total_axes(ushort CardNo, ref uint TotalAxis)
         {
             // The axis count comes back as the return value, so no error code can reach the
-            // caller. Compare get_card_version, which does the opposite.
+            // caller.
             TotalAxis = DMC1C80.d1c80_get_total_axes(CardNo);
             return 0;
         }
@@ -222,9 +218,9 @@ namespace FenroFen
 
         public ushort get_vector_profile_multicoor(ushort CardNo, ushort Crd, ref double s_para, ref double Min_Vel, ref double Max_Vel, ref double Tacc, ref double Tdec, ref double Stop_Vel)
         {
-            // Argument order differs from the setter. The card's second slot is written into
-            // s_para, not Min_Vel. Min_Vel and Stop_Vel are never written, and Crd is ignored.
-            return (ushort)DMC1C80.d1c80_get_vector_profile(CardNo, ref s_para, ref Max_Vel, ref Tacc, ref Tdec);
+            // The card's four values map to the setter's arguments in the same order. s_para and
+            // Stop_Vel are never written, and Crd is ignored.
+            return (ushort)DMC1C80.d1c80_get_vector_profile(CardNo, ref Min_Vel, ref Max_Vel, ref Tacc, ref Tdec);
         }
 
         public ushort set_pulse_outmode(ushort CardNo, ushort axis, ushort outmode)
@@ -644,8 +640,8 @@ namespace FenroFen
 
         public ushort write_outport(ushort CardNo, uint IoMask, uint outport_val)
         {
-            // Only IoMask reaches the card as the port value; outport_val is not passed.
-            return (ushort)DMC1C80.d1c80_write_outport(CardNo, IoMask);
+            // Only outport_val reaches the card as the port value; IoMask is not passed.
+            return (ushort)DMC1C80.d1c80_write_outport(CardNo, outport_val);
         }
 
         public ushort IO_TurnOutDelay(ushort CardNo, ushort bitno, uint DelayTime)
