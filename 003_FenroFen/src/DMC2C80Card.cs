@@ -56,7 +56,8 @@ namespace FenroFen
         }
         public ushort get_card_version(ushort CardNo, ref uint CardVersion)
         {
-            return (ushort)DMC2C80.d2c80_get_card_version(CardNo);
+            CardVersion = (uint)DMC2C80.d2c80_get_card_version(CardNo);
+            return 0;
         }
         public ushort get_card_soft_version(ushort CardNo, ref uint FirmID, ref uint SubFirmID)
         {
@@ -192,7 +193,7 @@ namespace FenroFen
 
         public ushort get_vector_profile_multicoor(ushort CardNo, ushort Crd, ref double s_para, ref double Min_Vel, ref double Max_Vel, ref double Tacc, ref double Tdec, ref double Stop_Vel)
         {
-            return (ushort)DMC2C80.d2c80_get_vector_profile(CardNo, ref s_para, ref Max_Vel, ref Tacc, ref Tdec);
+            return (ushort)DMC2C80.d2c80_get_vector_profile(CardNo, ref Min_Vel, ref Max_Vel, ref Tacc, ref Tdec);
         }
 
         public ushort set_pulse_outmode(ushort CardNo, ushort axis, ushort outmode)
@@ -613,7 +614,7 @@ namespace FenroFen
 
         public ushort write_outport(ushort CardNo, uint IoMask, uint outport_val)
         {
-            return (ushort)DMC2C80.d2c80_write_outport(CardNo, IoMask);
+            return (ushort)DMC2C80.d2c80_write_outport(CardNo, outport_val);
         }
 
         public ushort IO_TurnOutDelay(ushort CardNo, ushort bitno, uint DelayTime)
