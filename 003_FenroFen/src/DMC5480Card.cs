@@ -561,9 +561,9 @@ namespace FenroFen
 
         public ushort compare_get_current_point(ushort CardNo, ushort axis, ref int pos, ushort queue)
         {
-            // The card's answer comes back as the return value, narrowed to ushort; pos is not
-            // written.
-            return (ushort)(Dmc5480.d5480_compare_get_current_point(CardNo));
+            // The card returns the current point directly; it is written to pos.
+            pos = Dmc5480.d5480_compare_get_current_point(CardNo);
+            return 0;
         }
 
         public ushort compare_get_points_runned(ushort CardNo, ushort axis, ref int pointNum, ushort queue)
@@ -650,7 +650,7 @@ namespace FenroFen
 
         public ushort write_outport(ushort CardNo, uint IoMask, uint outport_val)
         {
-            return (ushort)Dmc5480.d5480_write_outport(CardNo, IoMask);
+            return (ushort)Dmc5480.d5480_write_outport(CardNo, outport_val);
         }
 
         /// <summary>
