@@ -669,7 +669,7 @@ namespace FenroFen
 
         public UInt16 write_outport(UInt16 CardNo, UInt32 IoMask, UInt32 outport_val)
         {
-            return (UInt16)(FenroFen.Dmc2410C.d2410_write_outport(CardNo, IoMask));
+            return (UInt16)(FenroFen.Dmc2410C.d2410_write_outport(CardNo, outport_val));
         }
 
         public UInt16 IO_TurnOutDelay(UInt16 CardNo, UInt16 bitno, UInt32 DelayTime)
@@ -903,20 +903,22 @@ namespace FenroFen
 
         public int read_sevon_pin(UInt16 CardNo, UInt16 axis)
         {
-            // axis goes to the driver as given, with no card offset, and the same holds for the
-            // CMP pin calls below. For card 1 axis 0 the driver sees 0, where per-axis calls
-            // elsewhere would use 4.
-            return (FenroFen.Dmc2410C.d2410_read_SEVON_PIN(axis));
+            // The global axis index goes to the driver, and the same holds for the CMP pin calls
+            // below. For card 1 axis 0 the driver sees 4, as in per-axis calls elsewhere.
+            UInt16 axisNum = (UInt16)(CardNo * m_axisNum + axis);
+            return (FenroFen.Dmc2410C.d2410_read_SEVON_PIN(axisNum));
         }
 
         public int read_cmp_pin(UInt16 CardNo, UInt16 axis)
         {
-            return (FenroFen.Dmc2410C.d2410_read_CMP_PIN(axis));
+            UInt16 axisNum = (UInt16)(CardNo * m_axisNum + axis);
+            return (FenroFen.Dmc2410C.d2410_read_CMP_PIN(axisNum));
         }
 
         public UInt32 write_cmp_pin(UInt16 CardNo, UInt16 axis, UInt16 on_off)
         {
-            return (FenroFen.Dmc2410C.d2410_write_CMP_PIN(axis, on_off));
+            UInt16 axisNum = (UInt16)(CardNo * m_axisNum + axis);
+            return (FenroFen.Dmc2410C.d2410_write_CMP_PIN(axisNum, on_off));
         }
 
         /// <summary>
