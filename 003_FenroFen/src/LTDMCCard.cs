@@ -197,6 +197,7 @@ namespace FenroFen
                                                     ref Double Min_Vel, ref Double Max_Vel,
                                                     ref Double Tacc, ref Double Tdec, ref Double Stop_Vel)
         {
+            LTDMC.dmc_get_vector_s_profile(CardNo, Crd, 0, ref s_para);
             return (ushort)LTDMC.dmc_get_vector_profile_multicoor(CardNo, Crd, ref Min_Vel, ref Max_Vel,
                                                                         ref Tacc, ref Tdec, ref Stop_Vel);
         }
