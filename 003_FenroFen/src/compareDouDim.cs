@@ -226,6 +226,8 @@ namespace FenroFen
             //从内存转到前台
             Graphics grf = e.Graphics;
             grf.DrawImage(bit, 0, 0);
+            g.Dispose();
+            bit.Dispose();
         }
 
         /// <summary>
@@ -263,6 +265,7 @@ namespace FenroFen
 
             graphic.DrawEllipse(pen, rt);
             graphic.DrawLine(pen, pt, ptnext);
+            pen.Dispose();
         }
 
         private void drawComLines(Graphics graphic) //绘制比较点及线段
@@ -327,6 +330,9 @@ namespace FenroFen
                 graphic.DrawString(s, font, sb, pt.X, pt.Y);//绘制数据
 
             }
+            pen.Dispose();
+            sb.Dispose();
+            font.Dispose();
         }
 
         private void drawEdgePic(Graphics graphic)
@@ -391,6 +397,9 @@ namespace FenroFen
                 graphic.DrawString(s, font, sb, xPos + 5, m_nPageHeight - 20);      //绘制数据
 
             }
+            pen.Dispose();
+            sb.Dispose();
+            font.Dispose();
         }
 
 
@@ -486,7 +495,7 @@ namespace FenroFen
                 // shown.
                 if (!pointIn(pt2))
                 {
-                    m_comPtList.Add(pt2);
+                    lock (m_comPtList) m_comPtList.Add(pt2);
                 }
 
                 // m_bMove only tracks a held left button, so mouse moves repaint while it is down.
@@ -770,7 +779,12 @@ namespace FenroFen
             int jIndex = 0;
             ushort xStatus = 0;
             ushort yStatus = 0;
-            foreach (Point pt in m_comPtList)
+            List<Point> ptList;
+            lock (m_comPtList)
+            {
+                ptList = new List<Point>(m_comPtList);
+            }
+            foreach (Point pt in ptList)
             {
                 jIndex++;
 
@@ -868,7 +882,7 @@ namespace FenroFen
                         iMain = CardFunction.m_LTDMC.compare_set_config_extern(cardNo, enable, startMode);
                         oldPoint.X = CardFunction.m_LTDMC.get_position(cardNo, axisList[0]);
                         oldPoint.Y = CardFunction.m_LTDMC.get_position(cardNo, axisList[1]);
-                        foreach (Point ptm in m_comPtList)
+                        foreach (Point ptm in ptList)
                         {
                             cmpSource = new ushort[2];
                             // Each compare point carries a direction flag per axis: 1 when the
@@ -1133,7 +1147,7 @@ namespace FenroFen
         {
             // Only the planned points are cleared; the card's compare buffer is cleared at the
             // next start.
-            m_comPtList.Clear();
+            lock (m_comPtList) m_comPtList.Clear();
             comScopePic.Invalidate();
         }
 

@@ -1375,7 +1375,7 @@ namespace FenroFen
         {
             // The graph points are cleared and redrawn before the card check, so this part works
             // without a card.
-            m_comPtList.Clear();
+            lock (m_comPtList) m_comPtList.Clear();
 
             scopeComPic.Invalidate();
             if (m_cardNo == -1)
@@ -1641,6 +1641,8 @@ namespace FenroFen
             drawCurrentPoint(tempGraphic);
             Graphics g = e.Graphics;
             g.DrawImage(bm, 0, 0);
+            tempGraphic.Dispose();
+            bm.Dispose();
         }
 
         /// <summary>
@@ -1836,7 +1838,7 @@ namespace FenroFen
                 if (flag == false)
                 {
                     selectXposTextBox.Text = p2.X.ToString();
-                    m_comPtList.Add(p2.X);
+                    lock (m_comPtList) m_comPtList.Add(p2.X);
                 }
                 // Set on every accepted click, including one that only selects an existing point.
                 // testMoving moves nothing until this is true, so the line must be clicked after
@@ -1946,7 +1948,12 @@ namespace FenroFen
             int curPos = 0;
             int done = 0;
             axis = (ushort)curAxis;
-            foreach (Int32 tempPos in m_comPtList)
+            List<int> ptList;
+            lock (m_comPtList)
+            {
+                ptList = new List<int>(m_comPtList);
+            }
+            foreach (Int32 tempPos in ptList)
             {
                 // Checked before each point, so the run ends once m_bMove is false.
                 if (!m_bMove)
@@ -2026,7 +2033,7 @@ namespace FenroFen
                         // from the position after the first move. For example, with points 500,
                         // 200, 800 and the axis at 500: 500 is not above 500, so 0; 200 < 500, so
                         // 0; 800 > 200, so 1.
-                        foreach (Int32 tempPos1 in m_comPtList)
+                        foreach (Int32 tempPos1 in ptList)
                         {
                             if (tempPos1 > curPos)
                                 dir_comp = 1;
@@ -2057,7 +2064,7 @@ namespace FenroFen
                                 actPara++;
                                 break;
                         }
-                        foreach (Int32 tempPos1 in m_comPtList)
+                        foreach (Int32 tempPos1 in ptList)
                         {
                             if (tempPos1 > curPos)
                                 dir_comp = 1;
