@@ -219,7 +219,7 @@ namespace FenroFen
         {
             //创建ListView的列
             deviceListView.Clear();
-            imageListView.Dispose();
+            imageListView.Images.Clear();
             System.Windows.Forms.ColumnHeader cmdHeader = new System.Windows.Forms.ColumnHeader();
             cmdHeader.Text = "状态";
             cmdHeader.Width = 40;
@@ -432,7 +432,7 @@ namespace FenroFen
         {
             //创建ListView的列
             deviceListView.Clear();
-            imageListView.Dispose();
+            imageListView.Images.Clear();
             System.Windows.Forms.ColumnHeader cmdHeader = new System.Windows.Forms.ColumnHeader();
             cmdHeader.Text = "状态";
             cmdHeader.Width = 40;
