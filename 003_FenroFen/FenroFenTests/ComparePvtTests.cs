@@ -249,12 +249,18 @@ public class ComparePvtTests
     {
         using (var s = new Session<compareDouDim>("DMC5800-0", 0, "二维位置比较"))
         {
+            string message = null;
             WithDialog<coordinateSetForm>(dlg =>
             {
-                Find<TextBox>(dlg, "xPlusText").Text = "8000";
-                Find<TextBox>(dlg, "yMinusText").Text = "500";
+                Find<TextBox>(dlg, "yMinusText").Text = "500";   // corrected in the dialog still open
                 Find<Button>(dlg, "confirmBtn").PerformClick();
-            }, () => s.Click("drawParaBtn"));         // 绘图参数
+            }, () => WithDialog<coordinateSetForm>(dlg =>
+            {
+                Find<TextBox>(dlg, "xPlusText").Text = "8000";
+                Find<TextBox>(dlg, "yMinusText").Text = "x";
+                WithDialog<Form>(box => { message = MessageText(box); box.Close(); }, () => Find<Button>(dlg, "confirmBtn").PerformClick(), f => f.Text == "提示");
+            }, () => s.Click("drawParaBtn")), dlg => message != null);   // 绘图参数
+            Assert.Equal("参数输入错误", message);
             Pump(100);
             var pic = s.Get<PictureBox>("comScopePic");
             MouseDown(pic, pic.Width - 2, pic.Height - 2);   // the bottom right corner

@@ -93,7 +93,6 @@ namespace FenroFen
             // 
             // confirmBtn
             // 
-            this.confirmBtn.DialogResult = System.Windows.Forms.DialogResult.OK;
             this.confirmBtn.Location = new System.Drawing.Point(28, 114);
             this.confirmBtn.Name = "confirmBtn";
             this.confirmBtn.Size = new System.Drawing.Size(49, 21);

@@ -24,6 +24,8 @@ namespace FenroFen
                 m_xMinus = int.Parse(xMinusText.Text);
                 m_yPlus = int.Parse(yPlusText.Text);
                 m_yMinus = int.Parse(yMinusText.Text);
+                // Only valid input closes the dialog; after the error prompt it stays open.
+                this.DialogResult = DialogResult.OK;
             }
             catch
             {
