@@ -1017,7 +1017,7 @@ namespace FenroFen
                         string axisnum = row["轴数"].ToString();
                         string configvalue = row["配置值"].ToString();
                         int axisCount = int.Parse(axisnum);
-                        if ((configtype == "5" && titleName == "单轴运动参数设置" && configitem == "加速度")
+                        if ((configtype == "5" && titleName == "单轴运动参数设置" && configitem == "加速度" && axisCount == i)
                             || (configitem == "加速时间(s)" && axisCount == i))
                         {
                             // Axis numbers in the table start at 1 while the array starts at 0, so
