@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Data;
 using System.Drawing;
 using System.Linq;
 using System.Reflection;
@@ -146,6 +147,11 @@ public class HandLatchTests
             s.Set("HomeLatchDgv", "运动轴选择", 1, true);
             s.Click("setHomeLatchBtn");                           // 配置锁存器
             WaitFor(() => s.Cell("homeLatchStatusDgv", 2, 1) == "未锁存");
+
+            string prompt = null;                                 // a fractional time is taken, with no prompt
+            WithDialog<Form>(box => { prompt = MessageText(box); box.Close(); }, () => s.Set("HomeLatchDgv", "加速时间(s)", 1, "0.05"), f => f.Text == "提示");
+            Assert.Null(prompt);
+            Assert.Contains(s.Get<DataTable>("m_table").Select("配置类型 = '5' AND 轴数 = '1'"), r => r["配置项"].ToString() == "加速时间(s)" && r["配置值"].ToString() == "0.05");
 
             s.Set("HomeLatchDgv", "运动方向", 1, "负向");
             s.Click("startBtn");                                  // 启动: leaving the origin latches nothing

@@ -1059,11 +1059,11 @@ namespace FenroFen
                 string c1 = ((DataGridView)sender).Rows[e.RowIndex].Cells[e.ColumnIndex].Value.ToString();
                 string c2 = ((DataGridView)sender).Rows[e.RowIndex].Cells[0].Value.ToString();
                 Type t = ((DataGridView)sender).Rows[e.RowIndex].Cells[e.ColumnIndex].GetType();
-                // Text cells must parse as UInt32, so "-1" or "0.5" is rejected even for items
+                // Text cells must parse as a number, so "-1" or "0.5" is accepted for items
                 // that startBtn later reads with Double.Parse.
                 if (t == typeof(DataGridViewTextBoxCell))//避免combox类型类型的数据增加或减少数据
                 {
-                    uint val = Convert.ToUInt32(c1);
+                    double val = Convert.ToDouble(c1);
                 }
 
                 // The column index is the 轴数 of the target row, and cell 0 holds the item label
@@ -1094,6 +1094,7 @@ namespace FenroFen
                     string settingType = dr["配置类型"].ToString();
                     string settingname = dr["配置名称"].ToString();
                     string settingitem = dr["配置项"].ToString();
+                    GlobalVariables.g_LangManager.GetGridContext(settingitem, ref settingitem);
                     string content = dr["配置值"].ToString();
                     string controlType = dr["内容"].ToString();
                     string rows = dr["轴数"].ToString();
