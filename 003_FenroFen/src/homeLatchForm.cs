@@ -1438,9 +1438,7 @@ namespace FenroFen
                         }
                         else
                         {
-                            // sPara is truncated to an int here, so 0.8 becomes 0 and 2.7 becomes
-                            // 2.
-                            CardFunction.m_2410C.set_st_profile(cardnum, (ushort)(i - 1), 0, speed[i - 1], rAcc[i - 1], rEdec[i - 1], (int)sPara[i - 1], 0, 0);
+                            CardFunction.m_2410C.set_st_profile(cardnum, (ushort)(i - 1), 0, speed[i - 1], rAcc[i - 1], rEdec[i - 1], (int)(sPara[i - 1] * 1000), 0, 0);
                             CardFunction.m_2410C.get_homemode(cardnum, (ushort)(i - 1), ref homeMode, ref offSet, ref gapSwitchEnable, ref accByTime);
                             CardFunction.m_2410C.set_homemode(cardnum, (ushort)(i - 1), (ushort)dir[i - 1], speed[i - 1], gapSwitchEnable, accByTime);
                             CardFunction.m_2410C.home_move(cardnum, (ushort)(i - 1), (ushort)dir[i - 1]);

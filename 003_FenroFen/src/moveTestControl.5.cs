@@ -297,10 +297,7 @@ namespace FenroFen
                             if (m_cardType == "DMC2410C")
                             {
                                 res = CardFunction.m_2410C.set_profile(cardn, (ushort)(m_index - 1), m_startVel[m_index - 1], m_runVel[m_index - 1], m_accSpeed[m_index - 1], m_decSpeed[m_index - 1], m_stopVel[m_index - 1]);
-                                // The S value is passed as an int with no scaling here, so a
-                                // fractional value like 0.05 becomes 0. The fixed-length branch
-                                // scales it by 1000 instead.
-                                CardFunction.m_2410C.set_st_profile(cardn, (ushort)(m_index - 1), m_startVel[m_index - 1], m_runVel[m_index - 1], m_accSpeed[m_index - 1], m_decSpeed[m_index - 1], (int)m_SCoefficient[m_index - 1], 0, m_stopVel[m_index - 1]);
+                                CardFunction.m_2410C.set_st_profile(cardn, (ushort)(m_index - 1), m_startVel[m_index - 1], m_runVel[m_index - 1], m_accSpeed[m_index - 1], m_decSpeed[m_index - 1], (int)(m_SCoefficient[m_index - 1] * 1000), 0, m_stopVel[m_index - 1]);
                                 res = CardFunction.m_2410C.get_homemode(cardn, (ushort)(m_index - 1), ref m_homeMode, ref positiveOffset, ref offsetMode, ref m_loopCount);
                                 // For the 2410C, 5480 and 1C80, the running speed goes in the
                                 // fourth argument of set_homemode, where the LTDMC call passes the
@@ -388,7 +385,7 @@ namespace FenroFen
                                 }
                                 else
                                 {
-                                    CardFunction.m_2410C.set_st_profile(cardn, (ushort)(m_index - 1), m_startVel[m_index - 1], m_runVel[m_index - 1], m_accSpeed[m_index - 1], m_decSpeed[m_index - 1], (int)m_SCoefficient[m_index - 1], 0, m_stopVel[m_index - 1]);
+                                    CardFunction.m_2410C.set_st_profile(cardn, (ushort)(m_index - 1), m_startVel[m_index - 1], m_runVel[m_index - 1], m_accSpeed[m_index - 1], m_decSpeed[m_index - 1], (int)(m_SCoefficient[m_index - 1] * 1000), 0, m_stopVel[m_index - 1]);
                                     CardFunction.m_2410C.s_vmove(cardn, (ushort)(m_index - 1), (ushort)m_searchHomeDir[m_index - 1]);
                                 }
                             }
