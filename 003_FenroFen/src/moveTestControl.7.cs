@@ -542,7 +542,7 @@ namespace FenroFen
                         }
                         if (m_cardType == "DMC5801" || m_cardType == "DMC5401")
                         {
-                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, Axislist);
+                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, ArcAxislist);
                             iRetval = CardFunction.m_LTDMC.set_move_vector_curve(crd, usCrdNo, (ushort)usaccvector, 4);
                             iRetval = LTDMC.dmc_set_vector_s_profile(crd, usCrdNo, 0, dbSpara);
                         }
@@ -600,7 +600,7 @@ namespace FenroFen
                         }
                         if (m_cardType == "DMC5801" || m_cardType == "DMC5401")
                         {
-                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, Axislist);
+                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, HelixAxislist);
                             iRetval = CardFunction.m_LTDMC.set_move_vector_curve(crd, usCrdNo, (ushort)usaccvector, 4);
                             iRetval = LTDMC.dmc_set_vector_s_profile(crd, usCrdNo, 0, dbSpara);
                         }
@@ -646,7 +646,7 @@ namespace FenroFen
                         }
                         if (m_cardType == "DMC5801" || m_cardType == "DMC5401")
                         {
-                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, Axislist);
+                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, ArcAxislist);
                             iRetval = CardFunction.m_LTDMC.set_move_vector_curve(crd, usCrdNo, (ushort)usaccvector, 4);
                             iRetval = LTDMC.dmc_set_vector_s_profile(crd, usCrdNo, 0, dbSpara);
                         }
@@ -698,7 +698,7 @@ namespace FenroFen
                         }
                         if (m_cardType == "DMC5801" || m_cardType == "DMC5401")
                         {
-                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, Axislist);
+                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, ArcAxislist);
                             iRetval = CardFunction.m_LTDMC.set_move_vector_curve(crd, usCrdNo, (ushort)usaccvector, 4);
                             iRetval = LTDMC.dmc_set_vector_s_profile(crd, usCrdNo, 0, dbSpara);
                         }
@@ -740,7 +740,7 @@ namespace FenroFen
                         }
                         if (m_cardType == "DMC5801" || m_cardType == "DMC5401")
                         {
-                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, Axislist);
+                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, ArcAxislist);
                             iRetval = CardFunction.m_LTDMC.set_move_vector_curve(crd, usCrdNo, (ushort)usaccvector, 4);
                             iRetval = LTDMC.dmc_set_vector_s_profile(crd, usCrdNo, 0, dbSpara);
                         }
@@ -797,7 +797,7 @@ namespace FenroFen
                         // with no move and no log.
                         if (m_cardType == "DMC5801" || m_cardType == "DMC5401")
                         {
-                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, Axislist);
+                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, SpaceAxislist);
                             iRetval = CardFunction.m_LTDMC.set_move_vector_curve(crd, usCrdNo, (ushort)usaccvector, 4);
                             iRetval = LTDMC.dmc_set_vector_s_profile(crd, usCrdNo, 0, dbSpara);
                         }
@@ -827,7 +827,7 @@ namespace FenroFen
                         }
                         if (m_cardType == "DMC5801" || m_cardType == "DMC5401")
                         {
-                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, Axislist);
+                            iRetval = CardFunction.m_LTDMC.set_crd(crd, usCrdNo, (ushort)j, SpaceAxislist);
                             iRetval = CardFunction.m_LTDMC.set_move_vector_curve(crd, usCrdNo, (ushort)usaccvector, 4);
                             iRetval = LTDMC.dmc_set_vector_s_profile(crd, usCrdNo, 0, dbSpara);
                         }
