@@ -291,6 +291,8 @@ namespace FenroFen
             // The second argument is 0 for the single-axis picture and 1 for the multi-axis one.
             drawSampleLines(gra, 0);
             g.DrawImage(bitmap, 0, 0);
+            gra.Dispose();
+            bitmap.Dispose();
         }
         private void scopePicM_Paint(object sender, PaintEventArgs e)
         {
@@ -310,6 +312,8 @@ namespace FenroFen
             changeScale();
             drawSampleLines(gra, 1);
             g.DrawImage(bitmap, 0, 0);
+            gra.Dispose();
+            bitmap.Dispose();
         }
 
         private void changeScale()
