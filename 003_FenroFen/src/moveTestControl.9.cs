@@ -636,24 +636,25 @@ namespace FenroFen
                 {
                     int iTmp = 0;
                     iTmp = i % m_totalAxisNum;
-                    // This fires once per completed row, at i = N, 2N, 3N and so on. For an axis
-                    // at index a, i - (N - a) is that axis's sample in the row just finished. With
-                    // N = 4, a = 1 and i = 8, it reads index 5, which is row 1 of axis 1. So each
-                    // line joins one row's pair of positions to the next row's pair.
-                    if((i > 0) && (i % m_totalAxisNum) == 0)
+                    // This fires once per completed row after the first, at i = 2N - 1, 3N - 1 and
+                    // so on. For an axis at index a, i + 1 - (N - a) is that axis's sample in the
+                    // row just finished. With N = 4, a = 1 and i = 11, it reads index 9, which is
+                    // row 2 of axis 1. So each line joins one row's pair of positions to the next
+                    // row's pair.
+                    if((i >= m_totalAxisNum) && (i % m_totalAxisNum) == m_totalAxisNum - 1)
                     {
                         // These temporaries are reused here to hold the new X and Y positions of
                         // the pair. They do not hold a limit or a speed.
-                        tmpLimit = (double)(m_posData[i - first_backMap1Len]);
-                        tmpSpeed1 = (double)(m_posData[i - first_backMap2Len]);
+                        tmpLimit = (double)(m_posData[i + 1 - first_backMap1Len]);
+                        tmpSpeed1 = (double)(m_posData[i + 1 - first_backMap2Len]);
                         // X scales the first axis's position, and Y scales the second axis's
                         // position.
                         drawPt2.X = drawPt1.X + (float)tmpPos1 * m_xScale;
                         drawPt2.Y = (float)(drawPt1.Y - tmpPos2 * m_yScale);
                         drawPt3.X = drawPt1.X + (float)tmpLimit * m_xScale;
                         drawPt3.Y = (float)(drawPt1.Y - tmpSpeed1 * m_yScale);
-                        tmpPos1 = (double)(m_posData[i - first_backMap1Len]);
-                        tmpPos2 = (double)(m_posData[i - first_backMap2Len]);
+                        tmpPos1 = (double)(m_posData[i + 1 - first_backMap1Len]);
+                        tmpPos2 = (double)(m_posData[i + 1 - first_backMap2Len]);
                         // Every path segment uses one pen, whichever two axes are chosen.
                         graphic.DrawLine(myPen1,drawPt2,drawPt3);
                     }

@@ -228,12 +228,12 @@ namespace FenroFen
                 }
                 for (int i1 = 0; i1 < m_posData.Count; i1++)
                 {
-                    if (i1 > 0 )
+                    if (i1 >= m_totalAxisNum )
                     {
-                        if (i1 % m_totalAxisNum == 0)
+                        if (i1 % m_totalAxisNum == m_totalAxisNum - 1)
                         {
-                            x0 = m_posData[i1 - x1f];
-                            x1 = m_posData[i1 - x1o];
+                            x0 = m_posData[i1 + 1 - x1f];
+                            x1 = m_posData[i1 + 1 - x1o];
 
                             pos1.X = posnPosn.X + (float)n0 * m_xScale;
                             pos1.Y = (float)(posnPosn.Y - n1 * m_yScale);
@@ -241,8 +241,8 @@ namespace FenroFen
                             pos2.X = posnPosn.X + (float)x0 * m_xScale;
                             pos2.Y = (float)(posnPosn.Y - x1 * m_yScale); 
                         
-                            n0 = m_posData[i1 - x1f];
-                            n1 = m_posData[i1 - x1o];
+                            n0 = m_posData[i1 + 1 - x1f];
+                            n1 = m_posData[i1 + 1 - x1o];
                             graphic.DrawLine(p1, pos1, pos2);
                         }
                     }
