@@ -2488,7 +2488,7 @@ namespace FenroFen
                                 homeInmode[i - 1] = 4;
                             }
                         }
-                        if (m_cardType == "DMC3C00" || m_cardType == "DMC5801" || m_cardType == "DMC5401" || m_cardType == "DMC5800" || m_cardType == "DMC5C00" || m_cardType == "DMC5400")
+                        if (m_cardType == "DMC3C00" || m_cardType == "DMC5801" || m_cardType == "DMC5401" || m_cardType == "DMC5800" || m_cardType == "DMC5C00" || m_cardType == "DMC5400" || m_cardType == "DMC5600")
                         {
                             if (configValue == "二次回零")
                             {

@@ -336,7 +336,7 @@ namespace FenroFen
                             }
                         }
                         // DMC3410 and DMC5410 can only get codes 0 to 4, from the first two lists.
-                        // DMC5600 appears in the first list only, so only codes 0 and 1 can be
+                        // DMC5600 appears in the first and third lists, so codes 0 to 9 can be
                         // produced for it.
                         if (m_cardType == "DMC3400" || m_cardType == "DMC3600" || m_cardType == "DMC3800" ||
                             m_cardType == "DMC3410" ||
@@ -358,7 +358,7 @@ namespace FenroFen
                         if (m_cardType == "DMC3C00" ||
                             m_cardType == "DMC5801" || m_cardType == "DMC5401" ||
                             m_cardType == "DMC5800" ||
-                            m_cardType == "DMC5C00" || m_cardType == "DMC5400")
+                            m_cardType == "DMC5C00" || m_cardType == "DMC5400" || m_cardType == "DMC5600")
                         {
                             if (configValue == "二次回零")
                             {
