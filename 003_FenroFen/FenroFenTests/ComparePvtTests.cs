@@ -283,6 +283,9 @@ public class ComparePvtTests
             data.Rows[1].Cells[2].Value = 1000;
             data.Rows[2].Cells[2].Value = 3000;
             Assert.Equal(new[] { 0.0, 1, 2 }, s.Get<List<double>>("m_timeList"));
+            data.CurrentCell = data.Rows[3].Cells[0];  // Delete on the 添加 row removes nothing
+            Key(data, Keys.Delete);
+            Assert.Equal(3, s.Get<List<double>>("m_timeList").Count);
 
             // the position preview rises to the last point at the plot's top right corner
             var pic = s.Get<PictureBox>("PTpic");

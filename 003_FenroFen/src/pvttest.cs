@@ -735,6 +735,10 @@ namespace FenroFen
             {
                 if (e.KeyCode == Keys.Delete)
                 {
+                    if (this.dataDgv.CurrentRow.Index >= this.m_timeList.Count)
+                    {
+                        return;
+                    }
                     int index = int.Parse(this.dataDgv.CurrentRow.Cells[0].Value.ToString());
                     if (this.m_timeList.Count > 0)
                     {
