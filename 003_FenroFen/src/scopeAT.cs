@@ -337,11 +337,13 @@ namespace FenroFen
 
             // Grid and curves are drawn into an off-screen bitmap first and copied to the screen
             // in one DrawImage call.
-            Bitmap back = new Bitmap(m_nPageWidth, m_nPageHeight);
-            Graphics backGraph = Graphics.FromImage(back);
-            drawEdgePic(backGraph);//绘画边框  
-            drawSampleLines(backGraph, m_moveType);//绘画样值波形
-            g.DrawImage(back, 0, 0);
+            using (Bitmap back = new Bitmap(m_nPageWidth, m_nPageHeight))
+            using (Graphics backGraph = Graphics.FromImage(back))
+            {
+                drawEdgePic(backGraph);//绘画边框  
+                drawSampleLines(backGraph, m_moveType);//绘画样值波形
+                g.DrawImage(back, 0, 0);
+            }
 
          }
 
