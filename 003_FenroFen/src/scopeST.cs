@@ -141,6 +141,8 @@ namespace FenroFen
             this.drawEdgePic(graphic);
             this.drawSampleLines(graphic, this.m_moveType);
             graphics.DrawImage(bitmap, 0, 0);
+            graphic.Dispose();
+            bitmap.Dispose();
         }
 
         private void changeScale()
@@ -600,7 +602,7 @@ namespace FenroFen
             zeroNumber = m_minDis;
             // With a 126 px plot height and the 1000 pulse/s minimum, one step is 63 px. Lines
             // land at 500 and 1000, the second one exactly on the top edge.
-            while (flag >= (Single)(this.m_duPageTop) - speedEdge)
+            while (speedOfone > 0 && flag >= (Single)(this.m_duPageTop) - speedEdge)
             {
                 ptBegin.Y = (Single)flag;
                 ptEnd.Y = ptBegin.Y;
@@ -630,7 +632,7 @@ namespace FenroFen
             ptBegin.X = (Single)(this.m_duPageLeft) - timeEdge;
             ptEnd.X = (Single)(this.m_duPageRight) - timeEdge;
             zeroNumber = m_minDis;
-            while (flag <= (Single)(this.m_duPageBottom) - speedEdge)
+            while (speedOfone > 0 && flag <= (Single)(this.m_duPageBottom) - speedEdge)
             {
                 ptBegin.Y = (Single)flag;
                 ptEnd.Y = ptBegin.Y;
