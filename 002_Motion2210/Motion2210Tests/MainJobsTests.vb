@@ -4,7 +4,7 @@ Imports Motion2210
 Imports Xunit
 
 ''' <summary>
-''' 作业 1-4（启动、参数设置、计数功能、退出）经程序自己的窗体与 ModuleInner 走一遍。
+''' 启动、参数设置、计数功能、退出经程序自己的窗体与 ModuleInner 走一遍。
 ''' </summary>
 Public Class MainJobsTests
     Inherits TestSupport

@@ -44,7 +44,7 @@ public class MoveTestTests
         public void Dispose() => Close(Main);
     }
 
-    // ---- job 1: 单轴运动 ----
+    // ---- 单轴运动 ----
 
     [Fact]
     public void FixedLengthMoveClimbsTo5000AndStops()
@@ -139,7 +139,7 @@ public class MoveTestTests
         }
     }
 
-    // ---- job 2: 多轴运动 ----
+    // ---- 多轴运动 ----
 
     static void MultiAxes(Session s, bool axis0, bool axis1, string mode)
     {
@@ -245,7 +245,7 @@ public class MoveTestTests
         }
     }
 
-    // ---- job 3: scopes ----
+    // ---- scopes ----
 
     [Fact]
     public void TickedCurvesOpenTheirScopesOnStartAndWaveformButtonOpensScope()
@@ -282,7 +282,7 @@ public class MoveTestTests
         }
     }
 
-    // ---- job 4: Ctrl+O output log ----
+    // ---- Ctrl+O output log ----
 
     // Ctrl+O typed while a grid cell is being edited opens 输出 with the calls' return codes;
     // after 返回 and 运动测试 again, it opens 输出 again.
