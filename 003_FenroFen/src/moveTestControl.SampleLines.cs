@@ -88,7 +88,7 @@ namespace FenroFen
             double[] xAccSpeed1 = new double[m_totalAxisNum];
             double[] yAccSpeed1 = new double[m_totalAxisNum];
             int j;
-            double tmpLimit = 0.0,tmpPos1 = 0.0,tmpPos2 = 0.0,tmpSpeed1 = 0.0,tmpSpeed2 = 0.0,tmpAcc1 = 0.0,tmpAcc2 = 0.0;
+            double nextPosX = 0.0,tmpPos1 = 0.0,tmpPos2 = 0.0,nextPosY = 0.0,tmpSpeed2 = 0.0,tmpAcc1 = 0.0,tmpAcc2 = 0.0;
             for(j = 0;j < m_totalAxisNum;j++)
             {
                 xTime1[j]  = 0.0;
@@ -643,16 +643,14 @@ namespace FenroFen
                     // row's pair.
                     if((i >= m_totalAxisNum) && (i % m_totalAxisNum) == m_totalAxisNum - 1)
                     {
-                        // These temporaries are reused here to hold the new X and Y positions of
-                        // the pair. They do not hold a limit or a speed.
-                        tmpLimit = (double)(m_posData[i + 1 - first_backMap1Len]);
-                        tmpSpeed1 = (double)(m_posData[i + 1 - first_backMap2Len]);
+                        nextPosX = (double)(m_posData[i + 1 - first_backMap1Len]);
+                        nextPosY = (double)(m_posData[i + 1 - first_backMap2Len]);
                         // X scales the first axis's position, and Y scales the second axis's
                         // position.
                         drawPt2.X = drawPt1.X + (float)tmpPos1 * m_xScale;
                         drawPt2.Y = (float)(drawPt1.Y - tmpPos2 * m_yScale);
-                        drawPt3.X = drawPt1.X + (float)tmpLimit * m_xScale;
-                        drawPt3.Y = (float)(drawPt1.Y - tmpSpeed1 * m_yScale);
+                        drawPt3.X = drawPt1.X + (float)nextPosX * m_xScale;
+                        drawPt3.Y = (float)(drawPt1.Y - nextPosY * m_yScale);
                         tmpPos1 = (double)(m_posData[i + 1 - first_backMap1Len]);
                         tmpPos2 = (double)(m_posData[i + 1 - first_backMap2Len]);
                         // Every path segment uses one pen, whichever two axes are chosen.

@@ -156,7 +156,7 @@ namespace FenroFen
             {
                 cardType1 = "7";
             }
-            int[] iaxisString = new int[32];
+            int[] axisSelected = new int[32];
             for (i = 1; i <= m_totalAxisNum; i++)
             {           
                 if (m_table.Rows.Count > 0)
@@ -174,11 +174,11 @@ namespace FenroFen
                         {
                             if (configValue == "1")
                             {
-                                iaxisString[i - 1] = 1;
+                                axisSelected[i - 1] = 1;
                             }
                             if (configValue == "0")
                             {
-                                iaxisString[i - 1] = 0;
+                                axisSelected[i - 1] = 0;
                             }
                         }
                     }
@@ -197,13 +197,13 @@ namespace FenroFen
 
             int[] iAxis1 = new int[2];
             int j=0;
-            double n0=0;
-            double n1=0;
-            double x0=0;
-            double x1=0;
+            double prevX=0;
+            double prevY=0;
+            double nextX=0;
+            double nextY=0;
             for (int n = 0; n < m_totalAxisNum;n++ )
                  {
-                    if (iaxisString[n] == 1)
+                    if (axisSelected[n] == 1)
                     {
                          if (j > 1)
                          {
@@ -219,8 +219,8 @@ namespace FenroFen
             int x1o = m_totalAxisNum - y1Axis;
            if (m_posData.Count > m_totalAxisNum)
                 {
-                    n0 = m_posData[x1Axis];
-                    n1 = m_posData[y1Axis];
+                    prevX = m_posData[x1Axis];
+                    prevY = m_posData[y1Axis];
                 }
                 else
                 {
@@ -232,17 +232,17 @@ namespace FenroFen
                     {
                         if (i1 % m_totalAxisNum == m_totalAxisNum - 1)
                         {
-                            x0 = m_posData[i1 + 1 - x1f];
-                            x1 = m_posData[i1 + 1 - x1o];
+                            nextX = m_posData[i1 + 1 - x1f];
+                            nextY = m_posData[i1 + 1 - x1o];
 
-                            pos1.X = posnPosn.X + (float)n0 * m_xScale;
-                            pos1.Y = (float)(posnPosn.Y - n1 * m_yScale);
+                            pos1.X = posnPosn.X + (float)prevX * m_xScale;
+                            pos1.Y = (float)(posnPosn.Y - prevY * m_yScale);
 
-                            pos2.X = posnPosn.X + (float)x0 * m_xScale;
-                            pos2.Y = (float)(posnPosn.Y - x1 * m_yScale); 
+                            pos2.X = posnPosn.X + (float)nextX * m_xScale;
+                            pos2.Y = (float)(posnPosn.Y - nextY * m_yScale); 
                         
-                            n0 = m_posData[i1 + 1 - x1f];
-                            n1 = m_posData[i1 + 1 - x1o];
+                            prevX = m_posData[i1 + 1 - x1f];
+                            prevY = m_posData[i1 + 1 - x1o];
                             graphic.DrawLine(p1, pos1, pos2);
                         }
                     }
@@ -265,7 +265,7 @@ namespace FenroFen
             {
                 cardType1 = "7";
             }
-            int[] iaxisString = new int[32];
+            int[] axisSelected = new int[32];
             for (i = 1; i <= m_totalAxisNum; i++)
             {
                 if (m_table.Rows.Count > 0)
@@ -283,11 +283,11 @@ namespace FenroFen
                         {
                             if (configValue == "1")
                             {
-                                iaxisString[i - 1] = 1;
+                                axisSelected[i - 1] = 1;
                             }
                             if (configValue == "0")
                             {
-                                iaxisString[i - 1] = 0;
+                                axisSelected[i - 1] = 0;
                             }
                         }
                     }
@@ -324,7 +324,7 @@ namespace FenroFen
            for (int i1 = 0; i1 < m_totalAxisNum; i1++)
             {
 
-                if (iaxisString[i1] == 1)
+                if (axisSelected[i1] == 1)
                  {
                      if (j > 1)
                      {
