@@ -1467,17 +1467,17 @@ namespace FenroFen
             // returns early.
             m_bComMove = false;
             // Sized for up to 32 axes; only the first m_totalAxisNum entries are filled.
-            int[] stopModeArray = new int[32];
+            int[] axisSelected = new int[32];
             int index = 0;
-            int temp = 0;
+            int stopMode = 0;
             // Immediate stop (stopRadio1) sends mode 1; decelerating stop sends 0.
             if (stopRadio1.Checked == true)
             {
-                temp = 1;
+                stopMode = 1;
             }
             else
             {
-                temp = 0;
+                stopMode = 0;
             }
             double[] dec = new double[32];
             index = 1;
@@ -1499,11 +1499,11 @@ namespace FenroFen
                             {
                                 if (value == "1")
                                 {
-                                    stopModeArray[index - 1] = 1;
+                                    axisSelected[index - 1] = 1;
                                 }
                                 if (value == "0")
                                 {
-                                    stopModeArray[index - 1] = 0;
+                                    axisSelected[index - 1] = 0;
                                 }
                             }
                             if ((title == "单轴运动参数设置") && (name == "加速度" || name == "加速时间") && axisnum == index)
@@ -1521,7 +1521,7 @@ namespace FenroFen
             ushort cardNo = (ushort)m_cardNo;
             for (int axis = 0; axis < m_totalAxisNum; axis++)
             {
-                if (stopModeArray[axis] == 1)
+                if (axisSelected[axis] == 1)
                 {
                     if (m_cardType == "DMC3400" ||
                         m_cardType == "DMC3600" ||
@@ -1536,19 +1536,19 @@ namespace FenroFen
                         m_cardType == "DMC5801" ||
                         m_cardType == "DMC5401")
                     {
-                        CardFunction.m_LTDMC.stop(cardNo, (ushort)axis, (ushort)temp, 0);
+                        CardFunction.m_LTDMC.stop(cardNo, (ushort)axis, (ushort)stopMode, 0);
                     }
                     if (m_cardType == "DMC2410C")
                     {
-                        CardFunction.m_2410C.stop(cardNo, (ushort)axis, (ushort)temp, dec[axis]);
+                        CardFunction.m_2410C.stop(cardNo, (ushort)axis, (ushort)stopMode, dec[axis]);
                     }
                     if (m_cardType == "DMC5480")
                     {
-                        CardFunction.m_5480.stop(cardNo, (ushort)axis, (ushort)temp, dec[axis]);
+                        CardFunction.m_5480.stop(cardNo, (ushort)axis, (ushort)stopMode, dec[axis]);
                     }
                     if (m_cardType == "DMC1C80")
                     {
-                        CardFunction.m_1C80.stop(cardNo, (ushort)axis, (ushort)temp, dec[axis]);
+                        CardFunction.m_1C80.stop(cardNo, (ushort)axis, (ushort)stopMode, dec[axis]);
                     }
                 }
             }
