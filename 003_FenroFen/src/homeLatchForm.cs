@@ -1056,19 +1056,19 @@ namespace FenroFen
 
             try
             {
-                string c1 = ((DataGridView)sender).Rows[e.RowIndex].Cells[e.ColumnIndex].Value.ToString();
-                string c2 = ((DataGridView)sender).Rows[e.RowIndex].Cells[0].Value.ToString();
+                string cellValue = ((DataGridView)sender).Rows[e.RowIndex].Cells[e.ColumnIndex].Value.ToString();
+                string itemName = ((DataGridView)sender).Rows[e.RowIndex].Cells[0].Value.ToString();
                 Type t = ((DataGridView)sender).Rows[e.RowIndex].Cells[e.ColumnIndex].GetType();
                 // Text cells must parse as a number, so "-1" or "0.5" is accepted for items
                 // that startBtn later reads with Double.Parse.
                 if (t == typeof(DataGridViewTextBoxCell))//避免combox类型类型的数据增加或减少数据
                 {
-                    double val = Convert.ToDouble(c1);
+                    Convert.ToDouble(cellValue);
                 }
 
                 // The column index is the 轴数 of the target row, and cell 0 holds the item label
                 // used as the key.
-                writeTable(e.ColumnIndex, c2, c1);
+                writeTable(e.ColumnIndex, itemName, cellValue);
             }
             catch
             {
