@@ -168,7 +168,7 @@ Friend Class FormCounter
 		
 		flag = d2210_get_latch_flag(UseCard)
 		
-		For i = 0 To 1
+		For i = 0 To AXES - 1
 			' Bit i of the latch flag drives the trigger lamp, bit i+4 the clear lamp, bit i+8 the
 			' trigger-state lamp and bit i+12 the clear-state lamp; only axes 0 and 1 are polled.
 			' A set bit turns a lamp red (OLE &HFF) and a clear bit turns it green (&HFF00).

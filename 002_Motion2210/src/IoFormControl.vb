@@ -89,7 +89,7 @@ Partial Friend Class IoFormControl
     Private Sub IoFormControl_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
         Dim i As Short
 
-        For i = 0 To 2 - 1
+        For i = 0 To AXES - 1
             ' ERC pins are configured for UseCard * 2 + i, a different stride from the UseCard * 4
             ' used elsewhere. The EMG call repeats with the same arguments on each pass.
             d2210_config_ERC_PIN(UseCard * 2 + i, 1, 0, 6, 1)
@@ -117,7 +117,7 @@ Partial Friend Class IoFormControl
 
         TempLatch = d2210_get_latch_flag(UseCard)
         ' numbers of the axises are from 0  to 1
-        For i = 0 To 2 - 1
+        For i = 0 To AXES - 1
             ' Axis numbers are UseCard * 4 + i, so card 1 starts at axis 4. Only the first two of
             ' each card's four are polled here.
             StsValue = d2210_axis_io_status(UseCard * 4 + i)

@@ -1178,7 +1178,7 @@ Module ModuleInner
         '指令计数器做软限位
         '设置软负限位信号SNL有效
         '编码器计数器做软限位
-        While (AxisNo < 2)
+        While (AxisNo < AXES)
 
             SectionName = "第" + Microsoft.VisualBasic.Compatibility.VB6.Format(AxisNo) + "轴"
 
