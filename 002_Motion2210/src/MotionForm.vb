@@ -105,26 +105,26 @@ Partial Friend Class MotionForm
 	End Sub
 	
 	'单轴速度曲线：梯形或S形
-	Private Sub SetAxisProfile(ByVal i As Short)
+	Private Sub SetAxisProfile(ByVal axis As Short)
 		If VelCurve = 0 Then
-			Call d2210_set_profile(UseCard * 4 + i, StrVelAxis(i), MaxVelAxis(i), TaccAxis(i), TaccAxis(i))
+			Call d2210_set_profile(UseCard * 4 + axis, StrVelAxis(axis), MaxVelAxis(axis), TaccAxis(axis), TaccAxis(axis))
 		Else
-			Call d2210_set_s_profile(UseCard * 4 + i, StrVelAxis(i), MaxVelAxis(i), TaccAxis(i), TaccAxis(i), TsaccAxis(i), TsaccAxis(i))
+			Call d2210_set_s_profile(UseCard * 4 + axis, StrVelAxis(axis), MaxVelAxis(axis), TaccAxis(axis), TaccAxis(axis), TsaccAxis(axis), TsaccAxis(axis))
 		End If
 	End Sub
 	
 	'单轴定长运动：相对运动时按运行方向取距离的正负
-	Private Sub StartFixedMove(ByVal i As Short)
+	Private Sub StartFixedMove(ByVal axis As Short)
 		Dim Dist As Integer
 		
-		Dist = EndPos(i)
-		If PosMode = 0 And DirAxis(i) = 1 Then
+		Dist = EndPos(axis)
+		If PosMode = 0 And DirAxis(axis) = 1 Then
 			Dist = -Dist
 		End If
 		If VelCurve = 0 Then
-			Call d2210_t_pmove(UseCard * 4 + i, Dist, PosMode)
+			Call d2210_t_pmove(UseCard * 4 + axis, Dist, PosMode)
 		Else
-			Call d2210_s_pmove(UseCard * 4 + i, Dist, PosMode)
+			Call d2210_s_pmove(UseCard * 4 + axis, Dist, PosMode)
 		End If
 	End Sub
 	
