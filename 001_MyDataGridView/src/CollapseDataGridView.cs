@@ -108,11 +108,11 @@ namespace MyDataGridView
             base.OnRowHeaderMouseClick(e);
         }
         /// <summary>
-        /// Removes an expanded row's descendants from the grid, depth first. With flag true, it
+        /// Removes an expanded row's descendants from the grid, depth first. With removeSelf true, it
         /// also collapses and removes the row itself. The top-level call passes false, so the
         /// clicked row stays in the grid.
         /// </summary>
-        private void RemoveAllSubRow(CollapseDataGridViewRow row,DataGridView grid,bool flag)
+        private void RemoveAllSubRow(CollapseDataGridViewRow row,DataGridView grid,bool removeSelf)
         {
 
             if (row.Rows.Count != 0)
@@ -135,7 +135,7 @@ namespace MyDataGridView
                     }
                 }
             }
-            if (flag)
+            if (removeSelf)
             {
                 // Nested rows are left collapsed, so showing the parent again brings back only its
                 // direct children.
