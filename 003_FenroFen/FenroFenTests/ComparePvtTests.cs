@@ -258,7 +258,7 @@ public class ComparePvtTests
             {
                 Find<TextBox>(dlg, "xPlusText").Text = "8000";
                 Find<TextBox>(dlg, "yMinusText").Text = "x";
-                WithDialog<Form>(box => { message = MessageText(box); box.Close(); }, () => Find<Button>(dlg, "confirmBtn").PerformClick(), f => f.Text == "提示");
+                message = Prompt(() => Find<Button>(dlg, "confirmBtn").PerformClick());
             }, () => s.Click("drawParaBtn")), dlg => message != null);   // 绘图参数
             Assert.Equal("参数输入错误", message);
             Pump(100);
@@ -296,9 +296,7 @@ public class ComparePvtTests
             Assert.Contains(Enumerable.Range(0, 25), k => green(pic.Width - 10 - k % 5, 10 + k / 5));
 
             foreach (var box in s.Get<List<CheckBox>>("m_axisCheck").Take(2)) box.Checked = true;   // #0 #1
-            string message = null;
-            WithDialog<Form>(box => { message = MessageText(box); box.Close(); }, () => s.Click("downloadBtn"), f => f.Text == "提示");
-            Assert.Equal("数据下载成功", message);
+            Assert.Equal("数据下载成功", Prompt(() => s.Click("downloadBtn")));
 
             s.Click("startBtn");                      // 启动
             var status = s.Get<DataGridView>("pvtStatusDgv");

@@ -109,9 +109,7 @@ public class ContiPwmTests
             var page = ShowPage<contiMoveTestControl>(OpenMoveTest(main, 0), "连续运动测试");
             AddRow(page, "直线插补");
             var cell = Field<DataGridView>(page, "contiDataGrid").Rows[0].Cells[7];
-            string text = null;
-            WithDialog<Form>(box => { text = MessageText(box); box.Close(); }, () => cell.Value = "abc", f => f.Text == "提示");
-            Assert.Equal("参数输入错误", text);
+            Assert.Equal("参数输入错误", Prompt(() => cell.Value = "abc"));
             Assert.Equal("1000", cell.Value);
         }
         finally { Close(main); }

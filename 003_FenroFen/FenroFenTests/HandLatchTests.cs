@@ -148,9 +148,8 @@ public class HandLatchTests
             s.Click("setHomeLatchBtn");                           // 配置锁存器
             WaitFor(() => s.Cell("homeLatchStatusDgv", 2, 1) == "未锁存");
 
-            string prompt = null;                                 // a fractional time is taken, with no prompt
-            WithDialog<Form>(box => { prompt = MessageText(box); box.Close(); }, () => s.Set("HomeLatchDgv", "加速时间(s)", 1, "0.05"), f => f.Text == "提示");
-            Assert.Null(prompt);
+            // a fractional time is taken, with no prompt
+            Assert.Null(Prompt(() => s.Set("HomeLatchDgv", "加速时间(s)", 1, "0.05")));
             Assert.Contains(s.Get<DataTable>("m_table").Select("配置类型 = '5' AND 轴数 = '1'"), r => r["配置项"].ToString() == "加速时间(s)" && r["配置值"].ToString() == "0.05");
 
             s.Set("HomeLatchDgv", "运动方向", 1, "负向");

@@ -112,6 +112,14 @@ static class TestSupport
     public static string MessageText(Form box) =>
         (string)box.GetType().GetField("msgbox_text", BindingFlags.Instance | BindingFlags.NonPublic)?.GetValue(box) ?? Find<Label>(box)?.Text;
 
+    // Runs action; the text of the 提示 message box it shows, closed as OK does, or null if none shows.
+    public static string Prompt(Action action)
+    {
+        string text = null;
+        WithDialog<Form>(box => { text = MessageText(box); box.Close(); }, action, f => f.Text == "提示");
+        return text;
+    }
+
     public static T Find<T>(Control parent, string name = null) where T : Control
     {
         foreach (Control c in parent.Controls)
