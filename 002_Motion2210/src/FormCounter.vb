@@ -200,11 +200,11 @@ Friend Class FormCounter
 				S_ClsCounterState(i).BackColor = System.Drawing.ColorTranslator.FromOle(&HFF00&)
 			End If
 			
-			' Encoder numbers here are UseCard*2+i, so card 1, axis 0 reads encoder 2.
-			T_PosAxis(i).Text = CStr(d2210_get_encoder(UseCard * 2 + i))
+			' Encoder numbers here are UseCard*4+i, so card 1, axis 0 reads encoder 4.
+			T_PosAxis(i).Text = CStr(d2210_get_encoder(UseCard * 4 + i))
 			
 			'双曲线研究，坐标是连续的2个轴
-			T_LatchAxis(i).Text = CStr(d2210_get_latch_value(UseCard * 2 + i))
+			T_LatchAxis(i).Text = CStr(d2210_get_latch_value(UseCard * 4 + i))
 			
 		Next 
 		
