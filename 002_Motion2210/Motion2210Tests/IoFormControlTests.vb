@@ -75,4 +75,13 @@ Public Class IoFormControlTests
         Assert.Equal("0", form.TextOption.Item(1).Text)
     End Sub
 
+    <Fact>
+    Public Sub WriteWord_TakesFFFFAndSkipsTextThatIsNotHex()
+        '写入框按 16 位十六进制读：超过 7FFF 的字和非十六进制的文字都不让按钮抛异常
+        form.TextOption.Item(2).Text = "FFFF"
+        Assert.Null(Record.Exception(Sub() form.CommandWop.PerformClick()))
+        form.TextOption.Item(2).Text = "zz"
+        Assert.Null(Record.Exception(Sub() form.CommandWop.PerformClick()))
+    End Sub
+
 End Class

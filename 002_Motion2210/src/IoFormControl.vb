@@ -61,10 +61,10 @@ Partial Friend Class IoFormControl
 
     Private Sub CommandERC_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandERC.Click
         Dim i As Short
-        ' 2 ^ 9 = 512 = &H200, the same bit the S_ERC indicator shows. The state is read from axis
-        ' 0 only. When it is set, all four pins are written 0, otherwise 1, so each click flips
-        ' them.
-        If (d2210_get_rsts(0) And (2 ^ 9)) <> 0 Then
+        ' 2 ^ 9 = 512 = &H200, the same bit the S_ERC indicator shows. The state is read from the
+        ' selected card's first axis only. When it is set, all four pins are written 0, otherwise 1,
+        ' so each click flips them.
+        If (d2210_get_rsts(UseCard * 4) And (2 ^ 9)) <> 0 Then
             For i = 0 To 3
                 d2210_write_ERC_PIN(UseCard * 4 + i, 0)
             Next i
@@ -82,17 +82,20 @@ Partial Friend Class IoFormControl
     End Sub
 
     Private Sub CommandWop_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandWop.Click
-        ' The box text is parsed as hex by prefixing "&H". Text that is not a hex number throws.
-        write_word_pcl_otpw(0, 8, CShort(("&H" & TextOption.Item(2).Text)))
+        ' The box text is parsed as a 16-bit hex word. Text that is not a hex number is ignored.
+        Dim WordValue As Short
+        If Short.TryParse(TextOption.Item(2).Text, System.Globalization.NumberStyles.HexNumber, Nothing, WordValue) Then
+            write_word_pcl_otpw(UseCard, 8, WordValue)
+        End If
     End Sub
 
     Private Sub IoFormControl_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
         Dim i As Short
 
         For i = 0 To AXES - 1
-            ' ERC pins are configured for UseCard * 2 + i, a different stride from the UseCard * 4
-            ' used elsewhere. The EMG call repeats with the same arguments on each pass.
-            d2210_config_ERC_PIN(UseCard * 2 + i, 1, 0, 6, 1)
+            ' ERC pins are configured for UseCard * 4 + i, the axis numbers used elsewhere. The
+            ' EMG call repeats with the same arguments on each pass.
+            d2210_config_ERC_PIN(UseCard * 4 + i, 1, 0, 6, 1)
             d2210_config_EMG_PIN(UseCard, 1, 0)
         Next i
         SetHardPara()
@@ -105,10 +108,10 @@ Partial Friend Class IoFormControl
         Dim i As Short
         Dim Value As Integer
 
-        ' These two status reads use axes 0 and 1 directly, without the UseCard offset used in the
-        ' loop below.
-        TextOption.Item(0).Text = Hex(d2210_axis_status(0))
-        TextOption.Item(1).Text = Hex(d2210_axis_status(1))
+        ' These two status reads use the selected card's first two axes, with the same UseCard
+        ' offset as the loop below.
+        TextOption.Item(0).Text = Hex(d2210_axis_status(UseCard * 4))
+        TextOption.Item(1).Text = Hex(d2210_axis_status(UseCard * 4 + 1))
 
         TextRenv2.Item(0).Text = Hex(d2210_read_pcl_register(UseCard, 0, &HDD))
         TextRenv2.Item(1).Text = Hex(d2210_read_pcl_register(UseCard, 1, &HDD))
