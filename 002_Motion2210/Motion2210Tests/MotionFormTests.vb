@@ -1,3 +1,4 @@
+Imports System.IO
 Imports Motion2210
 Imports Xunit
 
@@ -140,6 +141,21 @@ Public Class MotionFormTests
         Assert.Equal("负", f._CoB_DirAxis_0.Text)
         Assert.True(f.OB_SCurveSlect.Checked)
         Assert.Equal("321", f.T_InterStrVel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub LoadFromFileWithoutAxis3_FixedMoveStillRuns()
+        '文件里没有第3轴的键：加载后该轴的参数框为空，开始运动时按 0 读
+        Dim text = File.ReadAllText("Motion_set.txt")
+        Dim axis3 = text.IndexOf("[第3轴]")
+        File.WriteAllText("Motion_set.txt", text.Remove(axis3, text.IndexOf("[UTILITY]") - axis3))
+        f.CB_LoadMotPara.PerformClick()
+        Assert.Equal("", f._T_StrVelAxis_3.Text)
+        f._T_EndPosAxis_0.Text = "1000"
+
+        f.CB_Start.PerformClick()
+
+        Assert.True(WaitFor(Function() f._T_PosAxis_0.Text = "1000"))
     End Sub
 
 End Class

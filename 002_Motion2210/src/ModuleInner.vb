@@ -1389,6 +1389,7 @@ Module ModuleInner
 
         '外部驱动
         '复位EXDRIVEMODE获得外部驱动方式
+        SectionName = "第" + Microsoft.VisualBasic.Compatibility.VB6.Format(AxisNo) + "轴"
         KeyName = "EXDRIVEMODE"
         strOut = Motion2210.GetFromCfg(SectionName, KeyName, HardCfgPath)
         If (strOut = "0") Then
@@ -1400,7 +1401,7 @@ Module ModuleInner
         End If
         '获得Ex驱动的轴号
         KeyName = "EXOUTAXES"
-        strOut = Motion2210.GetFromCfg(SectionName, KeyName, HardCfgPath)
+        strOut = Motion2210.GetFromCfg("UTILITY", KeyName, HardCfgPath)
         '设置手轮脉冲输入长度strout1
         KeyName = "HWHEELLENGTH"
         strout1 = Motion2210.GetFromCfg(SectionName, KeyName, HardCfgPath)
@@ -1418,6 +1419,13 @@ Module ModuleInner
 
     End Sub
 
+    Private Function NumText(ByVal Text As String) As String
+        If Text Is Nothing OrElse Text.Trim() = "" Then
+            Return "0"
+        End If
+        Return Text
+    End Function
+
     Public Sub ReadMotPara()
         Dim AxisNo As Short
 
@@ -1427,16 +1435,16 @@ Module ModuleInner
                 ' The checkbox state is stored as its enum value: 0 unchecked, 1 checked, 2
                 ' indeterminate.
                 MotionAxis(AxisNo) = .ChB_MotionAxis(AxisNo).CheckState
-                ' Text converts implicitly. Empty or non-numeric text throws InvalidCastException,
-                ' and text outside the Integer range throws OverflowException. Fractions round to
-                ' even, so "2.5" becomes 2 and "3.5" becomes 4.
-                StrVelAxis(AxisNo) = .T_StrVelAxis(AxisNo).Text
-                MaxVelAxis(AxisNo) = .T_MaxVelAxis(AxisNo).Text
-                EndPos(AxisNo) = .T_EndPosAxis(AxisNo).Text
+                ' Text converts implicitly, with empty text taken as 0. Non-numeric text throws
+                ' InvalidCastException, and text outside the Integer range throws OverflowException.
+                ' Fractions round to even, so "2.5" becomes 2 and "3.5" becomes 4.
+                StrVelAxis(AxisNo) = NumText(.T_StrVelAxis(AxisNo).Text)
+                MaxVelAxis(AxisNo) = NumText(.T_MaxVelAxis(AxisNo).Text)
+                EndPos(AxisNo) = NumText(.T_EndPosAxis(AxisNo).Text)
                 ' Times convert to Double using the current culture's decimal separator. Empty
-                ' text throws here as well.
-                TaccAxis(AxisNo) = .T_TaccAxis(AxisNo).Text
-                TsaccAxis(AxisNo) = .T_TsaccAxis(AxisNo).Text
+                ' text is taken as 0 here as well.
+                TaccAxis(AxisNo) = NumText(.T_TaccAxis(AxisNo).Text)
+                TsaccAxis(AxisNo) = NumText(.T_TsaccAxis(AxisNo).Text)
                 If (.CoB_DirAxis(AxisNo).Text = "正") Then
                     DirAxis(AxisNo) = 0
                 Else
@@ -1445,10 +1453,10 @@ Module ModuleInner
                 ' Only the current mode's end points are refreshed. ArcEnd and ArcCenter, or
                 ' LineEnd, keep the values from an earlier call.
                 If (.OB_ArcInte.Checked = True) Then
-                    ArcEnd(AxisNo) = .T_ArcEndPos(AxisNo).Text
-                    ArcCenter(AxisNo) = .T_ArcCenter(AxisNo).Text
+                    ArcEnd(AxisNo) = NumText(.T_ArcEndPos(AxisNo).Text)
+                    ArcCenter(AxisNo) = NumText(.T_ArcCenter(AxisNo).Text)
                 Else
-                    LineEnd(AxisNo) = .T_ArcEndPos(AxisNo).Text
+                    LineEnd(AxisNo) = NumText(.T_ArcEndPos(AxisNo).Text)
                 End If
                 AxisNo = AxisNo + 1
             End While
