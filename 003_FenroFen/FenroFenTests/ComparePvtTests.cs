@@ -45,8 +45,12 @@ public class ComparePvtTests
         public void Dispose() => Close(Main);
     }
 
-    static void MouseDown(Control c, int x, int y) =>
+    // A press on the graph as it was last painted (the user sees the painted picture).
+    static void MouseDown(Control c, int x, int y)
+    {
+        c.Update();
         typeof(Control).GetMethod("OnMouseDown", Hidden).Invoke(c, new object[] { new MouseEventArgs(MouseButtons.Left, 1, x, y, 0) });
+    }
 
     // ---- 单轴位置比较 ----
 

@@ -200,7 +200,21 @@ static class TestSupport
     public static void Pump(int ms)
     {
         var watch = Stopwatch.StartNew();
-        while (watch.ElapsedMilliseconds < ms) { Application.DoEvents(); System.Threading.Thread.Sleep(5); }
+        while (watch.ElapsedMilliseconds < ms) { DoEvents(); System.Threading.Thread.Sleep(5); }
+    }
+
+    // Handles the waiting messages. Mono's Application.DoEvents returns only once none is left,
+    // which a timer whose tick outlasts its interval (运动测试's 10 ms workTimer on a slow machine)
+    // never allows; so, outside a dialog's own loop, the message loop runs for one 50 ms slice.
+    static void DoEvents()
+    {
+        if (Application.MessageLoop) { Application.DoEvents(); return; }
+        var loop = new ApplicationContext();
+        var timer = new Timer { Interval = 50 };
+        timer.Tick += (s, e) => { timer.Stop(); loop.ExitThread(); };
+        timer.Start();
+        Application.Run(loop);
+        timer.Dispose();
     }
 
     public static void WaitFor(Func<bool> done, int ms = 5000)
@@ -209,7 +223,7 @@ static class TestSupport
         while (!done())
         {
             Assert.True(watch.ElapsedMilliseconds < ms, "timed out");
-            Application.DoEvents();
+            DoEvents();
             System.Threading.Thread.Sleep(5);
         }
     }
