@@ -17,6 +17,10 @@ Public Class MainJobsTests
 
         Assert.Equal(New String() {"0"}, main.CoB_CardNo.Items.Cast(Of String)().ToArray())
         Assert.Equal(0S, UseCard)
+        '卡号框清空后用第0张卡
+        main.CoB_CardNo.Text = "1"
+        main.CoB_CardNo.Text = ""
+        Assert.Equal(0S, UseCard)
         '第1轴的 EZ清零计数器 已到卡上：越过原点时清零标志置位
         d2210_set_position(1, -100)
         d2210_t_pmove(1, 200, 0)

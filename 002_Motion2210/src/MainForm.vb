@@ -30,9 +30,8 @@ Friend Class MainForm
 
     Private Sub CoB_CardNo_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CoB_CardNo.TextChanged
 
-        ' CShort throws when the typed text is empty, not a whole number, or outside the Short
-        ' range.
-        UseCard = CShort(CoB_CardNo.Text)
+        ' Typed text that is empty, not a whole number, or outside the Short range selects card 0.
+        Short.TryParse(CoB_CardNo.Text, UseCard)
 
     End Sub
 

@@ -324,6 +324,13 @@ public class MoveTestTests
             SingleAxis0(s.Page, "单轴定长运动", "5000", "10000");
             s.Click("testBtn");
             WaitFor(() => s.Pos(0) == 5000 && s.Stopped(0));
+
+            // 绝对坐标 goes to the entered position, whatever the direction
+            s.Set("singleDataGridRight", "位置坐标类型", 1, "绝对坐标");
+            s.Set("singleDataGridLeft", "运动方向", 1, "负向");
+            s.Set("singleDataGridLeft", "终点位置", 1, "2000");
+            s.Click("testBtn");
+            WaitFor(() => s.Pos(0) == 2000 && s.Stopped(0));
         }
     }
 }

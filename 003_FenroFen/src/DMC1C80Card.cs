@@ -318,19 +318,24 @@ namespace FenroFen
         }
 
         /// <summary>
-        /// Unlike line_multicoor, AxisList goes to the card without the per-card offset, so these
-        /// entries are passed as the card call receives them. CardNo and crd are not used.
+        /// As in line_multicoor, each entry of AxisList becomes a global index on card CardNo. crd
+        /// is not used.
         /// </summary>
         public ushort arc_move_multicoor(ushort CardNo, ushort crd, ushort[] AxisList, int[] Target_Pos, int[] Cen_Pos, ushort Arc_Dir, ushort posi_mode)
         {
+            ushort[] axis_Num = new ushort[AxisList.Length];
+            for (int i = 0; i < AxisList.Length; i++)
+            {
+                axis_Num[i] = (ushort)(CardNo * m_axisNum + AxisList[i]);
+            }
             // posi_mode 0 picks the relative arc call; any other value picks the absolute one.
             if (posi_mode == 0)
             {
-                return (ushort)DMC1C80.d1c80_rel_arc_move(AxisList, Target_Pos, Cen_Pos, Arc_Dir);
+                return (ushort)DMC1C80.d1c80_rel_arc_move(axis_Num, Target_Pos, Cen_Pos, Arc_Dir);
             }
             else
             {
-                return (ushort)DMC1C80.d1c80_arc_move(AxisList, Target_Pos, Cen_Pos, Arc_Dir);
+                return (ushort)DMC1C80.d1c80_arc_move(axis_Num, Target_Pos, Cen_Pos, Arc_Dir);
             }
         }
 

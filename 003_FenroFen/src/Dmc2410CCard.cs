@@ -882,9 +882,8 @@ namespace FenroFen
         public UInt32 set_st_profile(UInt16 CardNo, UInt16 axis, Double Min_Vel, Double Max_Vel, Double Tacc, Double Tdec, int Tsacc, int Tsdec, double stop_vel)
         {
             UInt16 axisNum = (UInt16)(CardNo * m_axisNum + axis);
-            // Tsacc is integer-divided by 1000 before forwarding, but Tsdec is passed unchanged.
-            // For example, Tsacc 2500 becomes 2, and anything under 1000 becomes 0.
-            return (FenroFen.Dmc2410C.d2410_set_st_profile_Extern(axisNum, Min_Vel, Max_Vel, Tacc, Tdec, Tsacc / 1000, Tsdec, stop_vel));
+            // Tsacc and Tsdec come in milliseconds and go on in seconds: 50 becomes 0.05.
+            return (FenroFen.Dmc2410C.d2410_set_st_profile_Extern(axisNum, Min_Vel, Max_Vel, Tacc, Tdec, Tsacc / 1000.0, Tsdec / 1000.0, stop_vel));
         }
 
         public UInt32 s_vmove(UInt16 CardNo, UInt16 axis, UInt16 dir)

@@ -95,7 +95,7 @@ namespace FenroFen
         /// </summary>
         public static void RemoveAllSubRow(MyDataGridView.CollapseDataGridViewRow row, DataGridView grid, bool flag)
         {
-            if (row.Rows.Count != 0)
+            if (row.Rows.Count != 0 || flag)
             {
                 if (!row.IsCollapse)
                 {

@@ -867,7 +867,7 @@ namespace FenroFen
         // 写比较PIN
         public UInt32 write_cmp_pin(ushort CardNo, ushort axis, ushort on_off)
         {
-            return (UInt32)LTDMC.dmc_write_erc_pin(CardNo, axis, on_off);
+            return (UInt32)LTDMC.dmc_write_cmp_pin(CardNo, axis, on_off);
         }
 
 

@@ -1506,7 +1506,7 @@ namespace FenroFen
                                     axisSelected[index - 1] = 0;
                                 }
                             }
-                            if ((title == "单轴运动参数设置") && (name == "加速度" || name == "加速时间") && axisnum == index)
+                            if ((title == "单轴运动参数设置") && (name == "减速度" || name == "减速时间(s)") && axisnum == index)
                             {
                                 dec[index - 1] = double.Parse(value);
                             }
@@ -1634,6 +1634,8 @@ namespace FenroFen
             // division meaningless, so nothing is drawn.
             if (m_xScale <= 0)
             {
+                tempGraphic.Dispose();
+                bm.Dispose();
                 return;
             }
             drawEdgePic(tempGraphic);
@@ -1708,6 +1710,10 @@ namespace FenroFen
                 graphic.DrawString(strTemp, font, legthdashBrush, p1.X, p1.Y);
 
             }
+            legthdashPen.Dispose();
+            legthlinePen.Dispose();
+            legthdashBrush.Dispose();
+            font.Dispose();
         }
 
         /// <summary>
@@ -1735,6 +1741,7 @@ namespace FenroFen
 
             graphic.DrawEllipse(dashPen, rect);
             graphic.DrawLine(dashPen, p1, p3);
+            dashPen.Dispose();
         }
 
         private void getScale()
@@ -1794,6 +1801,10 @@ namespace FenroFen
                 graphic.DrawLine(whitePen, new Point(posXTemp, 0), new Point(posXTemp, m_nPageHeight));
                 graphic.DrawString(strTemp, font, myBrush, posXTemp + 5, m_nPageHeight - 20);
             }
+            whitePen.Dispose();
+            redPen.Dispose();
+            font.Dispose();
+            myBrush.Dispose();
         }
 
         /// <summary>

@@ -432,9 +432,9 @@ namespace FenroFen
                         {
                             // Here the direction becomes a sign, +1 or -1, that multiplies the
                             // distance. For example, an end position of 5000 with a direction
-                            // other than "正向" is sent as -5000. In absolute mode this negates the
-                            // target coordinate too.
-                            m_searchHomeDir[m_index - 1] = m_searchHomeDir[m_index - 1] == 1 ? 1 : -1;
+                            // other than "正向" is sent as -5000. An absolute target is sent as
+                            // entered.
+                            m_searchHomeDir[m_index - 1] = m_searchHomeDir[m_index - 1] == 1 || m_posType == 1 ? 1 : -1;
 
                             if (m_cardType == "DMC3400" || m_cardType == "DMC3600" || m_cardType == "DMC3800" || m_cardType == "DMC3C00"
                                 || m_cardType == "DMC5600" || m_cardType == "DMC5400" || m_cardType == "DMC5800" || m_cardType == "DMC5C00" || m_cardType == "DMC3410" || m_cardType == "DMC5410"

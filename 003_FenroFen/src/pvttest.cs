@@ -1078,7 +1078,6 @@ namespace FenroFen
                             posSteps[k] = positions[k] - positions[k - 1];
                         }
                         PVT.PtTable(length, timeSteps, posSteps);
-                        PVT.PtTable(length, times, positions);
                         PVT.get_PvtTable(sampleCount, minTime, maxTime, timeSamples, posSamples, speedSamples, accSamples, 1);
                         break;
                     }

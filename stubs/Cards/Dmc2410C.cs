@@ -33,7 +33,7 @@ namespace FenroFen
         public static short d2410_get_config_EMG_PIN(ushort card, ref ushort en, ref ushort logic) { double[] v = G("emg" + card, 0, 0); en = U(v[0]); logic = U(v[1]); return 0; }
         public static short d2410_set_profile_Extern(ushort a, double min, double max, double tacc, double tdec, double stop) { return S.Set("prof" + a, min, max, tacc, tdec, stop); }
         public static short d2410_get_profile_Extern(ushort a, ref double min, ref double max, ref double tacc, ref double tdec, ref double stop) { double[] v = G("prof" + a, 0, 10000, 0.1, 0.1, 0); min = v[0]; max = v[1]; tacc = v[2]; tdec = v[3]; stop = v[4]; return 0; }
-        public static uint d2410_set_st_profile_Extern(ushort a, double min, double max, double tacc, double tdec, int tsacc, int tsdec, double stop) { S.Set("st" + a, tsacc, tsdec); return (uint)S.Set("prof" + a, min, max, tacc, tdec, stop); }
+        public static uint d2410_set_st_profile_Extern(ushort a, double min, double max, double tacc, double tdec, double tsacc, double tsdec, double stop) { S.Set("st" + a, tsacc, tsdec); return (uint)S.Set("prof" + a, min, max, tacc, tdec, stop); }
         public static short d2410_set_vector_profile(double min, double max, double tacc, double tdec) { return S.Set("vp", min, max, tacc, tdec); }
         public static short d2410_set_pulse_outmode(ushort a, ushort mode) { return S.Set("pulse" + a, mode); }
         public static short d2410_get_pulse_outmode(ushort a, ref ushort mode) { mode = U(G("pulse" + a, 0)[0]); return 0; }

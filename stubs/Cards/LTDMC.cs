@@ -201,9 +201,9 @@ namespace FenroFen
         public static short dmc_write_sevon_pin(ushort c, ushort a, ushort on) { return S(c).Set("sevon" + a, on); }
         public static int dmc_read_sevon_pin(ushort c, ushort a) { return I(G(c, "sevon" + a, 0)[0]); }
         public static short dmc_read_rdy_pin(ushort c, ushort a) { return 0; }
-        // 卡适配层写 CMP 引脚时调用的是 dmc_write_erc_pin，所以 dmc_read_cmp_pin 读回同一个引脚
         public static short dmc_write_erc_pin(ushort c, ushort a, ushort on) { return S(c).Set("ercpin" + a, on); }
-        public static int dmc_read_cmp_pin(ushort c, ushort a) { return I(G(c, "ercpin" + a, 0)[0]); }
+        public static short dmc_write_cmp_pin(ushort c, ushort a, ushort on) { return S(c).Set("cmppin" + a, on); }
+        public static int dmc_read_cmp_pin(ushort c, ushort a) { return I(G(c, "cmppin" + a, 0)[0]); }
         public static short dmc_set_pwm_enable(ushort c, ushort en) { return S(c).Set("pwmen", en); }
         public static short dmc_get_pwm_enable(ushort c, ref ushort en) { en = U(G(c, "pwmen", 0)[0]); return 0; }
         public static short dmc_set_pwm_output(ushort c, ushort no, double duty, double fre) { return S(c).Set("pwm" + no, duty, fre); }
